@@ -1,0 +1,67 @@
+Partial Class 系統使用者管理
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents 自動生成_bt As System.Windows.Forms.Button
+    Friend WithEvents 處別1_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents 組別1_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents 課別1_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents 職稱1_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents 級別_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents 部門1_cb As System.Windows.Forms.ComboBox
+    Friend WithEvents 語轉扭_bt As System.Windows.Forms.Button
+    Friend WithEvents NAS密碼_tb As System.Windows.Forms.TextBox
+    Friend WithEvents NAS帳號_lb As System.Windows.Forms.Label
+    Friend WithEvents NAS密碼_lb As System.Windows.Forms.Label
+    Friend WithEvents NAS帳號_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 修改1_bt As System.Windows.Forms.Button
+    Friend WithEvents 處別_lb As System.Windows.Forms.Label
+    Friend WithEvents 指定預設權限_bt As System.Windows.Forms.Button
+    Friend WithEvents 組別_lb As System.Windows.Forms.Label
+    Friend WithEvents 查詢_bt As System.Windows.Forms.Button
+    Friend WithEvents 職稱_lb As System.Windows.Forms.Label
+    Friend WithEvents 隱藏密碼_bt As System.Windows.Forms.Button
+    Friend WithEvents 部門_lb As System.Windows.Forms.Label
+    Friend WithEvents 顯示密碼_bt As System.Windows.Forms.Button
+    Friend WithEvents 新增_bt As System.Windows.Forms.Button
+    Friend WithEvents 刪除_bt As System.Windows.Forms.Button
+    Friend WithEvents 修改_bt As System.Windows.Forms.Button
+    Friend WithEvents 密碼_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 帳號_lb As System.Windows.Forms.Label
+    Friend WithEvents 確認新增_bt As System.Windows.Forms.Button
+    Friend WithEvents 密碼_lb As System.Windows.Forms.Label
+    Friend WithEvents 姓名_lb As System.Windows.Forms.Label
+    Friend WithEvents 帳號_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 姓名_tb As System.Windows.Forms.TextBox
+    Friend WithEvents 課別_lb As System.Windows.Forms.Label
+    Friend WithEvents 大間距1_ch As System.Windows.Forms.CheckBox
+    Friend WithEvents 中間距1_ch As System.Windows.Forms.CheckBox
+    Friend WithEvents 小間距1_ch As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox63 As System.Windows.Forms.CheckBox
+    Friend WithEvents 系統權限 As System.Windows.Forms.TabControl
+    Friend WithEvents 業務權限_tp As System.Windows.Forms.TabPage
+    Friend WithEvents CheckBox62 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox61 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox60 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox107 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox52 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox128 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox127 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox126 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox125 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox124 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox123 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox116 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox114 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox99 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox98 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox5 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox101 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox102 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox103 As System.Windows.Forms.CheckBox
+    Friend WithEvents 採購權限_tp As System.Windows.Forms.TabPage
+    Friend WithEvents CheckBox51 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox75 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox73 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox74 As System.Windows.Forms.CheckBox
+
+End Class
