@@ -41,7 +41,12 @@ Public Class LoginForm1
     End Function
 
     Private Sub LoginForm1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim dpi As UInteger = GetDpiForWindow(Me.Handle)
+        Dim dpi As UInteger
+        Try
+            dpi = GetDpiForWindow(Me.Handle)
+        Catch ex As EntryPointNotFoundException
+            dpi = User32.GetDpiForWindow(Me.Handle)
+        End Try
         Dim sca As Single = dpi / 96.0F
         Dim csca As String = sca.ToString("P0")
         If Not csca = "100%" Then
@@ -137,11 +142,11 @@ Public Class LoginForm1
 
 
     Private Sub IP比對()
-        If SQL_連線狀態模組1.ConnectTest1("192.168.1.109,4567", 1.5D) Then
+        If SQL_連線狀態模組1.ConnectTest1(My.Settings.公司線路位址, 1.5D) Then
             公司線路_rb.Checked = True
             測試線路_rb.Checked = False
             內網不通 = False
-        ElseIf SQL_連線狀態模組2.ConnectTest2("203.0.113.10,2433", 1D) Then
+        ElseIf SQL_連線狀態模組2.ConnectTest2(My.Settings.測試線路位址, 1D) Then
             公司線路_rb.Checked = False
             測試線路_rb.Checked = True
             內網不通 = True
@@ -154,11 +159,11 @@ Public Class LoginForm1
 
     Private Sub 連線字串()
         If 公司線路_rb.Checked = True Then
-            登入人IP = "192.168.1.109,4567"
+            登入人IP = My.Settings.公司線路位址
             g_conn_type = "公司伺服器"
             PA = "公司"
         Else
-            登入人IP = "203.0.113.10,2433"
+            登入人IP = My.Settings.測試線路位址
             g_conn_type = "測試伺服器"
             PA = "測試"
         End If
@@ -213,7 +218,7 @@ Public Class LoginForm1
             版本號 = dr.Item("系統認證版本號")
         End If
         conn.Close()
-        Target = "https://update-server.example/ERP/VALNOTRA-ERP/"
+        Target = My.Settings.更新位址
     End Sub
 
     Private Sub 自動更新2()

@@ -40,10 +40,9 @@ Module SQL_連線狀態模組1
         Try
             SQLConnect.Open()
             SQLConnect.Close()
+            bConnect = True
         Catch Err As Exception
             '錯誤處理……
-        Finally
-            bConnect = True
         End Try
     End Function
 End Module
@@ -86,10 +85,9 @@ Module SQL_連線狀態模組2
         Try
             SQLConnect.Open()
             SQLConnect.Close()
+            bConnect = True
         Catch Err As Exception
             '錯誤處理……
-        Finally
-            bConnect = True
         End Try
     End Function
 End Module

@@ -1,4 +1,4 @@
-Imports System.Data.SqlClient
+﻿Imports System.Data.SqlClient
 Imports Telerik.WinControls
 
 
@@ -26,6 +26,15 @@ Module SQL_登入與主程式
     Friend Sub SQL_電腦綁定()
         ConnOpen()
         SQL1 = "SELECT MAC碼 FROM 系統綁定電腦資訊 WHERE 硬碟ID LIKE N'" & PA2 & "' AND 硬碟序列 LIKE N'" & PA3 & "' AND 磁盘型態 LIKE N'" & PA4 & "'"
+        CmdSet_For_dr()
+    End Sub
+    Friend Sub SQL_電腦綁定新增()
+        ConnOpen()
+        SQL1 = "INSERT INTO 系統綁定電腦資訊 (MAC碼, 硬碟ID, 硬碟序列, 磁盘型態) VALUES (@MAC碼, @硬碟ID, @硬碟序列, @磁盘型態)"
+        參數("@MAC碼", 系統綁定電腦資訊.MAC碼_tb.Text)
+        參數("@硬碟ID", 系統綁定電腦資訊.硬碟ID_tb.Text)
+        參數("@硬碟序列", 系統綁定電腦資訊.硬碟序列_tb.Text)
+        參數("@磁盘型態", 系統綁定電腦資訊.磁盘型態_tb.Text)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_使用者級別宣告()
@@ -57,6 +66,11 @@ Module SQL_登入與主程式
     Friend Sub SQL_FTP伺服器IP()
         ConnOpenFTP()
         SQL1 = "SELECT  位址  FROM  PHP連線  WHERE  (名稱 LIKE N'YS') AND (類別 LIKE N'VB')"
+        CmdSet_For_dr()
+    End Sub
+    Friend Sub SQL_系統閒置時間設定讀取()
+        ConnOpen()
+        SQL1 = "SELECT timeExit, timeExit2 FROM 系統閒置時間設定"
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_系統使用者卡號讀取()
