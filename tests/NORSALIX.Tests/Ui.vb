@@ -121,8 +121,9 @@ Public NotInheritable Class Ui
                     f.DialogResult = DialogResult.Cancel
                 End If
             ElseIf TypeOf reply Is Action(Of Form) Then
+                ' Posted, so the watcher's tick ends first and can answer what the action opens.
                 Answers.Dequeue()
-                CType(reply, Action(Of Form))(f)
+                Marshal.BeginInvoke(reply, f)
             Else
                 f.DialogResult = DialogResult.Cancel
             End If
