@@ -1,6 +1,72 @@
 Partial Public Class NORSALIX
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>子視窗開啟時隱藏按鈕面板；子視窗關閉時由 MyModule1.虛擬桌面開啟() 再顯示。</summary>
+    Private Sub NORSALIX_MdiChildActivate(sender As Object, e As EventArgs) Handles Me.MdiChildActivate
+        If ActiveMdiChild IsNot Nothing Then 流程空間_p.Visible = False
+    End Sub
+
+    ''' <summary>閒置 timeExit 秒後 (各畫面在滑鼠與鍵盤動作時把 timeNow 歸零) 要求重新登入。</summary>
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
+        timeNow += 1
+        If timeNow >= timeExit Then
+            Timer1.Enabled = False
+            Timer2.Enabled = True
+            Me.Hide()
+            LoginForm1.Show()
+        End If
+    End Sub
+
+    ''' <summary>要求重新登入後 timeExit2 秒內未登入，結束程式。</summary>
+    Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
+        timeNow2 += 1
+        If timeNow2 >= timeExit2 Then
+            Timer2.Enabled = False
+            Me.Close()
+        End If
+    End Sub
+
+    ''' <summary>重新登入後主視窗再顯示時，閒置計時重新開始。</summary>
+    Private Sub NORSALIX_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        If Visible Then 重登計時()
+    End Sub
+
+    Private Sub ShowNewForm(ByVal sender As Object, ByVal e As EventArgs) Handles NewWindowToolStripMenuItem.Click
+        ' 建立子表單的新執行個體，在顯示之前使其成為此 MDI 表單的子表單。
+        Dim ChildForm As New System.Windows.Forms.Form
+        ChildForm.MdiParent = Me
+        m_ChildFormNumber += 1
+        ChildForm.Text = "視窗 " & m_ChildFormNumber
+        ChildForm.Show()
+    End Sub
+
+    Private Sub ExitToolsStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExitToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    Private Sub CascadeToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CascadeToolStripMenuItem.Click
+        Me.LayoutMdi(MdiLayout.Cascade)
+    End Sub
+
+    Private Sub TileVerticalToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TileVerticalToolStripMenuItem.Click
+        Me.LayoutMdi(MdiLayout.TileVertical)
+    End Sub
+
+    Private Sub TileHorizontalToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TileHorizontalToolStripMenuItem.Click
+        Me.LayoutMdi(MdiLayout.TileHorizontal)
+    End Sub
+
+    Private Sub ArrangeIconsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ArrangeIconsToolStripMenuItem.Click
+        Me.LayoutMdi(MdiLayout.ArrangeIcons)
+    End Sub
+
+    Private Sub CloseAllToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CloseAllToolStripMenuItem.Click
+        ' 關閉此表單的所有子表單。
+        For Each ChildForm As Form In Me.MdiChildren
+            ChildForm.Close()
+        Next
+    End Sub
+
     ' 各畫面的選單項目與按鈕：開啟同一個畫面 (預設執行個體)。
 
     Private Sub 個人帳號管理_Click(sender As Object, e As EventArgs) Handles 個人帳號管理_tsm.Click, 個人帳號管理_bt.Click
