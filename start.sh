@@ -7,7 +7,7 @@ cd "$ROOT"
 . scripts/sqlserver.sh
 dotnet build -v q -nologo src >/dev/null || dotnet build -v q -nologo src
 sqlserver_start "$ROOT/.data"
-mkdir -p "$ROOT/.data/updates"
+mkdir -p "$ROOT/.data/updates" "$HOME/Desktop"
 OUT=src/bin/Debug/net48
 sed -e "s|192\.168\.1\.109,4567|127.0.0.1,$SQL_PORT|" -e "s|203\.0\.113\.10,2433|127.0.0.1,$SQL_PORT|" \
     -e "s|https://update-server\.example/ERP/VALNOTRA-ERP/|file://$ROOT/.data/updates/|" src/App.config >"$OUT/NORSALIX.exe.config"

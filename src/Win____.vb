@@ -448,9 +448,9 @@ Public Class 報修單
 
         ' The workbook is closed without saving, so only the PDF on the desktop is kept.
         xlBook.Close(False)
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
+        If System.Runtime.InteropServices.Marshal.IsComObject(xlSheet) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
+        If System.Runtime.InteropServices.Marshal.IsComObject(xlBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
+        If System.Runtime.InteropServices.Marshal.IsComObject(xlApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
         xlApp.Quit()
         xlSheet = Nothing
         xlBook = Nothing

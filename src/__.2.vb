@@ -165,11 +165,11 @@ Partial Public Class 公函
             xlBook.Close(False)
             ' Release every COM reference and force finalizers to run. Otherwise the Excel process
             ' can stay alive after Quit.
-            Marshal.ReleaseComObject(xlSheet)
-            Marshal.ReleaseComObject(xlBook)
+            If Marshal.IsComObject(xlSheet) Then Marshal.ReleaseComObject(xlSheet)
+            If Marshal.IsComObject(xlBook) Then Marshal.ReleaseComObject(xlBook)
             xlApp.Quit()
 
-            Marshal.ReleaseComObject(xlApp)
+            If Marshal.IsComObject(xlApp) Then Marshal.ReleaseComObject(xlApp)
             xlSheet = Nothing
             xlBook = Nothing
             xlApp = Nothing

@@ -327,10 +327,10 @@ Partial Public Class 案件摘要表
         ' The sheet and the book are released before Excel quits, and the application object is
         ' released after. The references are cleared and the finalizers are run so the Excel
         ' process can exit.
-        ReleaseComObject(xlSheet)
-        ReleaseComObject(xlBook)
+        If IsComObject(xlSheet) Then ReleaseComObject(xlSheet)
+        If IsComObject(xlBook) Then ReleaseComObject(xlBook)
         xlApp.Quit()
-        ReleaseComObject(xlApp)
+        If IsComObject(xlApp) Then ReleaseComObject(xlApp)
         xlSheet = Nothing
         xlBook = Nothing
         xlApp = Nothing

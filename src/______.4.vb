@@ -120,11 +120,11 @@ Partial Public Class 太陽能資訊表
 
             ' The COM references are released sheet first, then book, then the application after
             ' Quit. With the forced collection afterwards, this lets the Excel process exit.
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlSheet) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
             xlApp.Quit()
 
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
             xlSheet = Nothing
             xlBook = Nothing
             xlApp = Nothing

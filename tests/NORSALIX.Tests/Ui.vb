@@ -26,6 +26,8 @@ Public NotInheritable Class Ui
                 Global.NORSALIX.My.MySettings.Default("公司線路位址") = Db.Server
                 Global.NORSALIX.My.MySettings.Default("測試線路位址") = Db.Server
                 Global.NORSALIX.My.MySettings.Default("更新位址") = New Uri(IO.Path.GetTempPath()).AbsoluteUri
+                ' The prints write to the user's Desktop, as on the office's computers.
+                IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
                 target = New Control()
                 target.CreateControl()
                 Dim watcher As New Windows.Forms.Timer With {.Interval = 50}
