@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Builds and starts NORSALIX: the SQL Server stand-in on a free loopback port over the data in .data/,
 # then the program (under Xvfb when no display is set) with its server and update addresses pointed here.
-set -eu
+set -euo pipefail
 ROOT=$(cd "$(dirname "$0")" && pwd)
 cd "$ROOT"
 . scripts/sqlserver.sh

@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Builds everything and runs all tests: the SQL Server stand-in on a free loopback port, the program's
 # forms under Xvfb, the xunit console runner under Mono.
-set -eu
+set -euo pipefail
 ROOT=$(cd "$(dirname "$0")" && pwd)
 cd "$ROOT"
 . scripts/sqlserver.sh
@@ -10,6 +10,7 @@ DATA=$(mktemp -d)
 sqlserver_start "$DATA"
 export NORSALIX_SQL="127.0.0.1,$SQL_PORT" LANG=zh_TW.UTF-8 MONO_IOMAP=all
 cd tests/NORSALIX.Tests/bin/Debug/net48
-xvfb-run -a -s "-screen 0 1280x1024x24 -dpi 96" \
-    mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe NORSALIX.Tests.dll -parallel none "$@" 2>&1 |
+# The runner sits beside the program, so Application.StartupPath is the program's folder as in use.
+cp -u ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/* .
+xvfb-run -a -s "-screen 0 1280x1024x24 -dpi 96" mono xunit.console.exe NORSALIX.Tests.dll -parallel none "$@" 2>&1 |
     grep -v -e 'Gtk-WARNING' -e "fallback 'C' locale" -e 'X locale modifiers' -e '^$'

@@ -218,6 +218,11 @@ Public Class LoginForm1
             版本號 = dr.Item("系統認證版本號")
         End If
         conn.Close()
+        SQL_登入與主程式.SQL_系統預設值()
+        If dr.Read = True Then
+            密碼時限 = dr.Item("密碼重設天數")
+        End If
+        conn.Close()
         Target = My.Settings.更新位址
     End Sub
 
