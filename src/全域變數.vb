@@ -14,7 +14,7 @@ Module 全域變數
     Public gUserName, gUser帳號 As String
     Public 登入人級別, 登入人部門, 登入人課別, 登入人組別, 登入人IP, g_conn_type As String
     ' 本執行檔的版本號，與 版本號管理.系統認證版本號 同樣的 10 個字元。
-    Public 版本 As String = "2024.10.01"
+    Public 版本 As String = "2024100101"
     Public 版本號, 資料庫版本 As String
     Public 密碼時限 As Integer
     Public Target, Target1 As String

@@ -4,7 +4,7 @@ CREATE TABLE 版本號管理 (
     系統認證版本號 nvarchar(10) NOT NULL
 )
 GO
-INSERT INTO 版本號管理 (系統認證版本號) VALUES (N'2024.10.01')
+INSERT INTO 版本號管理 (系統認證版本號) VALUES (N'2024100101')
 GO
 
 CREATE TABLE 使用者權限管理表 (

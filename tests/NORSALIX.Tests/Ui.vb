@@ -81,6 +81,20 @@ Public NotInheritable Class Ui
         Next
     End Sub
 
+    ''' <summary>Raises a control's event the way a user's action does, through its protected On… method
+    ''' (e.g. Raise(label, "OnClick", EventArgs.Empty)).</summary>
+    Public Shared Sub Raise(target As Control, onMethod As String, args As EventArgs)
+        target.GetType().GetMethod(onMethod, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
+    End Sub
+
+    ''' <summary>Takes the exceptions the program's event handlers let escape so far (a test that
+    ''' expects one checks it here; any left fail the test).</summary>
+    Public Shared Function TakeErrors() As List(Of Exception)
+        Dim taken = Errors.ToList()
+        Errors.Clear()
+        Return taken
+    End Function
+
     ''' <summary>Pumps messages until the condition holds, or fails after the timeout.</summary>
     Public Shared Sub WaitUntil(condition As Func(Of Boolean), Optional seconds As Double = 10)
         Dim deadline = DateTime.Now.AddSeconds(seconds)
@@ -104,6 +118,8 @@ Public NotInheritable Class Ui
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal OrElse f.IsDisposed OrElse Handled.Contains(f) Then Continue For
             Handled.Add(f)
+            ' A default instance shown again by ShowDialog is the same form: it is answered anew.
+            AddHandler f.VisibleChanged, Sub(s, a) If Not f.Visible Then Handled.Remove(f)
             Dim reply As Object = If(Answers.Count > 0, Answers.Peek(), Nothing)
             Dim text = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
             If text IsNot Nothing Then
