@@ -13,7 +13,7 @@ Public Class FTP資料夾管理
         資料夾清單_dgv.ColumnHeadersHeight = 25
         資料夾清單_dgv.AllowUserToAddRows = False
 
-        SQL_FTP資料夾管理表()
+        SQL_FTP資料夾路徑分配()
         da.Fill(ds)
         資料夾清單_dgv.DataSource = ds.Tables(0)
         conn.Close()

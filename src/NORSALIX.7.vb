@@ -11,4 +11,8 @@ Partial Public Class NORSALIX
         系統綁定電腦資訊.ShowDialog()
     End Sub
 
+    Private Sub 系統執行檔版本管理_Click(sender As Object, e As EventArgs) Handles 系統執行檔版本管理_tsm.Click, 系統執行檔版本管理_bt.Click
+        FTP資料夾管理.Show()
+    End Sub
+
 End Class

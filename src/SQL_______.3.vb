@@ -18,6 +18,30 @@ Module SQL_登入與主程式
         SQL1 = "SELECT 資料夾名稱, 指定頁面, 備註, 指定 FROM FTP資料夾管理 ORDER BY 指定"
         CmdSet_For_DGV()
     End Sub
+    Friend Sub SQL_FTP資料夾管理表_新增()
+        ConnOpen()
+        SQL1 = "INSERT INTO FTP資料夾管理 (資料夾名稱, 指定頁面, 備註, 指定) VALUES (@資料夾名稱, @指定頁面, @備註, @指定)"
+        參數("@資料夾名稱", FTP資料夾管理.資料夾名稱_tb.Text)
+        參數("@指定頁面", FTP資料夾管理.指定頁面_tb.Text)
+        參數("@備註", FTP資料夾管理.備註_tb.Text)
+        參數("@指定", FTP資料夾管理.指定_tb.Text)
+        CmdSet_For_dr()
+    End Sub
+    Friend Sub SQL_FTP資料夾管理表_修改()
+        ConnOpen()
+        SQL1 = "UPDATE FTP資料夾管理 SET 指定頁面 = @指定頁面, 備註 = @備註, 指定 = @指定 WHERE 資料夾名稱 = @資料夾名稱"
+        參數("@資料夾名稱", FTP資料夾管理.資料夾名稱_tb.Text)
+        參數("@指定頁面", FTP資料夾管理.指定頁面_tb.Text)
+        參數("@備註", FTP資料夾管理.備註_tb.Text)
+        參數("@指定", FTP資料夾管理.指定_tb.Text)
+        CmdSet_For_dr()
+    End Sub
+    Friend Sub SQL_FTP資料夾管理表_刪除()
+        ConnOpen()
+        SQL1 = "DELETE FROM FTP資料夾管理 WHERE 資料夾名稱 = @資料夾名稱"
+        參數("@資料夾名稱", FTP資料夾管理.資料夾名稱_tb.Text)
+        CmdSet_For_dr()
+    End Sub
     Friend Sub SQL_刷卡登入()
         ConnOpen()
         SQL1 = "SELECT 帳號, 密碼 FROM 使用者權限管理表 WHERE (ID卡號 = '" & Replace(LoginForm1.帳號_rtb.Text, "'", "''") & "')"

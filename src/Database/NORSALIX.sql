@@ -186,3 +186,12 @@ CREATE TABLE 系統閒置時間設定 (
 GO
 INSERT INTO 系統閒置時間設定 (timeExit, timeExit2) VALUES (1800, 300)
 GO
+
+-- FTP資料夾管理 (系統執行檔版本管理)
+CREATE TABLE FTP資料夾管理 (
+    資料夾名稱 nvarchar(50) NOT NULL,
+    指定頁面 nvarchar(100),
+    備註 nvarchar(200),
+    指定 nvarchar(50)
+)
+GO
