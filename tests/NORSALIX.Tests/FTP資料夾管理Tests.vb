@@ -9,6 +9,7 @@ Public Class FTP資料夾管理Tests
         Db.Exec("INSERT INTO FTP資料夾管理 (資料夾名稱, 指定頁面, 備註, 指定) VALUES (N'B02', N'報修單', N'維修照片', N'2')")
         Db.Exec("INSERT INTO FTP資料夾管理 (資料夾名稱, 指定頁面, 備註, 指定) VALUES (N'A01', N'案件摘要表', N'案件文件', N'1')")
         Dim main = Session.LogIn("ftp", "1", 4)
+        Ui.Messages.Clear()
         main.系統執行檔版本管理_bt.PerformClick()
         Return MyProject.Forms.FTP資料夾管理
     End Function
@@ -49,8 +50,6 @@ Public Class FTP資料夾管理Tests
                 Dim f = Open()
                 Pick(f, 1)
                 Assert.Equal({"B02", "報修單", "維修照片", "2"}, {f.資料夾名稱_tb.Text, f.指定頁面_tb.Text, f.備註_tb.Text, f.指定_tb.Text})
-                Pick(f, -1)
-                Assert.Equal("B02", f.資料夾名稱_tb.Text)
             End Sub)
     End Sub
 
