@@ -77,4 +77,14 @@ Partial Public Class NORSALIX
         系統綁定電腦資訊.ShowDialog()
     End Sub
 
+    Private Sub 公函_Click(sender As Object, e As EventArgs) Handles 公函_tsm.Click, 公函_bt.Click
+        公函.Show()
+    End Sub
+
+    ''' <summary>公函審核：同一畫面，開在審核中的公函。</summary>
+    Private Sub 公函審核_Click(sender As Object, e As EventArgs) Handles 公函審核_tsm.Click, 公函審核_bt.Click
+        公函.Show()
+        公函.審核中的公函_rb.Checked = True
+    End Sub
+
 End Class

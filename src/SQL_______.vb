@@ -34,8 +34,8 @@ Module SQL_文件管理系統
         If PA56 = "" Then
             SQL2 = ""
         Else
-            SQL2 = " AND 公函控制表.受文者 LIKE N'%" & SqlText(PA56) & "%' OR 公函控制表.主旨 LIKE N'%" & SqlText(PA56) & "%' OR 公函控制表.說明 LIKE N'%" & SqlText(PA56) & "%'
-                    Or 公函控制表.正本 Like N'%" & SqlText(PA56) & "%'OR 公函控制表.副本 LIKE N'%" & SqlText(PA56) & "%'"
+            SQL2 = " AND (公函控制表.受文者 LIKE N'%" & SqlText(PA56) & "%' OR 公函控制表.主旨 LIKE N'%" & SqlText(PA56) & "%' OR 公函控制表.說明 LIKE N'%" & SqlText(PA56) & "%'
+                    Or 公函控制表.正本 Like N'%" & SqlText(PA56) & "%'OR 公函控制表.副本 LIKE N'%" & SqlText(PA56) & "%')"
         End If
         SQL1 = "SELECT 流水號 AS 發文字號,發文日期,承辦人,受文者,速別,密等及解密條件,附件,主旨,說明,正本,副本,已儲存,已作廢,手機,標題 FROM 公函控制表
                 WHERE 已作廢 = N'" & SqlText(已作廢) & "' AND 已送審 = N'" & SqlText(已送審) & "'  AND 已核准 = N'" & SqlText(已核准) & "'" & SQL2 & " 
@@ -47,8 +47,8 @@ Module SQL_文件管理系統
         If PA56 = "" Then
             SQL2 = ""
         Else
-            SQL2 = " AND 公函控制表.受文者 LIKE N'%" & SqlText(PA56) & "%' OR 公函控制表.主旨 LIKE N'%" & SqlText(PA56) & "%' OR 公函控制表.說明 LIKE N'%" & SqlText(PA56) & "%'
-                    Or 公函控制表.正本 Like N'%" & SqlText(PA56) & "%'OR 公函控制表.副本 LIKE N'%" & SqlText(PA56) & "%'"
+            SQL2 = " AND (公函控制表.受文者 LIKE N'%" & SqlText(PA56) & "%' OR 公函控制表.主旨 LIKE N'%" & SqlText(PA56) & "%' OR 公函控制表.說明 LIKE N'%" & SqlText(PA56) & "%'
+                    Or 公函控制表.正本 Like N'%" & SqlText(PA56) & "%'OR 公函控制表.副本 LIKE N'%" & SqlText(PA56) & "%')"
         End If
         SQL1 = "SELECT 流水號 AS 發文字號,發文日期,承辦人,受文者,速別,密等及解密條件,附件,主旨,說明,正本,副本,已儲存,已作廢,手機 FROM 公函控制表
                 WHERE  已作廢 = 1 " & SQL2 & " 
@@ -126,8 +126,8 @@ Module SQL_文件管理系統
         If PA56 = "" Then
             SQL2 = ""
         Else
-            SQL2 = " AND 簽呈控制表.檔案名稱 LIKE N'%" & SqlText(PA56) & "%' OR 簽呈控制表.主旨 LIKE N'%" & SqlText(PA56) & "%' OR 簽呈控制表.說明 LIKE N'%" & SqlText(PA56) & "%'
-                    Or 簽呈控制表.擬辦 Like N'%" & SqlText(PA56) & "%'"
+            SQL2 = " AND (簽呈控制表.檔案名稱 LIKE N'%" & SqlText(PA56) & "%' OR 簽呈控制表.主旨 LIKE N'%" & SqlText(PA56) & "%' OR 簽呈控制表.說明 LIKE N'%" & SqlText(PA56) & "%'
+                    Or 簽呈控制表.擬辦 Like N'%" & SqlText(PA56) & "%')"
         End If
         ' The date column is aliased per document type, so a 文件類型 of 簽呈 yields a column named
         ' 簽呈日期.
@@ -141,8 +141,8 @@ Module SQL_文件管理系統
         If PA56 = "" Then
             SQL2 = ""
         Else
-            SQL2 = " AND 簽呈控制表.檔案名稱 LIKE N'%" & SqlText(PA56) & "%' OR 簽呈控制表.主旨 LIKE N'%" & SqlText(PA56) & "%' OR 簽呈控制表.說明 LIKE N'%" & SqlText(PA56) & "%'
-                    OR 簽呈控制表.擬辦 Like N'%" & SqlText(PA56) & "%' OR 簽呈控制表.開單人 Like N'%" & SqlText(PA56) & "%'"
+            SQL2 = " AND (簽呈控制表.檔案名稱 LIKE N'%" & SqlText(PA56) & "%' OR 簽呈控制表.主旨 LIKE N'%" & SqlText(PA56) & "%' OR 簽呈控制表.說明 LIKE N'%" & SqlText(PA56) & "%'
+                    OR 簽呈控制表.擬辦 Like N'%" & SqlText(PA56) & "%' OR 簽呈控制表.開單人 Like N'%" & SqlText(PA56) & "%')"
         End If
         SQL1 = "SELECT 選擇日期 AS " & SqlName(文件類型 & "日期") & ",檔案名稱,流水號,主旨,說明,擬辦,敬陳一,敬陳二,敬會一,敬會二,敬會三,敬會四,敬會五,已儲存,已作廢,開單人 FROM 簽呈控制表
                 WHERE 已作廢 = 1  AND (文件類型 LIKE N'" & SqlText(文件類型) & "') " & SQL2 & " 

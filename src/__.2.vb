@@ -7,8 +7,142 @@ Imports Excel = Microsoft.Office.Interop.Excel
 Partial Public Class 公函
     Inherits System.Windows.Forms.Form
 
+    Private Sub 公函_Load(sender As Object, e As EventArgs) Handles Me.Load
+        SQL_讀取公司資料()
+        If dr.Read Then
+            公司名稱.Text = dr("公司名稱").ToString
+            地址.Text = dr("地址").ToString
+            電話.Text = dr("電話").ToString
+            傳真.Text = dr("傳真").ToString
+            簡稱.Text = dr("簡稱").ToString
+        End If
+        conn.Close()
+        PA56 = ""
+        ' Ticking the saved list fills 控制表_dgv through Set_清單1 (清單_rb_CheckedChanged).
+        已儲存的公函_rb.Checked = True
+    End Sub
 
-    Private Sub 列印_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 公函_Closed(sender As Object, e As EventArgs) Handles Me.Closed
+        MyModule1.虛擬桌面開啟()
+    End Sub
+
+    ''' <summary>
+    ''' Lists the ticked list's letters (PA56 filters by keyword) and shows that list's mode panel:
+    ''' saved letters are submitted, letters under review approved or returned, approved ones voided.
+    ''' </summary>
+    Private Sub Set_清單1()
+        控制表_dgv.DataSource = Nothing
+        If 已作廢的公函_rb.Checked Then
+            ds1.Clear()
+            SQL_公函_控制表清單1()
+            da.Fill(ds1)
+            控制表_dgv.DataSource = ds1.Tables(0)
+        Else
+            ds.Clear()
+            If 審核中的公函_rb.Checked Then
+                SQL_公函_控制表清單("0", "1", "0")
+            ElseIf 已過審_rb.Checked Then
+                SQL_公函_控制表清單("0", "1", "1")
+            Else
+                SQL_公函_控制表清單("0", "0", "0")
+            End If
+            da.Fill(ds)
+            控制表_dgv.DataSource = ds.Tables(0)
+        End If
+        conn.Close()
+        公函申請_pl.Visible = 已儲存的公函_rb.Checked
+        公函審核_pl.Visible = 審核中的公函_rb.Checked
+        公函核准_pl.Visible = 已過審_rb.Checked
+    End Sub
+
+    Private Sub 清單_rb_CheckedChanged(sender As Object, e As EventArgs) Handles 已儲存的公函_rb.CheckedChanged, 審核中的公函_rb.CheckedChanged, 已過審_rb.CheckedChanged, 已作廢的公函_rb.CheckedChanged
+        ' The button that loses its tick raises this too; only the newly ticked one reloads.
+        If CType(sender, RadioButton).Checked Then Set_清單1()
+    End Sub
+
+    Private Sub 查詢_tb_Click(sender As Object, e As EventArgs) Handles 查詢_tb.Click
+        ' An empty keyword lists the whole ticked list again.
+        PA56 = InputBox("請輸入查詢關鍵字 (受文者、主旨、說明、正本、副本)")
+        Set_清單1()
+    End Sub
+
+    Private Sub 控制表_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 控制表_dgv.CellClick
+        If e.RowIndex = -1 Then Exit Sub
+        Dim 列 As DataGridViewRow = 控制表_dgv.Rows(e.RowIndex)
+        單號_tb.Text = 列.Cells("發文字號").Value.ToString
+        選擇日期_dtp.Value = CDate(列.Cells("發文日期").Value)
+        承辦人_tb.Text = 列.Cells("承辦人").Value.ToString
+        受文者_tb.Text = 列.Cells("受文者").Value.ToString
+        速別_tb.Text = 列.Cells("速別").Value.ToString
+        密等_tb.Text = 列.Cells("密等及解密條件").Value.ToString
+        附件_tb.Text = 列.Cells("附件").Value.ToString
+        主旨_tb.Text = 列.Cells("主旨").Value.ToString
+        說明_rtb.Text = 列.Cells("說明").Value.ToString
+        正本_tb.Text = 列.Cells("正本").Value.ToString
+        副本_tb.Text = 列.Cells("副本").Value.ToString
+        手機_tb.Text = 列.Cells("手機").Value.ToString
+        ' The voided list (SQL_公函_控制表清單1) has no 標題 column.
+        標題_tb.Text = If(控制表_dgv.Columns.Contains("標題"), 列.Cells("標題").Value.ToString, "")
+        ' As the print and the void leave them: below level 00 a printed letter can no longer be
+        ' saved or deleted, a voided one not voided again.
+        If 登入人級別 <> "00" Then
+            儲存_bt.Enabled = Not CBool(列.Cells("已儲存").Value) AndAlso Not CBool(列.Cells("已作廢").Value)
+            刪除_bt.Enabled = 儲存_bt.Enabled
+            作廢_bt.Enabled = Not CBool(列.Cells("已作廢").Value)
+        End If
+    End Sub
+
+    Private Sub 新增_bt_Click(sender As Object, e As EventArgs) Handles 新增_bt.Click
+        ' The number is today's ROC date and a two-digit serial, the first one still free: 113100102
+        ' is the second letter of 2024/10/01.
+        Dim 序號 As Integer = 1
+        Do
+            PA = (Today.Year - 1911) & Today.ToString("MMdd") & 序號.ToString("00")
+            SQL_公函_查詢第一筆單號()
+            If Not dr.Read Then Exit Do
+            序號 += 1
+        Loop
+        conn.Close()
+        PA1 = Today.ToString("yyyy/MM/dd")
+        SQL_公函_新增一筆公函控制表()
+        conn.Close()
+        單號_tb.Text = PA
+        選擇日期_dtp.Value = Today
+        For Each 欄位 As Control In {標題_tb, 受文者_tb, 速別_tb, 密等_tb, 附件_tb, 主旨_tb, 說明_rtb, 正本_tb, 副本_tb, 承辦人_tb, 手機_tb}
+            欄位.Text = ""
+        Next
+        刪除_bt.Enabled = True
+        儲存_bt.Enabled = True
+        作廢_bt.Enabled = True
+        Set_清單1()
+        MsgBox("已新增公函：" & PA)
+    End Sub
+
+    Private Sub 儲存_bt_Click(sender As Object, e As EventArgs) Handles 儲存_bt.Click
+        PA1 = 選擇日期_dtp.Value.ToString("yyyy/MM/dd")
+        SQL_公函_控制表修改()
+        conn.Close()
+        Set_清單1()
+        MsgBox("儲存成功!!")
+    End Sub
+
+    Private Sub 刪除_bt_Click(sender As Object, e As EventArgs) Handles 刪除_bt.Click
+        Dim mResult As DialogResult = MessageBox.Show("請確定是否要刪除該公函?", "請選擇", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+        If mResult = DialogResult.Yes Then
+            SQL_公函_控制表刪除()
+            conn.Close()
+            單號_tb.Text = ""
+            Set_清單1()
+            MsgBox("刪除成功!!")
+        End If
+    End Sub
+
+    Private Sub 字體_NUD_ValueChanged(sender As Object, e As EventArgs) Handles 字體_NUD.ValueChanged
+        ' The print wraps 說明 at 450 pixels in this font.
+        說明_rtb.Font = New Font(說明_rtb.Font.FontFamily, 字體_NUD.Value)
+    End Sub
+
+    Private Sub 列印_bt_Click(sender As Object, e As EventArgs) Handles 列印_bt.Click
         ' The reference number is used in the letter and in the PDF file name, so printing needs
         ' one first.
         If Me.單號_tb.Text = "" Then
@@ -206,5 +340,41 @@ Partial Public Class 公函
 
 
         End If
+    End Sub
+
+    Private 已處理字串 As String
+
+    ''' <summary>
+    ''' One wrapped 說明 line for the sheet: without a carriage return, and with the leading
+    ''' apostrophe (as for 手機) so Excel keeps a line such as "1." or "=…" as text.
+    ''' </summary>
+    Private Sub 字串處理(行 As String)
+        已處理字串 = "'" & 行.Replace(vbCr, "")
+    End Sub
+
+    ''' <summary>
+    ''' The letter sheet's format: 標楷體 12, the title centred across A:J, 說明 (rows 12 to N2) in the
+    ''' size it was wrapped at, column K (a copy of each field) hidden, one A4 page wide.
+    ''' </summary>
+    Private Sub BB(xlApp As Excel.Application, xlSheet As Excel.Worksheet)
+        xlApp.ActiveWindow.DisplayGridlines = False
+        xlSheet.Cells.Font.Name = "標楷體"
+        xlSheet.Cells.Font.Size = 12
+        xlSheet.Columns("A:J").ColumnWidth = 8.5
+        xlSheet.Range("A1:J1").Merge()
+        xlSheet.Range("A1:J1").HorizontalAlignment = Excel.Constants.xlCenter
+        xlSheet.Range("A1").Font.Size = 20
+        xlSheet.Range("A1").Font.Bold = True
+        If 說明_rtb.Text <> "" Then
+            位置1 = "C12:J" & N2
+            xlSheet.Range(位置1).Font.Size = 字體_NUD.Value
+        End If
+        xlSheet.Columns("K:K").Hidden = True
+        With xlSheet.PageSetup
+            .PaperSize = Excel.XlPaperSize.xlPaperA4
+            .Zoom = False
+            .FitToPagesWide = 1
+            .FitToPagesTall = False
+        End With
     End Sub
 End Class

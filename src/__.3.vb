@@ -10,7 +10,7 @@ Partial Public Class 公函
         ' Missing.Value for every argument lets Excel place one new sheet by default.
         Return CType(xlBook.Worksheets.Add(Missing.Value, Missing.Value, Missing.Value, Missing.Value), Microsoft.Office.Interop.Excel.Worksheet)
     End Function
-    Private Sub 送審確認_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 送審確認_bt_Click(sender As Object, e As EventArgs) Handles 送審確認_bt.Click
         Dim mResult As DialogResult = MessageBox.Show("請確定是否要將該公函送審?", "請選擇", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If mResult = DialogResult.Yes Then
             PA11 = InputBox("請輸入大寫 [YES]，並按下確認來要公函送審!!")
@@ -25,7 +25,7 @@ Partial Public Class 公函
             End If
         End If
     End Sub
-    Private Sub 公函退件_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 公函退件_bt_Click(sender As Object, e As EventArgs) Handles 公函退件_bt.Click
         Dim mResult As DialogResult = MessageBox.Show("請確定是否要將該公函退件?", "請選擇", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If mResult = DialogResult.Yes Then
             ''回寫資料庫	
@@ -34,7 +34,7 @@ Partial Public Class 公函
             MsgBox("公函已退件!!")
         End If
     End Sub
-    Private Sub 作廢2_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 作廢2_bt_Click(sender As Object, e As EventArgs) Handles 作廢2_bt.Click, 作廢_bt.Click
         Dim mResult As DialogResult = MessageBox.Show("請確定該公函使否要作廢?", "請選擇", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If mResult = DialogResult.Yes Then
             ''回寫資料庫	
@@ -54,7 +54,7 @@ Partial Public Class 公函
             End If
         End If
     End Sub
-    Private Sub 審核通過_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 審核通過_bt_Click(sender As Object, e As EventArgs) Handles 審核通過_bt.Click
         Dim mResult As DialogResult = MessageBox.Show("請確定該公函使否審核通過?", "請選擇", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If mResult = DialogResult.Yes Then
             ''回寫資料庫	

@@ -186,3 +186,28 @@ CREATE TABLE 系統閒置時間設定 (
 GO
 INSERT INTO 系統閒置時間設定 (timeExit, timeExit2) VALUES (1800, 300)
 GO
+
+-- 公函 (issue 13)：公函控制表；公司資料 (公司名稱, 地址, 電話, 傳真, 簡稱) 讀自 系統預設值。
+CREATE TABLE 公函控制表 (
+    流水號 nvarchar(20) NOT NULL,
+    發文日期 nvarchar(20),
+    承辦人 nvarchar(50),
+    受文者 nvarchar(200),
+    速別 nvarchar(20),
+    密等及解密條件 nvarchar(100),
+    附件 nvarchar(200),
+    主旨 nvarchar(500),
+    說明 nvarchar(4000),
+    正本 nvarchar(200),
+    副本 nvarchar(200),
+    已儲存 bit NOT NULL DEFAULT 0,
+    已作廢 bit NOT NULL DEFAULT 0,
+    手機 nvarchar(50),
+    標題 nvarchar(100),
+    已核准 bit NOT NULL DEFAULT 0,
+    核准人 nvarchar(50),
+    核准日期 nvarchar(20),
+    已送審 bit NOT NULL DEFAULT 0,
+    送審日期 nvarchar(20)
+)
+GO

@@ -481,6 +481,7 @@ Namespace Microsoft.Office.Interop.Excel
         Public Property RowHeight As Object
         Public Property NumberFormat As Object
         Public Property NumberFormatLocal As Object
+        Public Property Hidden As Object
 
         ''' <summary>Makes this range the Application's Selection.</summary>
         Public Function [Select]() As Object
