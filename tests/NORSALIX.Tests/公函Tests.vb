@@ -6,7 +6,7 @@ Imports NORSALIX.My
 ''' lists, search, pick, new, save, delete, void, print through the Excel stand-in, submit, return, approve.</summary>
 Public Class 公函Tests
     ''' <summary>The company row and two letters in each list: saved (11310002 printed), under review,
-    ''' approved and voided; logs in at the level given and opens 公函 from its main-window button.</summary>
+    ''' approved and voided; logs in at the level given and opens 公函 from its main-window button (the login's messages dropped).</summary>
     Private Shared Function Open(Optional level As String = "00") As 公函
         Db.Reset()
         Db.Exec("UPDATE 系統預設值 SET 公司名稱 = N'諾沙利股份有限公司', 地址 = N'臺北市中正區重慶南路1號', 電話 = N'02-2345-6789', 傳真 = N'02-2345-6790', 簡稱 = N'諾沙'")
@@ -19,6 +19,7 @@ Public Class 公函Tests
                     t(0), t(1), t(2), CInt(t(3)), CInt(t(4)), CInt(t(5)), CInt(t(6)))
         Next
         Session.LogIn("u1", level, 81, 82).公函_bt.PerformClick()
+        Ui.Messages.Clear()
         Return MyProject.Forms.公函
     End Function
 
