@@ -11,4 +11,8 @@ Partial Public Class NORSALIX
         系統綁定電腦資訊.ShowDialog()
     End Sub
 
+    Private Sub 系統組織架構設定_Click(sender As Object, e As EventArgs) Handles 系統組織架構設定_tsm.Click, 系統組織架構設定_bt.Click
+        系統組織架構設定.Show()
+    End Sub
+
 End Class

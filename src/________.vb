@@ -290,6 +290,7 @@ Public Class 系統組織架構設定
         mgbr = MessageBox.Show("確定要刪除該筆資料??", "請選擇", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If mgbr = vbYes Then
             ConnOpen()
+            參數("@PA1", PA1)
             CmdSet_For_dr()
             MsgBox("刪除完成!!")
         End If
@@ -410,6 +411,7 @@ Public Class 系統組織架構設定
         End If
         conn.Close()
         式共用1()
+        Set_職稱清單()
     End Sub
     Private Sub 批量存檔_bt_Click(sender As Object, e As EventArgs) Handles 批量存檔_bt.Click
         ' Bulk save is only allowed while 組織指定 is ticked, since that mode is where grid cells are
