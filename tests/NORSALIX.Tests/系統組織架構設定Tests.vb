@@ -27,6 +27,7 @@ Public Class 系統組織架構設定Tests
             Db.Exec("INSERT INTO 系統跨部門權限表 (職稱, 姓名, 授權) VALUES (@p0, @p1, 1)", t(4), t(6))
         Next
         Dim main = Session.LogIn("org", "00", 41)
+        Ui.Messages.Clear()
         main.系統組織架構設定_bt.PerformClick()
         Return MyProject.Forms.系統組織架構設定
     End Function
