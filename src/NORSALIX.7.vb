@@ -11,4 +11,8 @@ Partial Public Class NORSALIX
         系統綁定電腦資訊.ShowDialog()
     End Sub
 
+    Private Sub 系統使用者管理_Click(sender As Object, e As EventArgs) Handles 系統使用者管理_tsm.Click, 系統使用者管理_bt.Click
+        系統使用者管理.Show()
+    End Sub
+
 End Class

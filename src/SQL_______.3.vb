@@ -80,4 +80,112 @@ Module SQL_登入與主程式
     End Sub
 
 
+    ' 系統使用者管理
+    Private Function 權限欄位(Optional 設定 As Boolean = False) As String
+        Return String.Join(", ", Enumerable.Range(1, 權限數量).Select(Function(i) "CC" & i.ToString("00") & If(設定, " = @CC" & i.ToString("00"), "")))
+    End Function
+    Friend Sub SQL_系統使用者管理_下拉清單_部門()
+        ConnOpen()
+        SQL1 = "SELECT 部門 FROM HX部門清單 ORDER BY 部門"
+        CmdSet_For_dr()
+    End Sub
+    Friend Sub SQL_系統使用者管理_下拉清單_處別()
+        ConnOpen()
+        SQL1 = "SELECT 處 FROM HX職稱清單 WHERE 處 LIKE @代碼 GROUP BY 處 ORDER BY 處"
+        參數("@代碼", PA20 & "%")
+        CmdSet_For_dr()
+    End Sub
+    Friend Sub SQL_系統使用者管理_下拉清單_課別()
+        ConnOpen()
+        SQL1 = "SELECT 課 AS 課別 FROM HX職稱清單 WHERE 課 LIKE @代碼 GROUP BY 課 ORDER BY 課"
+        參數("@代碼", PA20 & "%")
+        CmdSet_For_dr()
+    End Sub
+    Friend Sub SQL_系統使用者管理_下拉清單_組別()
+        ConnOpen()
+        SQL1 = "SELECT 組 AS 組別 FROM HX職稱清單 WHERE 組 LIKE @代碼 GROUP BY 組 ORDER BY 組"
+        參數("@代碼", PA20 & "%")
+        CmdSet_For_dr()
+    End Sub
+    Friend Sub SQL_系統使用者管理_下拉清單_職稱()
+        ConnOpen()
+        SQL1 = "SELECT 職稱, 級別 FROM HX職稱清單 WHERE (@部 = N'' OR 部 = @部) AND (@處 = N'' OR 處 = @處) ORDER BY 級別, 職稱"
+        參數("@部", PA47)
+        參數("@處", PA48)
+        CmdSet_For_dr()
+    End Sub
+    Friend Sub SQL_系統使用者管理_組織帶入()
+        ConnOpen()
+        SQL1 = "SELECT 部, 處, 課, 組 FROM HX職稱清單 WHERE 職稱 = @職稱"
+        參數("@職稱", PA)
+        CmdSet_For_dr()
+    End Sub
+    Friend Sub SQL_系統使用者管理_使用者清單()
+        ConnOpen()
+        SQL2 = ""
+        If 在職 Then SQL2 = " AND CC63 = 0"
+        If 工人 Then SQL2 = SQL2 & " AND 級別 > N'05'"
+        SQL1 = "SELECT 姓名, 帳號, 密碼, 部門, 處別, 課別, 組別, 職稱, NAS密碼, 級別, NAS帳號, ID卡號, " & 權限欄位() & " FROM 使用者權限管理表
+                WHERE (姓名 LIKE @關鍵字 OR 帳號 LIKE @關鍵字 OR 部門 LIKE @關鍵字 OR 處別 LIKE @關鍵字 OR 課別 LIKE @關鍵字 OR 組別 LIKE @關鍵字 OR 職稱 LIKE @關鍵字)" & SQL2 & "
+                ORDER BY 級別, 帳號"
+        參數("@關鍵字", "%" & PA & "%")
+        CmdSet_For_DGV()
+    End Sub
+    Friend Sub SQL_系統權限預設表_單一讀取()
+        ConnOpen()
+        SQL1 = "SELECT " & 權限欄位() & " FROM 系統權限預設表 WHERE 職稱 = @職稱"
+        參數("@職稱", PA40)
+        CmdSet_For_DGV()
+    End Sub
+    Friend Sub SQL_系統使用者密碼顯示()
+        ConnOpen()
+        SQL1 = "SELECT 密碼 FROM 使用者權限管理表 WHERE 姓名 = @姓名 AND 帳號 = @帳號"
+        參數("@姓名", PA39)
+        參數("@帳號", PA38)
+        CmdSet_For_dr()
+    End Sub
+    Friend Sub SQL_系統使用者ID卡號()
+        ConnOpen()
+        SQL1 = "SELECT ID卡號 FROM 使用者權限管理表 WHERE ID卡號 = @ID卡號"
+        參數("@ID卡號", PA41)
+        CmdSet_For_dr()
+    End Sub
+    Friend Sub SQL_系統使用者新增()
+        ConnOpen()
+        SQL1 = "INSERT INTO 使用者權限管理表 (姓名, 帳號, 密碼, 密碼日期) VALUES (@姓名, @帳號, @密碼, @密碼日期)"
+        參數("@姓名", 系統使用者管理.姓名_tb.Text)
+        參數("@帳號", 系統使用者管理.帳號_tb.Text)
+        參數("@密碼", 系統使用者管理.密碼_tb.Text)
+        參數("@密碼日期", DTP)
+        CmdSet_For_dr()
+    End Sub
+    ''' <summary>PA9 是修改密碼的設定 (空白時密碼不變)，只用於這一次修改。</summary>
+    Friend Sub SQL_系統使用者修改()
+        ConnOpen()
+        SQL1 = "UPDATE 使用者權限管理表 SET 姓名 = @姓名, 部門 = @部門, 處別 = @處別, 課別 = @課別, 組別 = @組別, 職稱 = @職稱, 級別 = @級別,
+                NAS帳號 = @NAS帳號, NAS密碼 = @NAS密碼, " & 權限欄位(True) & PA9 & " WHERE 帳號 = @帳號"
+        PA9 = ""
+        With 系統使用者管理
+            參數("@姓名", .姓名_tb.Text)
+            參數("@帳號", .帳號_tb.Text)
+            參數("@部門", .部門_cb.Text)
+            參數("@處別", .處別_cb.Text)
+            參數("@課別", .課別_cb.Text)
+            參數("@組別", .組別_cb.Text)
+            參數("@職稱", .職稱_cb.Text)
+            參數("@級別", .級別_cb.Text)
+            參數("@NAS帳號", .NAS帳號_tb.Text)
+            參數("@NAS密碼", .NAS密碼_tb.Text)
+            For i = 1 To 權限數量
+                參數("@CC" & i.ToString("00"), CType(.Controls.Find("CheckBox" & i, True)(0), CheckBox).Checked)
+            Next
+        End With
+        CmdSet_For_dr()
+    End Sub
+    Friend Sub SQL_系統使用者刪除()
+        ConnOpen()
+        SQL1 = "DELETE FROM 使用者權限管理表 WHERE 帳號 = @帳號"
+        參數("@帳號", PA37)
+        CmdSet_For_dr()
+    End Sub
 End Module
