@@ -1569,7 +1569,6 @@ Partial Class 系統使用者管理
         '清單1_dgv
         '
         Me.清單1_dgv.AllowUserToAddRows = False
-        Me.清單1_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.清單1_dgv.Location = New System.Drawing.Point(12, 440)
         Me.清單1_dgv.Name = "清單1_dgv"
         Me.清單1_dgv.ReadOnly = True
