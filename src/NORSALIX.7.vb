@@ -95,4 +95,8 @@ Partial Public Class NORSALIX
         系統組織架構設定.Show()
     End Sub
 
+    Private Sub 系統使用者管理_Click(sender As Object, e As EventArgs) Handles 系統使用者管理_tsm.Click, 系統使用者管理_bt.Click
+        系統使用者管理.Show()
+    End Sub
+
 End Class
