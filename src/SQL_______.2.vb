@@ -793,6 +793,12 @@ Module SQL_案件管理系統
         SQL_Module.CmdSet_For_dr()
 
     End Sub
+    Friend Sub SQL_資料庫選擇()
+        SQL_Module.ConnOpen()
+
+        SQL1 = "SELECT  TOP (1) 文件資料庫  FROM  文件資料庫管理  WHERE  已滿 = 0  ORDER BY  文件資料庫"
+        SQL_Module.CmdSet_For_dr()
+    End Sub
     Friend Sub SQL_年份()
         SQL_Module.ConnOpen()
 
