@@ -77,4 +77,8 @@ Partial Public Class NORSALIX
         系統綁定電腦資訊.ShowDialog()
     End Sub
 
+    Private Sub 案件摘要表_Click(sender As Object, e As EventArgs) Handles 案件摘要表_tsm.Click, 案件摘要表_bt.Click
+        案件摘要表.Show()
+    End Sub
+
 End Class

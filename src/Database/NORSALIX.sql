@@ -186,3 +186,216 @@ CREATE TABLE 系統閒置時間設定 (
 GO
 INSERT INTO 系統閒置時間設定 (timeExit, timeExit2) VALUES (1800, 300)
 GO
+
+-- 案件摘要表 (#7)：案件、土地、租賃條件、區塊/建物、租金明細、承租、太陽能，承租客 (客戶資料表)，新附件所放的圖片資料庫。
+CREATE TABLE 案件摘要總表 (
+    單據編號 nvarchar(50),
+    [地址/地號] nvarchar(200),
+    地主 nvarchar(200),
+    聯絡人 nvarchar(200),
+    面積編號 nvarchar(50),
+    建坪編號 nvarchar(50),
+    使用用途 nvarchar(200),
+    土地租期 nvarchar(50),
+    租期備註 nvarchar(200),
+    土地月租 nvarchar(50),
+    每坪月租 nvarchar(50),
+    保證月 nvarchar(50),
+    [押金/保證金] nvarchar(50),
+    免租興建期 nvarchar(50),
+    建期備註 nvarchar(200),
+    建照核准日 nvarchar(50),
+    取得使用執照日 nvarchar(50),
+    太陽_出租人 nvarchar(200),
+    太陽_承租人 nvarchar(200),
+    太陽_KW數 nvarchar(50),
+    太陽_租期 nvarchar(200),
+    [太陽_租金%] nvarchar(50),
+    製錶 nvarchar(50),
+    備註 nvarchar(4000),
+    圖片庫 nvarchar(50),
+    鄰近地址 nvarchar(200),
+    所有權人 nvarchar(200),
+    承租公司名 nvarchar(200),
+    使用分區 nvarchar(200),
+    容積率 nvarchar(200),
+    起造人 nvarchar(200),
+    郵遞區號 nvarchar(50)
+)
+GO
+
+CREATE TABLE 案件摘要_土地 (
+    單據編號 nvarchar(50),
+    流水號 nvarchar(50),
+    地主 nvarchar(200),
+    面積編號 nvarchar(50),
+    土地面積 nvarchar(50),
+    坪數 nvarchar(50),
+    使用用途 nvarchar(200),
+    土地租期 nvarchar(50),
+    租期備註 nvarchar(200),
+    土地月租 nvarchar(50),
+    每坪月租 nvarchar(50),
+    保證月 nvarchar(50),
+    [押金/保證金] nvarchar(50),
+    免租興建期 nvarchar(50),
+    建期備註 nvarchar(200),
+    建照核准日 nvarchar(50),
+    取得使用執照日 nvarchar(50),
+    備註 nvarchar(4000),
+    免稅 bit,
+    興建保證金 nvarchar(50),
+    保證金返還日 nvarchar(50),
+    興建保證金返還日 nvarchar(50),
+    暫訂租賃期間 nvarchar(200),
+    實際租賃期間 nvarchar(200),
+    土地區塊 nvarchar(50),
+    興建保證月 nvarchar(50),
+    暫訂租賃月 nvarchar(50),
+    實際租賃月 nvarchar(50)
+)
+GO
+
+CREATE TABLE 案件摘要_土地_租賃條件 (
+    流水號 nvarchar(50),
+    單據編號 nvarchar(50),
+    土地流水號 nvarchar(50),
+    租賃條件1時間 nvarchar(200),
+    租賃條件2時間 nvarchar(200),
+    租賃條件3時間 nvarchar(200),
+    租賃條件4時間 nvarchar(200),
+    租賃條件5時間 nvarchar(200),
+    租賃條件6時間 nvarchar(200),
+    租賃條件7時間 nvarchar(200),
+    租賃條件1金額 nvarchar(50),
+    租賃條件2金額 nvarchar(50),
+    租賃條件3金額 nvarchar(50),
+    租賃條件4金額 nvarchar(50),
+    租賃條件5金額 nvarchar(50),
+    租賃條件6金額 nvarchar(50),
+    租賃條件7金額 nvarchar(50)
+)
+GO
+
+CREATE TABLE 案件摘要_建坪 (
+    單據編號 nvarchar(50),
+    流水號 nvarchar(50),
+    建坪編號 nvarchar(50),
+    備註 nvarchar(4000),
+    坪數 nvarchar(50),
+    面寬 nvarchar(50),
+    深度 nvarchar(50),
+    高度 nvarchar(50),
+    滴水高度 nvarchar(50),
+    屋面方向 nvarchar(200),
+    建照號碼 nvarchar(200),
+    使用用途 nvarchar(200),
+    使用執照號碼 nvarchar(200),
+    門牌 nvarchar(200),
+    建號 nvarchar(200),
+    簽約日 nvarchar(50),
+    其他約定事項 nvarchar(4000),
+    面積土地 nvarchar(200),
+    面積建物 nvarchar(200)
+)
+GO
+
+CREATE TABLE 案件摘要_建坪_租金明細 (
+    單據編號 nvarchar(50),
+    建坪編號 nvarchar(50),
+    租金明細編號 nvarchar(50),
+    流水號 nvarchar(50),
+    租金明細流水號 nvarchar(50),
+    租金明細內容 nvarchar(4000),
+    編號 nvarchar(50),
+    租金明細1時間 nvarchar(200),
+    租金明細2時間 nvarchar(200),
+    租金明細3時間 nvarchar(200),
+    租金明細4時間 nvarchar(200),
+    租金明細5時間 nvarchar(200),
+    租金明細1金額 nvarchar(50),
+    租金明細2金額 nvarchar(50),
+    租金明細3金額 nvarchar(50),
+    租金明細4金額 nvarchar(50),
+    租金明細5金額 nvarchar(50)
+)
+GO
+
+CREATE TABLE 案件摘要_承租 (
+    單據編號 nvarchar(50),
+    建坪編號 nvarchar(50),
+    流水號 nvarchar(50),
+    承租狀態 nvarchar(50),
+    承租客 nvarchar(50),
+    聯絡人1 nvarchar(200),
+    電話1 nvarchar(50),
+    聯絡人2 nvarchar(200),
+    電話2 nvarchar(50),
+    聯絡人3 nvarchar(200),
+    電話3 nvarchar(50),
+    開發窗口 nvarchar(200),
+    [店長/店經理] nvarchar(200),
+    [坪數/區塊面積] nvarchar(200),
+    租期開始 nvarchar(50),
+    租期結束 nvarchar(50),
+    免租期 nvarchar(200),
+    租金 nvarchar(50),
+    [押金/保證金] nvarchar(50),
+    保證金備註 nvarchar(4000),
+    免稅 bit
+)
+GO
+
+CREATE TABLE 案件摘要_太陽 (
+    單據編號 nvarchar(50),
+    流水號 nvarchar(50),
+    太陽_出租人 nvarchar(200),
+    太陽_承租人 nvarchar(200),
+    太陽_KW數 nvarchar(50),
+    太陽_租期 nvarchar(200),
+    [太陽_租金%] nvarchar(50),
+    太陽_出租方 nvarchar(200),
+    太陽_承租方 nvarchar(200),
+    太陽_饋線狀態 nvarchar(200),
+    太陽_並聯起租 nvarchar(200),
+    太陽_地主 nvarchar(200),
+    太陽_地址 nvarchar(200)
+)
+GO
+
+CREATE TABLE 客戶資料表 (
+    流水號 nvarchar(50),
+    客戶名稱 nvarchar(200),
+    類別 nvarchar(50),
+    電話 nvarchar(50),
+    傳真 nvarchar(50),
+    地址 nvarchar(200),
+    姓名 nvarchar(200),
+    [單位/職稱] nvarchar(200),
+    聯繫方式 nvarchar(200),
+    負責區域 nvarchar(200),
+    文件伺服器 nvarchar(50),
+    來源 nvarchar(200),
+    簽約 nvarchar(200),
+    客需 nvarchar(4000),
+    訪談編號 nvarchar(50),
+    經營模式 nvarchar(200),
+    集團 nvarchar(200),
+    姓名1 nvarchar(200),
+    [單位/職稱1] nvarchar(200),
+    聯繫方式1 nvarchar(200),
+    負責區域1 nvarchar(200),
+    姓名2 nvarchar(200),
+    [單位/職稱2] nvarchar(200),
+    聯繫方式2 nvarchar(200),
+    負責區域2 nvarchar(200)
+)
+GO
+
+CREATE TABLE 文件資料庫管理 (
+    文件資料庫 nvarchar(50) NOT NULL,
+    已滿 bit NOT NULL DEFAULT 0
+)
+GO
+INSERT INTO 文件資料庫管理 (文件資料庫) VALUES (N'圖片庫')
+GO
