@@ -27,7 +27,7 @@ Partial Class PDF預覽
         Me.頁面_pl.FlowDirection = System.Windows.Forms.FlowDirection.TopDown
         Me.頁面_pl.Name = "頁面_pl"
         Me.頁面_pl.WrapContents = False
-        Me.ClientSize = New System.Drawing.Size(900, 750)
+        Me.ClientSize = New System.Drawing.Size(960, 750)
         Me.Controls.Add(Me.頁面_pl)
         Me.Name = "PDF預覽"
         Me.ShowInTaskbar = False
