@@ -99,4 +99,8 @@ Partial Public Class NORSALIX
         系統使用者管理.Show()
     End Sub
 
+    Private Sub 案件摘要表_Click(sender As Object, e As EventArgs) Handles 案件摘要表_tsm.Click, 案件摘要表_bt.Click
+        案件摘要表.Show()
+    End Sub
+
 End Class
