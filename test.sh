@@ -13,4 +13,5 @@ cd tests/NORSALIX.Tests/bin/Debug/net48
 # The runner sits beside the program, so Application.StartupPath is the program's folder as in use.
 cp -u ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/* .
 xvfb-run -a -s "-screen 0 1280x1024x24 -dpi 96" mono xunit.console.exe NORSALIX.Tests.dll -parallel none "$@" 2>&1 |
-    grep --line-buffered -v -e 'Gtk-WARNING' -e "fallback 'C' locale" -e 'X locale modifiers' -e '^$'
+    grep --line-buffered -v -E -e 'Gtk-WARNING' -e "fallback 'C' locale" -e 'X locale modifiers' -e '^$' \
+        -e '^X11 Error encountered' -e '^  (Error:|Request:|Resource ID:|Serial:|Hwnd:|Control:|Display:|at )'

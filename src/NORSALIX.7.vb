@@ -37,6 +37,7 @@ Partial Public Class NORSALIX
         ChildForm.MdiParent = Me
         m_ChildFormNumber += 1
         ChildForm.Text = "視窗 " & m_ChildFormNumber
+        AddHandler ChildForm.Closed, Sub() MyModule1.虛擬桌面開啟()
         ChildForm.Show()
     End Sub
 

@@ -63,10 +63,11 @@ Module SQL_Module
     End Sub
 
     Friend Class MyModule1
-        ''' <summary>沒有開啟中的子視窗時，再顯示主視窗的按鈕面板。</summary>
+        ''' <summary>子視窗關閉時呼叫：沒有子視窗留下時，再顯示主視窗的按鈕面板。關閉中的子視窗
+        ''' 此時仍在 MdiChildren 裡，所以在關閉完成後再看。</summary>
         Shared Sub 虛擬桌面開啟()
-            If NORSALIX.MdiChildren.All(Function(f) f.IsDisposed OrElse Not f.Visible) Then
-                NORSALIX.流程空間_p.Visible = True
+            If NORSALIX.IsHandleCreated Then
+                NORSALIX.BeginInvoke(New MethodInvoker(Sub() NORSALIX.流程空間_p.Visible = NORSALIX.MdiChildren.Length = 0))
             End If
         End Sub
     End Class
