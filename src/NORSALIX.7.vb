@@ -103,4 +103,8 @@ Partial Public Class NORSALIX
         案件摘要表.Show()
     End Sub
 
+    Private Sub 太陽能資訊表_Click(sender As Object, e As EventArgs) Handles 太陽能資訊表_tsm.Click, 太陽能資訊表_bt.Click
+        太陽能資訊表.Show()
+    End Sub
+
 End Class

@@ -2,8 +2,6 @@ Imports Microsoft.Office.Interop.Excel
 Partial Public Class 太陽能資訊表
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents PELNOREL_cb As System.Windows.Forms.ComboBox
-
     Private Sub Set_清單()
 
         Dim yy As String = ""
@@ -17,9 +15,9 @@ Partial Public Class 太陽能資訊表
         太陽_dgv.AllowUserToAddRows = False
         太陽_dgv.RowTemplate.Height = 25
 
-        yy = PELNOREL_cb.Text
+        yy = YS員工_cb.Text
         ' "所有人" becomes the LIKE wildcard "%", so every owner's files are listed.
-        If PELNOREL_cb.Text = "所有人" Then
+        If YS員工_cb.Text = "所有人" Then
             yy = "%"
         End If
         ' Single quotes are doubled so a name containing an apostrophe stays inside the N'...'
@@ -37,6 +35,7 @@ Partial Public Class 太陽能資訊表
         Call SQL_案件太陽讀取_改(strw)
 
         da.Fill(DS)
+        DS.Tables(0).Columns.Add("檔案").SetOrdinal(1)
 
         太陽_dgv.DataSource = DS.Tables(0)
         conn.Close()
@@ -54,8 +53,8 @@ Partial Public Class 太陽能資訊表
 
         太陽_dgv.Columns(1).ReadOnly = True
 
-        ' Column 1 is overwritten with 1-based labels in grid order, such as "檔案-3" for the third
-        ' row.
+        ' Column 1 (檔案, added beside the data) gets 1-based labels in grid order, such as "檔案-3"
+        ' for the third row.
         Dim x As Integer = 0
         For x = 0 To 太陽_dgv.Rows.Count - 1
             太陽_dgv.Rows.Item(x).Cells(1).Value = "檔案-" & (x + 1)
@@ -66,21 +65,21 @@ Partial Public Class 太陽能資訊表
 
         Call SQL_客戶資料表製表下拉
 
-        PELNOREL_cb.Items.Clear()
-        PELNOREL_cb.Items.Add("所有人")
+        YS員工_cb.Items.Clear()
+        YS員工_cb.Items.Add("所有人")
 
         While dr.Read
-            PELNOREL_cb.Items.Add(dr.Item("姓名"))
+            YS員工_cb.Items.Add(dr.Item("姓名"))
         End While
 
         ' Level 5 or lower may view any employee. Higher levels are locked to their own name.
         If CInt(登入人級別) <= 5 Then
-            PELNOREL_cb.Enabled = True
-            PELNOREL_cb.Text = "所有人"
+            YS員工_cb.Enabled = True
+            YS員工_cb.Text = "所有人"
 
         Else
-            PELNOREL_cb.Enabled = False
-            PELNOREL_cb.Text = gUserName
+            YS員工_cb.Enabled = False
+            YS員工_cb.Text = gUserName
 
         End If
 

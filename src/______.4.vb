@@ -163,4 +163,53 @@ Partial Public Class 太陽能資訊表
         End If
     End Sub
 
+    ''' <summary>
+    ''' 單印的格式：一筆資料的區塊 B2:L11，全表字型，標題 B2:L2 合併置中，區塊加框線。
+    ''' </summary>
+    Private Sub AA(myExcel As Excel.Application, xlSheet As Excel.Worksheet)
+
+        xlSheet.Cells.Select()
+        With myExcel.Selection
+            .VerticalAlignment = Excel.Constants.xlCenter
+            .Font.Name = "微軟正黑體"
+            .Font.Size = 12
+        End With
+        xlSheet.Columns("A:A").ColumnWidth = 2
+
+        '標題
+        xlSheet.Range("B2:L2").Merge()
+        With xlSheet.Range("B2:L2")
+            .HorizontalAlignment = Excel.Constants.xlCenter
+            .Font.Size = 18
+            .Font.Bold = True
+        End With
+
+        With xlSheet.Range("B2:L11")
+            For Each 邊 In {Excel.XlBordersIndex.xlEdgeLeft, Excel.XlBordersIndex.xlEdgeTop, Excel.XlBordersIndex.xlEdgeBottom,
+                           Excel.XlBordersIndex.xlEdgeRight, Excel.XlBordersIndex.xlInsideHorizontal}
+                .Borders(邊).LineStyle = Excel.XlLineStyle.xlContinuous
+                .Borders(邊).Weight = Excel.XlBorderWeight.xlThin
+            Next
+        End With
+
+    End Sub
+
+    ''' <summary>
+    ''' 把程式旁的 YSLOGO2.png 放在標題格 B2 上；檔案不在時告知使用者，資料表照樣產生。
+    ''' </summary>
+    Private Sub DD(myExcel As Excel.Application, xlSheet As Excel.Worksheet)
+
+        Dim imagePath As String = Application.StartupPath & "\YSLOGO2.png"
+
+        Dim rangeRef As Excel.Range = CType(xlSheet.Cells(2, 2), Excel.Range)
+        Dim cellLeft As Single = rangeRef.Left
+        Dim cellTop As Single = rangeRef.Top
+
+        If Not IO.File.Exists(imagePath) Then
+            MessageBox.Show("圖片文件未找到: " & imagePath)
+            Exit Sub
+        End If
+        xlSheet.Shapes.AddPicture(imagePath, Microsoft.Office.Core.MsoTriState.msoFalse, Microsoft.Office.Core.MsoTriState.msoCTrue, cellLeft, cellTop, 110, 52)
+    End Sub
+
 End Class
