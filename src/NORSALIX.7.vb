@@ -103,4 +103,8 @@ Partial Public Class NORSALIX
         案件摘要表.Show()
     End Sub
 
+    Private Sub 客戶資料轉移_Click(sender As Object, e As EventArgs) Handles 客戶資料轉移_tsm.Click, 客戶資料轉移_bt.Click
+        客戶資料轉移.Show()
+    End Sub
+
 End Class

@@ -316,4 +316,23 @@ Public Class 客戶資料轉移
     Private Sub 比對關鍵字2_bt_Click(sender As Object, e As EventArgs) Handles 比對關鍵字2_bt.Click
         查詢DGV中的關鍵字(摘要表清單_dgv, 查詢2_tb)
     End Sub
+
+    ''' <summary>
+    ''' Selects every row whose shown cells hold the box's text and scrolls the first one into view.
+    ''' </summary>
+    Private Sub 查詢DGV中的關鍵字(dgv As DataGridView, 查詢_tb As TextBox)
+        dgv.ClearSelection()
+        If 查詢_tb.Text = "" Then Exit Sub
+        Dim 第一列 As Integer = -1
+        For Each 列 As DataGridViewRow In dgv.Rows
+            For Each 格 As DataGridViewCell In 列.Cells
+                If 格.Visible And Convert.ToString(格.Value).Contains(查詢_tb.Text) Then
+                    列.Selected = True
+                    If 第一列 = -1 Then 第一列 = 列.Index
+                    Exit For
+                End If
+            Next
+        Next
+        If 第一列 >= 0 Then dgv.FirstDisplayedScrollingRowIndex = 第一列
+    End Sub
 End Class

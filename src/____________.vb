@@ -10,11 +10,9 @@ Public Class 客戶資料表_洽談物件選擇
         End If
         地址地號_cb.Items.Clear()
         ' Reads the reader opened by the query call above; only column 0 is listed.
-        With SQL_Module
-            While .dr.Read
-                地址地號_cb.Items.Add(.dr(0))
-            End While
-        End With
+        While SQL_Module.dr.Read
+            地址地號_cb.Items.Add(SQL_Module.dr(0))
+        End While
     End Sub
     Private Sub 客戶資料表_洽談物件選擇_Load(sender As Object, e As EventArgs) Handles Me.Load
         已開啟 = False
@@ -24,18 +22,14 @@ Public Class 客戶資料表_洽談物件選擇
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        With 全域變數
-            .客戶_洽談選擇 = 地址地號_cb.Text
-        End With
+        全域變數.客戶_洽談選擇 = 地址地號_cb.Text
         Me.Close()
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        With 全域變數
-            ' Cancel restores whatever 舊洽談選擇_tb holds, so callers must set it before showing the
-            ' form.
-            .客戶_洽談選擇 = 舊洽談選擇_tb.Text
-        End With
+        ' Cancel restores whatever 舊洽談選擇_tb holds, so callers must set it before showing the
+        ' form.
+        全域變數.客戶_洽談選擇 = 舊洽談選擇_tb.Text
         Me.Close()
     End Sub
 End Class
