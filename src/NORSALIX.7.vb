@@ -68,7 +68,8 @@ Partial Public Class NORSALIX
         Next
     End Sub
 
-    ' 各畫面的選單項目與按鈕：開啟同一個畫面 (預設執行個體)。
+    ' 各畫面的選單項目與按鈕：開啟同一個畫面 (預設執行個體)。MDI 子視窗在 Show 之前就設定 MdiParent
+    ' (畫面的 Load 也會設定)：在 Mono 上，Load 裡才設定的子視窗關閉後，主視窗會不停重繪。
 
     Private Sub 個人帳號管理_Click(sender As Object, e As EventArgs) Handles 個人帳號管理_tsm.Click, 個人帳號管理_bt.Click
         個人帳號管理.ShowDialog()
@@ -79,6 +80,7 @@ Partial Public Class NORSALIX
     End Sub
 
     Private Sub 系統執行檔版本管理_Click(sender As Object, e As EventArgs) Handles 系統執行檔版本管理_tsm.Click, 系統執行檔版本管理_bt.Click
+        FTP資料夾管理.MdiParent = Me
         FTP資料夾管理.Show()
     End Sub
 
@@ -93,10 +95,12 @@ Partial Public Class NORSALIX
     End Sub
 
     Private Sub 系統組織架構設定_Click(sender As Object, e As EventArgs) Handles 系統組織架構設定_tsm.Click, 系統組織架構設定_bt.Click
+        系統組織架構設定.MdiParent = Me
         系統組織架構設定.Show()
     End Sub
 
     Private Sub 系統使用者管理_Click(sender As Object, e As EventArgs) Handles 系統使用者管理_tsm.Click, 系統使用者管理_bt.Click
+        系統使用者管理.MdiParent = Me
         系統使用者管理.Show()
     End Sub
 
