@@ -77,7 +77,9 @@ Partial Public Class NORSALIX
         系統綁定電腦資訊.ShowDialog()
     End Sub
 
+    ''' <summary>MDI 子視窗在顯示前就掛上主視窗 (Mono 上在 Load 裡才掛，關閉後訊息迴圈會卡住)。</summary>
     Private Sub 案件摘要表_Click(sender As Object, e As EventArgs) Handles 案件摘要表_tsm.Click, 案件摘要表_bt.Click
+        案件摘要表.MdiParent = Me
         案件摘要表.Show()
     End Sub
 

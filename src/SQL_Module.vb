@@ -63,11 +63,17 @@ Module SQL_Module
     End Sub
 
     Friend Class MyModule1
-        ''' <summary>沒有開啟中的子視窗時，再顯示主視窗的按鈕面板。</summary>
+        ''' <summary>沒有開啟中的子視窗時，再顯示主視窗的按鈕面板。子視窗在自己的 Closed 裡呼叫時
+        ''' 仍在 MdiChildren 中且可見，所以等關閉做完再檢查。</summary>
         Shared Sub 虛擬桌面開啟()
-            If NORSALIX.MdiChildren.All(Function(f) f.IsDisposed OrElse Not f.Visible) Then
-                NORSALIX.流程空間_p.Visible = True
-            End If
+            Dim 主視窗 = NORSALIX
+            If Not 主視窗.IsHandleCreated Then Exit Sub
+            主視窗.BeginInvoke(New MethodInvoker(
+                Sub()
+                    If Not 主視窗.IsDisposed AndAlso 主視窗.MdiChildren.All(Function(f) f.IsDisposed OrElse Not f.Visible) Then
+                        主視窗.流程空間_p.Visible = True
+                    End If
+                End Sub))
         End Sub
     End Class
 End Module

@@ -694,6 +694,15 @@ Partial Class 案件摘要表
         SplitContainer17.Size = New System.Drawing.Size(600, 25)
         SplitContainer17.SplitterDistance = 300
         SplitContainer17.SplitterWidth = 1
+        SplitContainer19.Panel1.Controls.Add(Label79)
+        SplitContainer19.Panel1.Controls.Add(暫定租賃期間_nud)
+        SplitContainer19.Panel1.Controls.Add(Label80)
+        SplitContainer19.Panel2.Controls.Add(SplitContainer20)
+        SplitContainer19.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        SplitContainer19.Name = "SplitContainer19"
+        SplitContainer19.Size = New System.Drawing.Size(599, 25)
+        SplitContainer19.SplitterDistance = 275
+        SplitContainer19.SplitterWidth = 1
         SplitContainer20.Panel1.Controls.Add(暫定租賃期間開始_dtp)
         SplitContainer20.Panel2.Controls.Add(暫定租賃期間結束_dtp)
         SplitContainer20.Panel2.Controls.Add(清除8_bt)
@@ -1410,11 +1419,6 @@ Partial Class 案件摘要表
         租賃條件存檔_bt.Name = "租賃條件存檔_bt"
         租賃條件存檔_bt.Size = New System.Drawing.Size(25, 25)
         租賃條件存檔_bt.UseVisualStyleBackColor = True
-        SplitContainer19.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        SplitContainer19.Name = "SplitContainer19"
-        SplitContainer19.Size = New System.Drawing.Size(599, 25)
-        SplitContainer19.SplitterDistance = 275
-        SplitContainer19.SplitterWidth = 1
         租賃條件7開始_dtp.CustomFormat = "yyyy/MM/dd"
         租賃條件7開始_dtp.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         租賃條件7開始_dtp.Location = New System.Drawing.Point(3, 151)
