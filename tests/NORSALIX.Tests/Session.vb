@@ -30,7 +30,7 @@ Public NotInheritable Class Session
     Public Shared Function StartLogin() As LoginForm1
         Dim login = MyProject.Forms.LoginForm1
         login.Show()
-        Ui.WaitUntil(Function() login.IsDisposed OrElse (login.執行檔版本號_lb.Text.StartsWith("執行檔版本號") AndAlso Not login.Timer1.Enabled))
+        Ui.WaitUntil(Function() login.IsDisposed OrElse (login.執行檔版本號_lb.Text.StartsWith("執行檔版本號") AndAlso Not login.計算分流.Enabled AndAlso Not login.Timer1.Enabled))
         Return login
     End Function
 
