@@ -1007,7 +1007,6 @@ Partial Class 案件摘要表
         CanceL2_bt.Size = New System.Drawing.Size(28, 26)
         CanceL2_bt.UseVisualStyleBackColor = True
         清單2_dgv.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        清單2_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         清單2_dgv.BackgroundColor = System.Drawing.Color.White
         清單2_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         清單2_dgv.Location = New System.Drawing.Point(3, 66)
@@ -1067,7 +1066,6 @@ Partial Class 案件摘要表
         Label58.Location = New System.Drawing.Point(515, 91)
         Label58.Name = "Label58"
         Label58.Text = "承租狀態"
-        附件_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         附件_dgv.BackgroundColor = System.Drawing.Color.White
         附件_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         附件_dgv.Location = New System.Drawing.Point(515, 170)
@@ -1621,7 +1619,6 @@ Partial Class 案件摘要表
         鄰近地址3_tb.Name = "鄰近地址3_tb"
         鄰近地址3_tb.Size = New System.Drawing.Size(525, 23)
         清單1_dgv.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        清單1_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         清單1_dgv.BackgroundColor = System.Drawing.Color.White
         清單1_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         清單1_dgv.Location = New System.Drawing.Point(0, 100)
@@ -1727,7 +1724,6 @@ Partial Class 案件摘要表
         土地新增_bt.Size = New System.Drawing.Size(28, 28)
         土地新增_bt.UseVisualStyleBackColor = True
         土地_dgv.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        土地_dgv.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         土地_dgv.BackgroundColor = System.Drawing.Color.White
         土地_dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         土地_dgv.Location = New System.Drawing.Point(3, 32)
