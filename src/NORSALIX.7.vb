@@ -37,6 +37,7 @@ Partial Public Class NORSALIX
         ChildForm.MdiParent = Me
         m_ChildFormNumber += 1
         ChildForm.Text = "視窗 " & m_ChildFormNumber
+        AddHandler ChildForm.Closed, Sub() MyModule1.虛擬桌面開啟()
         ChildForm.Show()
     End Sub
 
@@ -75,6 +76,28 @@ Partial Public Class NORSALIX
 
     Private Sub 系統對應電腦註冊_Click(sender As Object, e As EventArgs) Handles 系統對應電腦註冊_tsm.Click, 系統對應電腦註冊_bt.Click
         系統綁定電腦資訊.ShowDialog()
+    End Sub
+
+    Private Sub 系統執行檔版本管理_Click(sender As Object, e As EventArgs) Handles 系統執行檔版本管理_tsm.Click, 系統執行檔版本管理_bt.Click
+        FTP資料夾管理.Show()
+    End Sub
+
+    Private Sub 公函_Click(sender As Object, e As EventArgs) Handles 公函_tsm.Click, 公函_bt.Click
+        公函.Show()
+    End Sub
+
+    ''' <summary>公函審核：同一畫面，開在審核中的公函。</summary>
+    Private Sub 公函審核_Click(sender As Object, e As EventArgs) Handles 公函審核_tsm.Click, 公函審核_bt.Click
+        公函.Show()
+        公函.審核中的公函_rb.Checked = True
+    End Sub
+
+    Private Sub 系統組織架構設定_Click(sender As Object, e As EventArgs) Handles 系統組織架構設定_tsm.Click, 系統組織架構設定_bt.Click
+        系統組織架構設定.Show()
+    End Sub
+
+    Private Sub 系統使用者管理_Click(sender As Object, e As EventArgs) Handles 系統使用者管理_tsm.Click, 系統使用者管理_bt.Click
+        系統使用者管理.Show()
     End Sub
 
     ''' <summary>MDI 子視窗在顯示前就掛上主視窗 (Mono 上在 Load 裡才掛，關閉後訊息迴圈會卡住)。</summary>
