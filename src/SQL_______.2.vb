@@ -13,7 +13,10 @@ Module SQL_案件管理系統
                         [押金/保證金], 免租興建期, 建期備註, 建照核准日, 取得使用執照日, 太陽_出租人, 太陽_承租人, 太陽_KW數, 
                         太陽_租期, [太陽_租金%], 製錶, 備註, 圖片庫, 保證月, 鄰近地址, 所有權人, 承租公司名, 使用分區, 容積率, 
                         起造人,郵遞區號
-                FROM    案件摘要總表"
+                FROM    案件摘要總表
+                WHERE   ISNULL(使用用途, N'') LIKE @分類 AND ([地址/地號] LIKE @關鍵字 OR 鄰近地址 LIKE @關鍵字 OR 所有權人 LIKE @關鍵字 OR 聯絡人 LIKE @關鍵字 OR 承租公司名 LIKE @關鍵字)"
+        SQL_Module.參數("@分類", "%" & PA41 & "%")
+        SQL_Module.參數("@關鍵字", "%" & PA40 & "%")
         SQL_Module.CmdSet_For_DGV()
     End Sub
 
@@ -457,7 +460,7 @@ Module SQL_案件管理系統
 
         SQL_Module.ConnOpen()
 
-        SQL1 = "SELECT 租金明細1時間, 租金明細2時間, 租金明細3時間,  租金明細4時間, 租金明細5時間, 租金明細1金額, 租金明細2金額, 租金明細3金額, 租金明細4金額,
+        SQL1 = "SELECT 流水號, 租金明細1時間, 租金明細2時間, 租金明細3時間,  租金明細4時間, 租金明細5時間, 租金明細1金額, 租金明細2金額, 租金明細3金額, 租金明細4金額,
                                         租金明細5金額
                         FROM 案件摘要_建坪_租金明細
                         WHERE  單據編號 LIKE N'" & SQL文字(流水號) & "' AND  建坪編號 LIKE N'" & SQL文字(建坪編號) & "' AND  租金明細編號 LIKE N'" & SQL文字(租金明細編號) & "' "
@@ -496,7 +499,7 @@ Module SQL_案件管理系統
                             租金明細3時間= N'" & SQL文字(租金明細3時間) & "', 租金明細4時間= N'" & SQL文字(租金明細4時間) & "', 租金明細5時間= N'" & SQL文字(租金明細5時間) & "',
                             租金明細1金額= N'" & SQL文字(租金明細1金額) & "', 租金明細2金額= N'" & SQL文字(租金明細2金額) & "', 租金明細3金額= N'" & SQL文字(租金明細3金額) & "', 
                             租金明細4金額= N'" & SQL文字(租金明細4金額) & "', 租金明細5金額= N'" & SQL文字(租金明細5金額) & "' 
-                        WHERE 單據編號 LIKE N'" & SQL文字(流水號) & "' AND 建坪編號 LIKE N'" & SQL文字(建坪編號) & "' AND 租金明細流水號 LIKE N'" & SQL文字(租金明細流水號) & "' "
+                        WHERE 單據編號 LIKE N'" & SQL文字(流水號) & "' AND 建坪編號 LIKE N'" & SQL文字(建坪編號) & "' AND 流水號 LIKE N'" & SQL文字(租金明細流水號) & "' "
         SQL_Module.CmdSet_For_dr()
 
     End Sub
@@ -532,7 +535,7 @@ Module SQL_案件管理系統
 
         SQL_Module.ConnOpen_圖庫SQL()
 
-        SQL1 = "DELETE 案件承租附件  WHERE  (流水號 LIKE  N'" & SQL文字(案件摘要表.承租編號_tb.Text) & "')"
+        SQL1 = "DELETE 案件承租附件  WHERE  (流水號 LIKE  N'" & SQL文字(案件摘要表.附件編碼_lb.Text) & "')"
         SQL_Module.CmdSet_For_dr()
 
     End Sub

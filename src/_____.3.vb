@@ -375,7 +375,7 @@ Partial Class 案件摘要表
     ''' 0.
     ''' </summary>
     Private Sub Set_土地_租金明細()
-        If 建坪編號_tb.Text <> "" And 流水號_tb.Text <> "" Then
+        If 承租編號_tb.Text <> "" And 流水號_tb.Text <> "" Then
             SQL_案件管理系統.SQL_案件承租明細查詢(流水號_tb.Text, 承租編號_tb.Text, 承租編號_tb.Text)
             ' Only the first row is read. Each 金額 column must convert with CDec and fit the
             ' NumericUpDown range, as in Set_土地_租賃條件.

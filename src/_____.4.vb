@@ -228,6 +228,10 @@ Partial Public Class 案件摘要表
         PDF_lb.Text = ""
         ' Panel8 is sent behind the other controls so it does not cover them.
         Panel8.SendToBack()
+        ' Mono makes a tab's controls only when the tab is first shown (a grid then binds anew and shows
+        ' the columns its list hides; a date picker has no text till then): each tab is shown once now.
+        For Each p As TabPage In TabControl1.TabPages : TabControl1.SelectedTab = p : Next
+        TabControl1.SelectedIndex = 0
 
     End Sub
 

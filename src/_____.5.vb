@@ -292,7 +292,7 @@ Partial Public Class 案件摘要表
 
     Private Sub 圖片清單讀取1()
 
-        附件編碼1_lb.Text = 附件_dgv.Rows(DGVX).Cells(0).Value.ToString
+        附件編碼_lb.Text = 附件_dgv.Rows(DGVX).Cells(0).Value.ToString
         PA2 = 附件_dgv.Rows(DGVX).Cells(0).Value.ToString
         SQL_連線字串_圖片資料庫()
         Call SQL_案件承租附件讀取()

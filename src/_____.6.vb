@@ -164,6 +164,7 @@ Partial Public Class 案件摘要表
         Else
             MsgBox("圖片資料庫已滿，請找系統管理員!!")
             Me.Close()
+            Exit Sub
         End If
         ' Runs after the fields are reset and 圖片庫 is chosen.
         Call SQL_案件摘要新增()

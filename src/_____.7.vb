@@ -130,8 +130,8 @@ Partial Public Class 案件摘要表
 
         SQL_案件承租清單修改(承租狀態_st)
 
-        SQL_案件承租明細查詢(流水號_tb.Text, 建坪編號_tb.Text, 承租編號_tb.Text)
-        ' An existing detail row for this case, block and lease is updated under its own 流水號.
+        SQL_案件承租明細查詢(流水號_tb.Text, 承租編號_tb.Text, 承租編號_tb.Text)
+        ' An existing detail row for this case and lease is updated under its own 流水號.
         ' Otherwise a new YTK id is built and a new row is inserted.
         If dr.Read() Then
             ' Each period is the two pickers' displayed text joined by " - ", so a picker blanked
@@ -147,7 +147,7 @@ Partial Public Class 案件摘要表
             Dim 租金金額4_st As String = 租金金額4_nud.Value.ToString
             Dim 租金金額5_st As String = 租金金額5_nud.Value.ToString
 
-            SQL_案件承租明細修改(流水號_tb.Text, 建坪編號_tb.Text, dr.Item("流水號"), 租金明細1_st, 租金明細2_st, 租金明細3_st, 租金明細4_st, 租金明細5_st, 租金金額1_st, 租金金額2_st, 租金金額3_st, 租金金額4_st, 租金金額5_st)
+            SQL_案件承租明細修改(流水號_tb.Text, 承租編號_tb.Text, dr.Item("流水號"), 租金明細1_st, 租金明細2_st, 租金明細3_st, 租金明細4_st, 租金明細5_st, 租金金額1_st, 租金金額2_st, 租金金額3_st, 租金金額4_st, 租金金額5_st)
         Else
             SQL_案件土地_租金明細_讀取最後一筆流水號()
             Dim 土地租金明細_st As String
@@ -240,7 +240,6 @@ Partial Public Class 案件摘要表
                 押金_nud.Value = 0
                 備註1_tb.Text = ""
                 附件_dgv.DataSource = Nothing
-                MsgBox("刪除完成!!")
             End If
         End If
     End Sub
@@ -262,8 +261,8 @@ Partial Public Class 案件摘要表
             ' single message box in the Catch.
             Try
                 ' 加載並顯示圖片
-                附件1_pb.Image = Image.FromFile(開啟檔案.FileName)
-                附件1_pb.SizeMode = PictureBoxSizeMode.Zoom ' 設置圖片顯示模式
+                附件_pb.Image = Image.FromFile(開啟檔案.FileName)
+                附件_pb.SizeMode = PictureBoxSizeMode.Zoom ' 設置圖片顯示模式
                 ' The attachment id follows the same pattern as the lease id, with prefix "IM-".
                 ' For example, a last id ending "012" gives "IM-" & today & "-013".
                 DTP1 = Format(Today(), "yyyyMMdd")
@@ -377,43 +376,43 @@ Partial Public Class 案件摘要表
         實際租賃期間結束_dtp.Format = DateTimePickerFormat.Custom
         實際租賃期間結束_dtp.CustomFormat = " "
     End Sub
-    Private Sub 清除10_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 清除10_bt_Click(sender As Object, e As EventArgs) Handles 清除10_bt.Click
         租賃條件1開始_dtp.Format = DateTimePickerFormat.Custom
         租賃條件1開始_dtp.CustomFormat = " "
         租賃條件1結束_dtp.Format = DateTimePickerFormat.Custom
         租賃條件1結束_dtp.CustomFormat = " "
     End Sub
-    Private Sub 清除11_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 清除11_bt_Click(sender As Object, e As EventArgs) Handles 清除11_bt.Click
         租賃條件2開始_dtp.Format = DateTimePickerFormat.Custom
         租賃條件2開始_dtp.CustomFormat = " "
         租賃條件2結束_dtp.Format = DateTimePickerFormat.Custom
         租賃條件2結束_dtp.CustomFormat = " "
     End Sub
-    Private Sub 清除12_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 清除12_bt_Click(sender As Object, e As EventArgs) Handles 清除12_bt.Click
         租賃條件3開始_dtp.Format = DateTimePickerFormat.Custom
         租賃條件3開始_dtp.CustomFormat = " "
         租賃條件3結束_dtp.Format = DateTimePickerFormat.Custom
         租賃條件3結束_dtp.CustomFormat = " "
     End Sub
-    Private Sub 清除13_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 清除13_bt_Click(sender As Object, e As EventArgs) Handles 清除13_bt.Click
         租賃條件4開始_dtp.Format = DateTimePickerFormat.Custom
         租賃條件4開始_dtp.CustomFormat = " "
         租賃條件4結束_dtp.Format = DateTimePickerFormat.Custom
         租賃條件4結束_dtp.CustomFormat = " "
     End Sub
-    Private Sub 清除14_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 清除14_bt_Click(sender As Object, e As EventArgs) Handles 清除14_bt.Click
         租賃條件5開始_dtp.Format = DateTimePickerFormat.Custom
         租賃條件5開始_dtp.CustomFormat = " "
         租賃條件5結束_dtp.Format = DateTimePickerFormat.Custom
         租賃條件5結束_dtp.CustomFormat = " "
     End Sub
-    Private Sub 清除15_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 清除15_bt_Click(sender As Object, e As EventArgs) Handles 清除15_bt.Click
         租賃條件6開始_dtp.Format = DateTimePickerFormat.Custom
         租賃條件6開始_dtp.CustomFormat = " "
         租賃條件6結束_dtp.Format = DateTimePickerFormat.Custom
         租賃條件6結束_dtp.CustomFormat = " "
     End Sub
-    Private Sub 清除16_bt_Click(sender As Object, e As EventArgs)
+    Private Sub 清除16_bt_Click(sender As Object, e As EventArgs) Handles 清除16_bt.Click
         租賃條件7開始_dtp.Format = DateTimePickerFormat.Custom
         租賃條件7開始_dtp.CustomFormat = " "
         租賃條件7結束_dtp.Format = DateTimePickerFormat.Custom

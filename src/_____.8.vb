@@ -260,6 +260,10 @@ Partial Public Class 案件摘要表
         Set_客戶清單()
     End Sub
 
+    Private Sub 查詢1_bt_Click(sender As Object, e As EventArgs) Handles 查詢1_bt.Click
+        Set_案件清單()
+    End Sub
+
     Private Sub 附件1_pb_Click(sender As Object, e As EventArgs) Handles 附件1_pb.Click
         If 附件1_pb.Image IsNot Nothing Then
             ' Only a label of "pdf" or "PDF" takes the file path. Anything else with an image is

@@ -105,9 +105,9 @@ Partial Public Class 案件摘要表
                 xlSheet.Cells(土地格數 + 3 + (10 * k), 8) = 土地_dgv.Rows(z).Cells("興建保證金").Value.ToString
 
                 xlSheet.Cells(土地格數 + 2 + (10 * k), 9) = "免租興建期"
-                xlSheet.Cells(土地格數 + 3 + (10 * k), 9) = 土地_dgv.Rows(z).Cells("免租興建期").Value.ToString & " 年 ," & 土地_dgv.Rows(z).Cells("建期備註").Value.ToString
+                xlSheet.Cells(土地格數 + 3 + (10 * k), 9) = 土地_dgv.Rows(z).Cells("免租興建期").Value.ToString & " 月 ," & 土地_dgv.Rows(z).Cells("建期備註").Value.ToString
                 xlSheet.Cells(土地格數 + 4 + (10 * k), 9) = "暫定租賃期間"
-                xlSheet.Cells(土地格數 + 5 + (10 * k), 9) = 土地_dgv.Rows(z).Cells("暫訂租賃月").Value.ToString & " 年 ," & 土地_dgv.Rows(z).Cells("暫訂租賃期間").Value.ToString
+                xlSheet.Cells(土地格數 + 5 + (10 * k), 9) = 土地_dgv.Rows(z).Cells("暫訂租賃月").Value.ToString & " 月 ," & 土地_dgv.Rows(z).Cells("暫訂租賃期間").Value.ToString
 
                 xlSheet.Cells(土地格數 + 6 + (10 * k), 7) = "屆期7日內返還"
                 xlSheet.Cells(土地格數 + 6 + (10 * k), 8) = "使照核發" & vbCrLf & "3日內交還"
@@ -119,7 +119,7 @@ Partial Public Class 案件摘要表
                 xlSheet.Cells(土地格數 + 9 + (10 * k), 8) = 土地_dgv.Rows(z).Cells("興建保證金返還日").Value.ToString
 
                 xlSheet.Cells(土地格數 + 8 + (10 * k), 9) = "實際租賃期間"
-                xlSheet.Cells(土地格數 + 9 + (10 * k), 9) = 土地_dgv.Rows(z).Cells("實際租賃月").Value.ToString & " 年 ," & 土地_dgv.Rows(z).Cells("實際租賃期間").Value.ToString
+                xlSheet.Cells(土地格數 + 9 + (10 * k), 9) = 土地_dgv.Rows(z).Cells("實際租賃月").Value.ToString & " 月 ," & 土地_dgv.Rows(z).Cells("實際租賃期間").Value.ToString
 
             Else
                 ' This branch mirrors the even-row branch with every column shifted by 10, so both
@@ -165,9 +165,9 @@ Partial Public Class 案件摘要表
                 xlSheet.Cells(土地格數 + 3 + (10 * k), 18) = 土地_dgv.Rows(z).Cells("興建保證金").Value.ToString
 
                 xlSheet.Cells(土地格數 + 2 + (10 * k), 19) = "免租興建期"
-                xlSheet.Cells(土地格數 + 3 + (10 * k), 19) = 土地_dgv.Rows(z).Cells("免租興建期").Value.ToString & " 年 ," & 土地_dgv.Rows(z).Cells("建期備註").Value.ToString
+                xlSheet.Cells(土地格數 + 3 + (10 * k), 19) = 土地_dgv.Rows(z).Cells("免租興建期").Value.ToString & " 月 ," & 土地_dgv.Rows(z).Cells("建期備註").Value.ToString
                 xlSheet.Cells(土地格數 + 4 + (10 * k), 19) = "暫定租賃期間"
-                xlSheet.Cells(土地格數 + 5 + (10 * k), 19) = 土地_dgv.Rows(z).Cells("暫訂租賃月").Value.ToString & " 年 ," & 土地_dgv.Rows(z).Cells("暫訂租賃期間").Value.ToString
+                xlSheet.Cells(土地格數 + 5 + (10 * k), 19) = 土地_dgv.Rows(z).Cells("暫訂租賃月").Value.ToString & " 月 ," & 土地_dgv.Rows(z).Cells("暫訂租賃期間").Value.ToString
 
                 xlSheet.Cells(土地格數 + 6 + (10 * k), 17) = "屆期7日內返還"
                 xlSheet.Cells(土地格數 + 6 + (10 * k), 18) = "使照核發" & vbCrLf & "3日內交還"
@@ -179,7 +179,7 @@ Partial Public Class 案件摘要表
                 xlSheet.Cells(土地格數 + 9 + (10 * k), 18) = 土地_dgv.Rows(z).Cells("興建保證金返還日").Value.ToString
 
                 xlSheet.Cells(土地格數 + 8 + (10 * k), 19) = "實際租賃期間"
-                xlSheet.Cells(土地格數 + 9 + (10 * k), 19) = 土地_dgv.Rows(z).Cells("實際租賃月").Value.ToString & " 年 ," & 土地_dgv.Rows(z).Cells("實際租賃期間").Value.ToString
+                xlSheet.Cells(土地格數 + 9 + (10 * k), 19) = 土地_dgv.Rows(z).Cells("實際租賃月").Value.ToString & " 月 ," & 土地_dgv.Rows(z).Cells("實際租賃期間").Value.ToString
 
             End If
         Next
@@ -251,7 +251,7 @@ Partial Public Class 案件摘要表
                         xlSheet.Cells(建物格數 + 7 + (27 * y), X(j Mod 5)) = 承租_dgv.Rows(z).Cells("免租期").Value.ToString
                         xlSheet.Cells(建物格數 + 8 + (27 * y), X(j Mod 5)) = 承租_dgv.Rows(z).Cells("押金/保證金").Value.ToString
 
-                        SQL_案件承租明細查詢(承租_dgv.Rows(z).Cells("單據編號").Value.ToString, 承租_dgv.Rows(z).Cells("流水號").Value.ToString, 承租編號_tb.Text)
+                        SQL_案件承租明細查詢(承租_dgv.Rows(z).Cells("單據編號").Value.ToString, 承租_dgv.Rows(z).Cells("流水號").Value.ToString, 承租_dgv.Rows(z).Cells("流水號").Value.ToString)
                         If dr.Read Then
                             Dim y1 = dr("租金明細1時間").ToString, x1 = dr("租金明細1金額").ToString
                             If String.IsNullOrEmpty(y1) = True OrElse y1.Substring(0, 5) = "  -  " Then Else Dim xx1 As Integer = Single.Parse(x1) : xlSheet.Cells(建物格數 + 9 + (27 * y), X(j Mod 5)) = xx1.ToString("#,##0") & ":" & y1
