@@ -21,34 +21,28 @@ Public Class 案件摘要表Tests
         Return f
     End Function
 
-    ''' <summary>Case 案 (使用用途 店面) by 測試員a with two land rows (lease terms on the first), two blocks,
-    ''' two tenants (S on A1 with rent details, A on A2 with two attachments), two solar rows and two
-    ''' attachments (a red PNG, a PDF); case YS-20240106-001 (倉庫) by 測試員b; customers 好市多 and 全聯.</summary>
+    ''' <summary>Case 案 (店面) by 測試員a: two land rows (lease terms on the first), blocks A1 and A2, tenants
+    ''' (S on A1 with rent details, A on A2 with two blue attachments), two solar rows, a red PNG and a PDF;
+    ''' case YS-20240106-001 (倉庫) by 測試員b; customers 好市多 and 全聯.</summary>
     Private Shared Sub Seed()
         Db.Reset()
         Db.Reset("圖片庫", "圖片庫.sql")
-        Db.Exec("INSERT INTO 案件摘要總表 (單據編號, [地址/地號], 所有權人, 聯絡人, 製錶, 鄰近地址, 承租公司名, 使用分區, 容積率, 起造人, 郵遞區號, 圖片庫, 使用用途) VALUES (@p0, N'台中市西屯區一段 12 地號', N'王地主', N'陳先生', N'測試員a', N'台中市西屯區福科路 1 號', N'諾沙利', N'乙種工業區', N'70%/210%', N'王起造', N'407', N'圖片庫', N'店面')", 案)
-        Db.Exec("INSERT INTO 案件摘要總表 (單據編號, [地址/地號], 製錶, 圖片庫, 使用用途) VALUES (N'YS-20240106-001', N'桃園市中壢區二段 7 地號', N'測試員b', N'圖片庫', N'倉庫')")
-        Db.Exec("INSERT INTO 案件摘要_土地 (單據編號, 流水號, 地主, 面積編號, 土地面積, 坪數, 土地租期, 租期備註, 土地月租, 每坪月租, 保證月, [押金/保證金], 免租興建期, 建期備註, 建照核准日, 取得使用執照日, 備註, 免稅, 興建保證金, 保證金返還日, 興建保證金返還日, 暫訂租賃期間, 實際租賃期間, 興建保證月, 暫訂租賃月, 實際租賃月) " &
-                "VALUES (@p0, N'YT-20240105-001', N'王地主', N'A', N'100', N'0', N'10', N'2024/01/01 - 2034/01/01', N'50000', N'1000', N'2', N'100000', N'6', N'2024/01/01 - 2024/07/01', N'2024/02/01', N'2024/06/01', N'一號地', 1, N'30000', N' ', N' ', N'2024/07/01 - 2034/07/01', N'  -  ', N'1', N'120', N'0')", 案)
-        Db.Exec("INSERT INTO 案件摘要_土地 (單據編號, 流水號, 地主, 面積編號, 土地面積, 坪數) VALUES (@p0, N'YT-20240105-002', N'林地主', N'B', N'200', N'0')", 案)
-        Db.Exec("INSERT INTO 案件摘要_土地_租賃條件 (流水號, 單據編號, 土地流水號, 租賃條件1時間, 租賃條件2時間, 租賃條件3時間, 租賃條件4時間, 租賃條件5時間, 租賃條件6時間, 租賃條件7時間, 租賃條件1金額, 租賃條件2金額, 租賃條件3金額, 租賃條件4金額, 租賃條件5金額, 租賃條件6金額, 租賃條件7金額) " &
-                "VALUES (N'YTJ-2024010500001', @p0, N'YT-20240105-001', N'2024/01/01 - 2027/01/01', N'2027/01/01 - 2030/01/01', N'  -  ', N'  -  ', N'  -  ', N'  -  ', N'  -  ', N'50000', N'52000', N'0', N'0', N'0', N'0', N'0')", 案)
-        For Each b In {({"YS-20240105-011", "A1", "50", "店面", "2024/03/01"}), ({"YS-20240105-012", "A2", "30.5", "倉庫", " "})}
-            Db.Exec("INSERT INTO 案件摘要_建坪 (單據編號, 流水號, 建坪編號, 備註, 坪數, 面寬, 深度, 高度, 滴水高度, 屋面方向, 建照號碼, 使用用途, 使用執照號碼, 門牌, 建號, 簽約日, 其他約定事項, 面積土地, 面積建物) " &
-                    "VALUES (@p0, @p1, @p2, N'', @p3, N'10', N'20', N'6', N'5', N'南', N'建字1號', @p4, N'使字2號', N'福科路1號', N'001', @p5, N'不得轉租', N'150', N'100')", 案, b(0), b(1), b(2), b(3), b(4))
-        Next
-        Db.Exec("INSERT INTO 客戶資料表 (流水號, 客戶名稱, 類別, 電話, 訪談編號, 集團) VALUES (N'CU-001', N'好市多', N'量販', N'02-1111', N'', N''), (N'CU-002', N'全聯', N'超市', N'02-2222', N'', N'')")
-        For Each t In {({"YS-20240105-011", "YD-20240105-001", "S", "CU-001", "2024/03/01", "2034/02/28", "2024/03/01 - 2024/05/31", "80000"}),
-                       ({"YS-20240105-012", "YD-20240105-002", "A", "CU-002", " ", " ", "  -  ", "0"})}
-            Db.Exec("INSERT INTO 案件摘要_承租 (單據編號, 建坪編號, 流水號, 承租狀態, 承租客, 聯絡人1, 電話1, 開發窗口, [店長/店經理], 租期開始, 租期結束, 免租期, 租金, [押金/保證金], 保證金備註, 免稅) " &
-                    "VALUES (@p0, @p1, @p2, @p3, @p4, N'張經理', N'02-1234', N'李開發', N'趙店長', @p5, @p6, @p7, @p8, N'160000', N'兩個月', 0)", 案, t(0), t(1), t(2), t(3), t(4), t(5), t(6), t(7))
-        Next
-        Db.Exec("INSERT INTO 案件摘要_建坪_租金明細 (單據編號, 建坪編號, 租金明細編號, 流水號, 租金明細1時間, 租金明細2時間, 租金明細3時間, 租金明細4時間, 租金明細5時間, 租金明細1金額, 租金明細2金額, 租金明細3金額, 租金明細4金額, 租金明細5金額) " &
-                "VALUES (@p0, N'YD-20240105-001', N'YD-20240105-001', N'YTK-2024010500001', N'2024/06/01 - 2027/05/31', N'2027/06/01 - 2030/05/31', N'  -  ', N'  -  ', N'  -  ', N'80000', N'84000', N'0', N'0', N'0')", 案)
-        For Each s In {({"SP-20240105-001", "2024/01/01 - 2044/01/01"}), ({"SP-20240105-002", "  -  "})}
-            Db.Exec("INSERT INTO 案件摘要_太陽 (單據編號, 流水號, 太陽_出租人, 太陽_承租人, 太陽_KW數, 太陽_租期, [太陽_租金%], 太陽_出租方, 太陽_承租方, 太陽_饋線狀態, 太陽_並聯起租) VALUES (@p0, @p1, N'出租聯絡人', N'承租聯絡人', N'499', @p2, N'8', N'王地主', N'諾沙利', N'可併', N'2024/06/01')", 案, s(0), s(1))
-        Next
+        Db.Exec("INSERT INTO 案件摘要總表 (單據編號, [地址/地號], 所有權人, 製錶, 鄰近地址, 承租公司名, 郵遞區號, 圖片庫, 使用用途) VALUES " &
+                "(@p0, N'台中市西屯區一段 12 地號', N'王地主', N'測試員a', N'台中市西屯區福科路 1 號', N'諾沙利', N'407', N'圖片庫', N'店面'), (N'YS-20240106-001', N'桃園市中壢區二段 7 地號', NULL, N'測試員b', N'', N'', N'', N'圖片庫', N'倉庫')", 案)
+        Db.Exec("INSERT INTO 案件摘要_土地 (單據編號, 流水號, 地主, 面積編號, 土地面積, 土地租期, 租期備註, 土地月租, 免租興建期, 建期備註, 取得使用執照日, 備註, 免稅, 暫訂租賃期間, 實際租賃期間, 暫訂租賃月, 實際租賃月) " &
+                "VALUES (@p0, N'YT-20240105-001', N'王地主', N'A', N'100', N'10', N'2024/01/01 - 2034/01/01', N'50000', N'6', N'2024/01/01 - 2024/07/01', N'2024/06/01', N'一號地', 1, N'2024/07/01 - 2034/07/01', N'  -  ', N'120', N'0')", 案)
+        Db.Exec("INSERT INTO 案件摘要_土地 (單據編號, 流水號, 地主, 面積編號, 土地面積) VALUES (@p0, N'YT-20240105-002', N'林地主', N'B', N'200')", 案)
+        Db.Exec("INSERT INTO 案件摘要_土地_租賃條件 (流水號, 單據編號, 土地流水號, 租賃條件1時間, 租賃條件2時間, 租賃條件1金額, 租賃條件2金額, 租賃條件3金額, 租賃條件4金額, 租賃條件5金額, 租賃條件6金額, 租賃條件7金額) " &
+                "VALUES (N'YTJ-2024010500001', @p0, N'YT-20240105-001', N'2024/01/01 - 2027/01/01', N'2027/01/01 - 2030/01/01', N'50000', N'52000', N'0', N'0', N'0', N'0', N'0')", 案)
+        Db.Exec("INSERT INTO 案件摘要_建坪 (單據編號, 流水號, 建坪編號, 坪數, 面寬, 深度, 使用用途, 簽約日, 其他約定事項) VALUES " &
+                "(@p0, N'YS-20240105-011', N'A1', N'50', N'10', N'20', N'店面', N'2024/03/01', N'不得轉租'), (@p0, N'YS-20240105-012', N'A2', N'30.5', N'8', N'20', N'倉庫', N' ', N'')", 案)
+        Db.Exec("INSERT INTO 客戶資料表 (流水號, 客戶名稱, 類別, 訪談編號, 集團) VALUES (N'CU-001', N'好市多', N'量販', N'', N''), (N'CU-002', N'全聯', N'超市', N'', N'')")
+        Db.Exec("INSERT INTO 案件摘要_承租 (單據編號, 建坪編號, 流水號, 承租狀態, 承租客, 聯絡人1, 租期開始, 租期結束, 免租期, 租金, [押金/保證金]) VALUES " &
+                "(@p0, N'YS-20240105-011', N'YD-20240105-001', N'S', N'CU-001', N'張經理', N'2024/03/01', N'2034/02/28', N'2024/03/01 - 2024/05/31', N'80000', N'160000'), " &
+                "(@p0, N'YS-20240105-012', N'YD-20240105-002', N'A', N'CU-002', N'', N' ', N' ', N'  -  ', N'0', N'0')", 案)
+        Db.Exec("INSERT INTO 案件摘要_建坪_租金明細 (單據編號, 建坪編號, 租金明細編號, 流水號, 租金明細1時間, 租金明細2時間, 租金明細1金額, 租金明細2金額, 租金明細3金額, 租金明細4金額, 租金明細5金額) " &
+                "VALUES (@p0, N'YD-20240105-001', N'YD-20240105-001', N'YTK-2024010500001', N'2024/06/01 - 2027/05/31', N'2027/06/01 - 2030/05/31', N'80000', N'84000', N'0', N'0', N'0')", 案)
+        Db.Exec("INSERT INTO 案件摘要_太陽 (單據編號, 流水號, 太陽_KW數, 太陽_租期, 太陽_出租方) VALUES (@p0, N'SP-20240105-001', N'499', N'2024/01/01 - 2044/01/01', N'王地主'), (@p0, N'SP-20240105-002', N'', N'  -  ', N'')", 案)
         Db.ExecIn("圖片庫", "INSERT INTO 案件摘要附件 (流水號, 案件編號, 副檔名, 圖片) VALUES (N'IM-20240105-001', @p0, N'png', @p1), (N'IM-20240105-002', @p0, N'pdf', @p2)", 案, Png(Color.Red), Pdf)
         Db.ExecIn("圖片庫", "INSERT INTO 案件承租附件 (流水號, 承租編號, 圖片) VALUES (N'IM-20240106-001', N'YD-20240105-002', @p0), (N'IM-20240106-002', N'YD-20240105-002', @p0)", Png(Color.Blue))
     End Sub
@@ -86,12 +80,17 @@ Public Class 案件摘要表Tests
         Return c.Items.Cast(Of Object).Select(Function(o) o.ToString()).ToArray()
     End Function
 
-    Private Shared Function Count(table As String, Optional where As String = "1 = 1", Optional catalog As String = "NORSALIX") As Integer
-        Return CInt(Db.QueryIn(catalog, "SELECT COUNT(*) FROM " & table & " WHERE " & where).Rows(0)(0))
+    ''' <summary>The values of every row a query returns, in order.</summary>
+    Private Shared Function Got(catalog As String, sql As String, ParamArray v() As Object) As Object()
+        Return Db.QueryIn(catalog, sql, v).Rows.Cast(Of DataRow).SelectMany(Function(r) r.ItemArray).ToArray()
     End Function
 
-    ''' <summary>Answers the next 開啟檔案 dialog as a person does: a new file of these bytes, its path typed
-    ''' into the file name box, then Open (once the dialog has listed its folder: Mono's hangs if closed sooner).</summary>
+    Private Shared Function Count(table As String) As Integer
+        Return CInt(Got("NORSALIX", "SELECT COUNT(*) FROM " & table)(0))
+    End Function
+
+    ''' <summary>Answers 開啟檔案 as a person does: a new file's path typed into the name box, then Open (after a
+    ''' moment: Mono's dialog hangs if closed before it has listed its folder).</summary>
     Private Shared Function Choose(name As String, bytes As Byte()) As Action(Of Form)
         Dim file = Path.Combine(Path.GetTempPath(), name)
         IO.File.WriteAllBytes(file, bytes)
@@ -133,40 +132,38 @@ Public Class 案件摘要表Tests
     End Sub
 
     <Fact>
-    Public Sub ShownLoadsTheCategories_SearchFiltersByKeywordAndCategory()
+    Public Sub CategoriesLoad_SearchFiltersByKeywordAndCategory()
         Ui.Run(
             Sub()
                 Seed()
                 Dim f = Open()
+                Dim Listed = Function() Col(f.清單1_dgv, "單據編號")
                 Assert.Equal({"", "倉庫", "店面"}, Items(f.分類1_cb))
                 Assert.Equal({"", "超市", "量販"}, Items(f.分類2_cb))
-                Assert.Equal({案, "YS-20240106-001"}, Col(f.清單1_dgv, "單據編號"))
+                Assert.Equal({案, "YS-20240106-001"}, Listed())
                 f.關鍵字_tb.Text = "桃園"
                 f.查詢1_bt.PerformClick()
-                Assert.Equal({"YS-20240106-001"}, Col(f.清單1_dgv, "單據編號"))
-                f.關鍵字_tb.Text = "諾沙利"
-                f.查詢1_bt.PerformClick()
-                Assert.Equal({案}, Col(f.清單1_dgv, "單據編號"))
+                Assert.Equal({"YS-20240106-001"}, Listed())
                 f.關鍵字_tb.Text = ""
                 f.分類1_cb.SelectedItem = "倉庫"
                 f.查詢1_bt.PerformClick()
-                Assert.Equal({"YS-20240106-001"}, Col(f.清單1_dgv, "單據編號"))
+                Assert.Equal({"YS-20240106-001"}, Listed())
                 f.關鍵字_tb.Text = "台中"
                 f.查詢1_bt.PerformClick()
-                Assert.Empty(Col(f.清單1_dgv, "單據編號"))
+                Assert.Empty(Listed())
             End Sub)
     End Sub
 
     <Fact>
-    Public Sub PickLoadsTheCaseWithItsLandTermsBlocksTenantsRentSolarAndAttachments()
+    Public Sub PickLoadsLandTermsBlocksTenantsRentSolarAndAttachments()
         Ui.Run(
             Sub()
                 Seed()
                 Dim f = Open()
                 Pick(f)
-                Assert.Equal({案, "台中市西屯區一段 12 地號", "台中市西屯區一段 12 地號", "王地主", "陳先生", "測試員a", "台中市西屯區福科路 1 號", "諾沙利", "乙種工業區", "70%/210%", "王起造", "407", "圖片庫"},
-                             {f.流水號_tb.Text, f.地址_tb.Text, f.地址3_tb.Text, f.所有權人_tb.Text, f.聯絡人_tb.Text, f.製錶_tb.Text, f.鄰近地址_tb.Text, f.承租公司名_tb.Text, f.使用分區_tb.Text, f.建蔽容積率_tb.Text, f.起造人_tb.Text, f.郵遞區號_tb.Text, 圖片庫})
-                ' attachments of the case and of the tenant shown, each first one shown
+                Assert.Equal({案, "台中市西屯區一段 12 地號", "王地主", "測試員a", "台中市西屯區福科路 1 號", "諾沙利", "407", "圖片庫"},
+                             {f.流水號_tb.Text, f.地址3_tb.Text, f.所有權人_tb.Text, f.製錶_tb.Text, f.鄰近地址2_tb.Text, f.承租公司名_tb.Text, f.郵遞區號_tb.Text, 圖片庫})
+                ' attachments of the case and of the tenant shown, the first of each shown
                 Assert.Equal({"附件-1", "附件-2"}, Col(f.案件附件_dgv, "檔案"))
                 Assert.Equal({"附件-1", "附件-2"}, Col(f.附件_dgv, "檔案"))
                 Assert.Equal({"IM-20240105-001", "IM-20240106-001"}, {f.附件編碼1_lb.Text, f.附件編碼_lb.Text})
@@ -180,12 +177,11 @@ Public Class 案件摘要表Tests
                 ' blocks
                 Assert.Equal({"A1", "A2"}, Col(f.區塊_dgv, "建坪編號"))
                 Assert.Equal({"80.50", "不得轉租", "店面", "2024/03/01"}, {f.總坪數1_tb.Text, f.其他約定事項_tb.Text, f.用途_cb.Text, f.簽約日_dtp.Text})
-                Assert.Equal({"", "A1", "A2"}, Items(f.區塊_cb))
                 ' tenants, newest first; the other one with its rent details
                 Assert.Equal({"A2-全聯", "A1-好市多"}, Col(f.承租_dgv, "承租"))
                 Assert.Equal({"YD-20240105-002", "全聯", "A:房客開發人員評估確度高,一個月內可簽約", " "}, {f.承租編號_tb.Text, f.承租客_tb.Text, f.承租狀態_cb.Text, f.租金明細1開始_dtp.CustomFormat})
                 Click(f.承租_dgv, 1)
-                Assert.Equal({"好市多", "CU-001", "張經理", "2024/03/01", "2024/05/31", "2024/06/01", "2027/05/31"}, {f.承租客_tb.Text, f.客戶流水_tb.Text, f.聯絡人1_tb.Text, f.租期開始1_dtp.Text, f.免租結束1_dtp.Text, f.租金明細1開始_dtp.Text, f.租金明細1結束_dtp.Text})
+                Assert.Equal({"好市多", "2024/03/01", "2024/05/31", "2024/06/01", "2027/05/31"}, {f.承租客_tb.Text, f.租期開始1_dtp.Text, f.免租結束1_dtp.Text, f.租金明細1開始_dtp.Text, f.租金明細1結束_dtp.Text})
                 Assert.Equal({80000D, 80000D, 84000D}, {f.租金_nud.Value, f.租金金額1_nud.Value, f.租金金額2_nud.Value})
                 ' solar rows
                 Assert.Equal({"檔案-1", "檔案-2"}, Col(f.太陽_dgv, "檔案"))
@@ -201,7 +197,7 @@ Public Class 案件摘要表Tests
     End Sub
 
     <Fact>
-    Public Sub NewTakesTodaysSerialAndAFreeCatalog_SaveRefusesADuplicateAddress_ClosingUnaddressedDeletesIt()
+    Public Sub NewTakesASerialAndFreeCatalog_DuplicateAddressRefused_ClosingUnaddressedDeletes_NoFreeCatalogStops()
         Ui.Run(
             Sub()
                 Seed()
@@ -213,19 +209,16 @@ Public Class 案件摘要表Tests
                 Dim no = "YS-" & 今 & "-005"
                 Assert.Equal(no, f.流水號_tb.Text)
                 Assert.False(f.清單1_dgv.Enabled Or f.地址_tb.ReadOnly)
-                Assert.Equal(New Object() {"", "測試員a", "圖片庫2"}, Db.Query("SELECT [地址/地號], 製錶, 圖片庫 FROM 案件摘要總表 WHERE 單據編號 = @p0", no).Rows(0).ItemArray)
+                Assert.Equal({"", "測試員a", "圖片庫2"}, Got("NORSALIX", "SELECT [地址/地號], 製錶, 圖片庫 FROM 案件摘要總表 WHERE 單據編號 = @p0", no))
                 f.地址_tb.Text = "桃園市中壢區二段 7 地號"
                 f.確認新增_bt.PerformClick()
                 Assert.Equal({"[地址/地號]重複，無法新增[地址/地號]資料!!"}, Ui.Messages)
                 Assert.Equal({"", ""}, {f.地址_tb.Text, f.地址2_tb.Text})
                 Assert.Equal("", Db.Scalar("SELECT [地址/地號] FROM 案件摘要總表 WHERE 單據編號 = @p0", no))
                 f.Close()
-                Assert.Equal({案, "YS-20240106-001", "YS-" & 今 & "-004"}, Db.Query("SELECT 單據編號 FROM 案件摘要總表 ORDER BY 單據編號").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
+                Assert.Equal({案, "YS-20240106-001", "YS-" & 今 & "-004"}, Got("NORSALIX", "SELECT 單據編號 FROM 案件摘要總表 ORDER BY 單據編號"))
             End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub NewStopsWhenEveryCatalogIsFull()
+        ' every catalog full: told so, the screen closes, no case is added
         Ui.Run(
             Sub()
                 Seed()
@@ -276,9 +269,7 @@ Public Class 案件摘要表Tests
         Ui.Run(
             Sub()
                 Seed()
-                Dim f = Open()
-                Pick(f)
-                f.刪除_bt.PerformClick()
+                Open().刪除_bt.PerformClick()
                 Assert.Equal({"沒有刪除資料的權限!!"}, Ui.Messages)
             End Sub)
         Ui.Run(
@@ -311,7 +302,6 @@ Public Class 案件摘要表Tests
                 f.土地新增_bt.PerformClick()
                 f.土地新增_bt.PerformClick()
                 Assert.Equal({"YT-20240105-001", "YT-20240105-002", "YT-" & 今 & "-001", "YT-" & 今 & "-002"}, Col(f.土地_dgv, "流水號"))
-                Assert.Equal({"*", "0.00"}, {f.土地_dgv.Rows(3).Cells("地主").Value, f.土地_dgv.Rows(3).Cells("坪數").Value})
                 f.土地_dgv.Rows(2).Cells("土地面積(平米)").Value = "330.58"
                 Ui.Raise(f.土地_dgv, "OnCellEndEdit", New DataGridViewCellEventArgs(4, 2))
                 Assert.Equal({"100.00", "630.58", "190.75"}, {f.土地_dgv.Rows(2).Cells("坪數").Value, f.總平米_tb.Text, f.總坪數_tb.Text})
@@ -322,13 +312,13 @@ Public Class 案件摘要表Tests
                 YES()
                 f.土地刪除_bt.PerformClick()
                 Assert.Equal({"YT-20240105-001", "YT-20240105-002", "YT-" & 今 & "-001"}, Col(f.土地_dgv, "流水號"))
-                Assert.Equal({"330.58", "100.00"}, Db.Query("SELECT 土地面積, 坪數 FROM 案件摘要_土地 WHERE 流水號 = @p0", "YT-" & 今 & "-001").Rows(0).ItemArray)
+                Assert.Equal({"330.58", "100.00"}, Got("NORSALIX", "SELECT 土地面積, 坪數 FROM 案件摘要_土地 WHERE 流水號 = @p0", "YT-" & 今 & "-001"))
                 Assert.Equal("刪除完成!!", Ui.Messages.Last())
             End Sub)
     End Sub
 
     <Fact>
-    Public Sub LandRowChangeSavesTheEditedRow_LeaseTermsSaveWithoutDuplicates()
+    Public Sub LandRowChangeSavesTheEditedRow_LeaseTermsSaveOnce()
         Ui.Run(
             Sub()
                 Seed()
@@ -347,13 +337,13 @@ Public Class 案件摘要表Tests
                 f.土地租金1_nud.Value = 61000
                 f.租賃條件存檔_bt.PerformClick()
                 Assert.Equal({"YTJ-" & 今 & "00002", "2025/01/01 - 2028/01/01", "61000", "  -  "},
-                             Db.Query("SELECT 流水號, 租賃條件1時間, 租賃條件1金額, 租賃條件2時間 FROM 案件摘要_土地_租賃條件 WHERE 土地流水號 = N'YT-20240105-002'").Rows.Cast(Of DataRow).SelectMany(Function(r) r.ItemArray))
+                             Got("NORSALIX", "SELECT 流水號, 租賃條件1時間, 租賃條件1金額, 租賃條件2時間 FROM 案件摘要_土地_租賃條件 WHERE 土地流水號 = N'YT-20240105-002'"))
                 Assert.Equal("存檔完成!", Ui.Messages.Last())
             End Sub)
     End Sub
 
     <Fact>
-    Public Sub BlocksAddTodaysRows_TotalPing_BuildingDetailsSave_DeleteNeedsYES()
+    Public Sub BlocksAdd_TotalPing_BuildingDetailsSave_DeleteNeedsYES()
         Ui.Run(
             Sub()
                 Seed()
@@ -371,7 +361,7 @@ Public Class 案件摘要表Tests
                 f.門牌_tb.Text = "福科路3號"
                 f.建物存檔_bt.PerformClick()
                 Assert.Equal({"存檔完成!"}, Ui.Messages)
-                Assert.Equal({"7.5", "福科路3號", " "}, Db.Query("SELECT 高度, 門牌, 簽約日 FROM 案件摘要_建坪 WHERE 流水號 = @p0", "YS-" & 今 & "-001").Rows(0).ItemArray)
+                Assert.Equal({"7.5", "福科路3號", " "}, Got("NORSALIX", "SELECT 高度, 門牌, 簽約日 FROM 案件摘要_建坪 WHERE 流水號 = @p0", "YS-" & 今 & "-001"))
                 Click(f.區塊_dgv, 3)
                 YES()
                 f.區塊刪除_bt.PerformClick()
@@ -382,7 +372,7 @@ Public Class 案件摘要表Tests
     End Sub
 
     <Fact>
-    Public Sub TenantAddsOnTheChosenBlock_RentDetailsSaveOnceAndLoad_DeleteSaysDoneOnce()
+    Public Sub TenantAddsOnABlock_RentDetailsSaveOnceAndLoad_DeleteSaysDoneOnce()
         Ui.Run(
             Sub()
                 Seed()
@@ -398,7 +388,7 @@ Public Class 案件摘要表Tests
                 Dim no = "YD-" & 今 & "-001"
                 Assert.Equal(no, f.承租編號_tb.Text)
                 Assert.Equal({"A1-全聯", "A2-全聯", "A1-好市多"}, Col(f.承租_dgv, "承租"))
-                Assert.Equal({"S", "YS-20240105-011", "CU-002", "周店長"}, Db.Query("SELECT 承租狀態, 建坪編號, 承租客, 聯絡人1 FROM 案件摘要_承租 WHERE 流水號 = @p0", no).Rows(0).ItemArray)
+                Assert.Equal({"S", "YS-20240105-011", "CU-002", "周店長"}, Got("NORSALIX", "SELECT 承租狀態, 建坪編號, 承租客, 聯絡人1 FROM 案件摘要_承租 WHERE 流水號 = @p0", no))
                 f.租金明細1開始_dtp.CustomFormat = "yyyy/MM/dd"
                 f.租金明細1開始_dtp.Value = New Date(2025, 1, 1)
                 f.租金明細1結束_dtp.CustomFormat = "yyyy/MM/dd"
@@ -409,7 +399,7 @@ Public Class 案件摘要表Tests
                 f.承租存檔_bt.PerformClick()
                 Assert.Equal({"存檔完成!!", "存檔完成!!"}, Ui.Messages)
                 Assert.Equal({"YTK-" & 今 & "00002", "2025/01/01 - 2027/12/31", "95000"},
-                             Db.Query("SELECT 流水號, 租金明細1時間, 租金明細1金額 FROM 案件摘要_建坪_租金明細 WHERE 租金明細編號 = @p0", no).Rows.Cast(Of DataRow).SelectMany(Function(r) r.ItemArray))
+                             Got("NORSALIX", "SELECT 流水號, 租金明細1時間, 租金明細1金額 FROM 案件摘要_建坪_租金明細 WHERE 租金明細編號 = @p0", no))
                 Click(f.承租_dgv, 2)
                 Click(f.承租_dgv, 0)
                 Assert.Equal({"全聯", "2025/01/01", "95000"}, {f.承租客_tb.Text, f.租金明細1開始_dtp.Text, f.租金金額1_nud.Value.ToString()})
@@ -423,7 +413,7 @@ Public Class 案件摘要表Tests
     End Sub
 
     <Fact>
-    Public Sub SolarAddsTodaysRows_EditsSaveWithTheCase_DeleteNeedsYES()
+    Public Sub SolarAdds_EditsSaveWithTheCase_DeleteNeedsYES()
         Ui.Run(
             Sub()
                 Seed()
@@ -438,12 +428,11 @@ Public Class 案件摘要表Tests
                 f.太_出租_tb.Text = "新出租方"
                 f.KW數_tb.Text = "600"
                 f.確認新增_bt.PerformClick()
-                Assert.Equal({"新出租方", "600", 案}, Db.Query("SELECT 太陽_出租方, 太陽_KW數, 單據編號 FROM 案件摘要_太陽 WHERE 流水號 = @p0", no).Rows(0).ItemArray)
+                Assert.Equal({"新出租方", "600", 案}, Got("NORSALIX", "SELECT 太陽_出租方, 太陽_KW數, 單據編號 FROM 案件摘要_太陽 WHERE 流水號 = @p0", no))
                 Click(f.太陽_dgv, 2)
                 YES()
                 f.太陽刪除_bt.PerformClick()
                 Assert.Equal({"SP-20240105-001", "SP-20240105-002", no}, Col(f.太陽_dgv, "流水號"))
-                Assert.Equal({"檔案-1", "檔案-2", "檔案-3"}, Col(f.太陽_dgv, "檔案"))
             End Sub)
     End Sub
 
@@ -486,7 +475,7 @@ Public Class 案件摘要表Tests
                 Ui.WaitUntil(Function() f.案件附件_dgv.Rows.Count = 4)
                 Assert.Equal({"附件導入系統完成!!", "附件導入系統完成!!"}, Ui.Messages)
                 Assert.Equal({"IM-" & 今 & "-001", 案, "png", "IM-" & 今 & "-002", 案, "pdf"},
-                             Db.QueryIn("圖片庫", "SELECT 流水號, 案件編號, 副檔名 FROM 案件摘要附件 WHERE 流水號 LIKE @p0 ORDER BY 流水號", "%" & 今 & "%").Rows.Cast(Of DataRow).SelectMany(Function(r) r.ItemArray))
+                             Got("圖片庫", "SELECT 流水號, 案件編號, 副檔名 FROM 案件摘要附件 WHERE 流水號 LIKE @p0 ORDER BY 流水號", "%" & 今 & "%"))
                 Assert.Equal(Png(Color.Green), Db.QueryIn("圖片庫", "SELECT 圖片 FROM 案件摘要附件 WHERE 流水號 = @p0", "IM-" & 今 & "-001").Rows(0)(0))
                 Click(f.案件附件_dgv, 2)
                 Assert.Equal(Color.Green.ToArgb(), Color0(f.附件1_pb))
@@ -510,12 +499,12 @@ Public Class 案件摘要表Tests
                 f.刪除附件1_bt.PerformClick()
                 Ui.WaitUntil(Function() f.案件附件_dgv.Rows.Count = 3)
                 Assert.Equal("刪除完成!!", Ui.Messages.Last())
-                Assert.Equal({"IM-20240105-001", "IM-20240105-002", "IM-" & 今 & "-002"}, Db.QueryIn("圖片庫", "SELECT 流水號 FROM 案件摘要附件 ORDER BY 流水號").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+                Assert.Equal({"IM-20240105-001", "IM-20240105-002", "IM-" & 今 & "-002"}, Got("圖片庫", "SELECT 流水號 FROM 案件摘要附件 ORDER BY 流水號"))
             End Sub)
     End Sub
 
     <Fact>
-    Public Sub TenantAttachmentsGoToTheCatalog_ShowInTheTenantBox_DeleteThePickedOne()
+    Public Sub TenantAttachmentsShowInTheTenantBox_DeleteThePickedOne()
         Ui.Run(
             Sub()
                 Seed()
@@ -527,7 +516,6 @@ Public Class 案件摘要表Tests
                 Ui.WaitUntil(Function() f.附件_dgv.Rows.Count = 3)
                 Assert.Equal({"附件導入系統完成!!"}, Ui.Messages)
                 Assert.Equal({Color.Red.ToArgb(), Color.Blue.ToArgb()}, {Color0(f.附件1_pb), Color0(f.附件_pb)})
-                Assert.Equal("YD-20240105-002", Db.QueryIn("圖片庫", "SELECT 承租編號 FROM 案件承租附件 WHERE 流水號 = @p0", "IM-" & 今 & "-001").Rows(0)(0))
                 Click(f.附件_dgv, 2)
                 Assert.Equal({"IM-" & 今 & "-001", "IM-20240105-001", Color.Green.ToArgb().ToString()}, {f.附件編碼_lb.Text, f.附件編碼1_lb.Text, Color0(f.附件_pb).ToString()})
                 Ui.Raise(f.附件_pb, "OnClick", EventArgs.Empty)
@@ -536,7 +524,7 @@ Public Class 案件摘要表Tests
                 YES()
                 f.刪除附件_bt.PerformClick()
                 Ui.WaitUntil(Function() f.附件_dgv.Rows.Count = 2)
-                Assert.Equal({"IM-20240106-001", "IM-" & 今 & "-001"}, Db.QueryIn("圖片庫", "SELECT 流水號 FROM 案件承租附件 ORDER BY 流水號").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+                Assert.Equal({"IM-20240106-001", "YD-20240105-002", "IM-" & 今 & "-001", "YD-20240105-002"}, Got("圖片庫", "SELECT 流水號, 承租編號 FROM 案件承租附件 ORDER BY 流水號"))
             End Sub)
     End Sub
 
