@@ -260,8 +260,9 @@ Module SQL_人事系統管理
                        萬年曆 ON 人事請假單.日期 = 萬年曆.日期 INNER JOIN
                        使用者權限管理表 ON 人事請假單.員工編號 = 使用者權限管理表.帳號
                 WHERE (人事請假單.請假類別 NOT LIKE N'國定假日') AND (人事請假單.請假類別 NOT LIKE N'未到') AND 
-                      (人事請假單.請假類別 NOT LIKE N'離職')  AND (人事請假單.員工編號 LIKE N'" & PA & "')
+                      (人事請假單.請假類別 NOT LIKE N'離職')  AND (人事請假單.員工編號 LIKE N'" & PA & "') AND (人事請假單.日期 LIKE @年月)
                 ORDER BY 使用者權限管理表.姓名, 人事請假單.日期 DESC"
+        參數("@年月", PA1 & "/" & PA2 & "%")
         CmdSet_For_DGV()
     End Sub
     Friend Sub SQL_休假申請明細_刪除()

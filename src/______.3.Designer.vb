@@ -152,7 +152,7 @@ Partial Class 休假歷史紀錄
         '
         Me.請假類別_cb.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.請假類別_cb.FormattingEnabled = True
-        Me.請假類別_cb.Items.AddRange(New Object() {"特休", "病假", "婚嫁", "喪假", "事假"})
+        Me.請假類別_cb.Items.AddRange(New Object() {"特休", "病假", "婚假", "喪假", "事假"})
         Me.請假類別_cb.Location = New System.Drawing.Point(375, 29)
         Me.請假類別_cb.Name = "請假類別_cb"
         Me.請假類別_cb.Size = New System.Drawing.Size(71, 24)

@@ -82,9 +82,9 @@ Public Class 休假歷史紀錄
         月清單_DGV.ColumnHeadersHeight = 40
         月清單_DGV.AllowUserToAddRows = False
 
-        ' Only PA is set here. PA1 and PA2 keep whatever the last caller left: the year and month
-        ' from Load, the date from Set_假期統計, or the image number from the picture lookup.
         PA = 員工編號_tb.Text
+        PA1 = 年份_cb.Text
+        PA2 = 月份_cb.Text
 
         SQL_休假清單()
 

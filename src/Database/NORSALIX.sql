@@ -21,6 +21,13 @@ CREATE TABLE 使用者權限管理表 (
     ID卡號 nvarchar(20),
     NAS帳號 nvarchar(50),
     NAS密碼 nvarchar(50),
+    月薪 int,
+    時薪 int,
+    主管加級 int,
+    職務加級 int,
+    勞保費 int,
+    健保費 int,
+    到職日 nvarchar(20),
     CC01 bit NOT NULL DEFAULT 0,
     CC02 bit NOT NULL DEFAULT 0,
     CC03 bit NOT NULL DEFAULT 0,
@@ -604,4 +611,34 @@ CREATE TABLE 文件資料庫管理 (
 )
 GO
 INSERT INTO 文件資料庫管理 (文件資料庫) VALUES (N'圖片庫')
+GO
+
+-- 休假歷史紀錄 / 到離職管理 (#12)：人事請假單 (日期 yyyy/MM/dd)，萬年曆 (月份畫面所接的日曆，每日一列：
+-- 日期 yyyy/MM/dd、星期 如 星期六)，年份清單 (年份下拉)。請假附件在圖片資料庫的 請假圖片庫。
+CREATE TABLE 人事請假單 (
+    員工編號 nvarchar(50),
+    日期 nvarchar(10),
+    請假類別 nvarchar(20),
+    事由 nvarchar(500),
+    是否生效 nvarchar(20),
+    核准人 nvarchar(50),
+    核准日期 nvarchar(20),
+    圖片資料庫 nvarchar(50),
+    圖片編號 nvarchar(50),
+    申請時數 nvarchar(10),
+    申請時間 nvarchar(20)
+)
+GO
+
+CREATE TABLE 萬年曆 (
+    日期 nvarchar(10),
+    星期 nvarchar(10)
+)
+GO
+
+CREATE TABLE 年份清單 (
+    年份 nvarchar(4)
+)
+GO
+INSERT INTO 年份清單 (年份) VALUES (N'2019'), (N'2020'), (N'2021'), (N'2022'), (N'2023'), (N'2024'), (N'2025'), (N'2026'), (N'2027'), (N'2028'), (N'2029'), (N'2030')
 GO
