@@ -119,10 +119,12 @@ Partial Public Class NORSALIX
     End Sub
 
     Private Sub 休假歷史紀錄_Click(sender As Object, e As EventArgs) Handles 休假歷史紀錄_tsm.Click, 休假歷史紀錄_bt.Click
+        休假歷史紀錄.MdiParent = Me
         休假歷史紀錄.Show()
     End Sub
 
     Private Sub 到離職管理_Click(sender As Object, e As EventArgs) Handles 到離職管理_tsm.Click, 到離職管理_bt.Click
+        到離職管理.MdiParent = Me
         到離職管理.Show()
     End Sub
 

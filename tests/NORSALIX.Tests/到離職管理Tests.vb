@@ -78,10 +78,12 @@ Public Class 到離職管理Tests
                End Sub)
         Ui.Run(Sub()
                    資料()
-                   ' The main window offers the screen only with CC(16); its handler shows the default instance.
-                   Assert.False(Session.LogIn("B01", "05").到離職管理_bt.Enabled)
-                   MyProject.Forms.到離職管理.Show()
+                   ' The main window offers the screen only with CC(16); opened here as its handler opens it.
+                   Dim main = Session.LogIn("B01", "05")
+                   Assert.False(main.到離職管理_bt.Enabled)
                    Dim f = MyProject.Forms.到離職管理
+                   f.MdiParent = main
+                   f.Show()
                    Assert.Equal({"A01", "A02", "B01"}, 欄(f.人員_dgv, "帳號"))
                    Assert.False(f.人員_dgv.Enabled)
                    Assert.Equal({"測試員B01", "B01"}, {f.申請人_tb.Text, f.員工編號_tb.Text})
