@@ -103,4 +103,8 @@ Partial Public Class NORSALIX
         案件摘要表.Show()
     End Sub
 
+    Private Sub 報修單_Click(sender As Object, e As EventArgs) Handles 報修單_tsm.Click, 報修單_bt.Click
+        報修單.Show()
+    End Sub
+
 End Class

@@ -365,8 +365,8 @@ Public Class 報修單
         If answer = DialogResult.Yes Then
             ' The status changes only when the user answers Yes.
             SQL_案件管理系統.SQL_報修單_修改狀態(報修單號_tb.Text)
+            MsgBox("存檔完畢!")
         End If
-        MsgBox("存檔完畢!")
         Set_清單()
 
     End Sub
@@ -450,8 +450,8 @@ Public Class 報修單
         xlBook.Close(False)
         If System.Runtime.InteropServices.Marshal.IsComObject(xlSheet) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
         If System.Runtime.InteropServices.Marshal.IsComObject(xlBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
-        If System.Runtime.InteropServices.Marshal.IsComObject(xlApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
         xlApp.Quit()
+        If System.Runtime.InteropServices.Marshal.IsComObject(xlApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
         xlSheet = Nothing
         xlBook = Nothing
         xlApp = Nothing

@@ -605,3 +605,23 @@ CREATE TABLE 文件資料庫管理 (
 GO
 INSERT INTO 文件資料庫管理 (文件資料庫) VALUES (N'圖片庫')
 GO
+
+-- 報修單 (#9)：報修單；日期欄存文字 (新增時報修日期、維修日期為 N' ')。鄰近地址、門牌、承租客的下拉讀 案件摘要總表、案件摘要_建坪、案件摘要_承租、客戶資料表 (#7)。
+CREATE TABLE 報修單 (
+    報修單號 nvarchar(50),
+    申請日期 nvarchar(50),
+    報修人 nvarchar(200),
+    報修日期 nvarchar(50),
+    連絡電話 nvarchar(50),
+    接洽人員 nvarchar(200),
+    承租客 nvarchar(200),
+    案場 nvarchar(200),
+    鄰近地址 nvarchar(200),
+    原因 nvarchar(4000),
+    維修日期 nvarchar(50),
+    維修狀況 nvarchar(4000),
+    維修人員 nvarchar(200),
+    單據狀態 nvarchar(50),
+    門牌 nvarchar(200)
+)
+GO
