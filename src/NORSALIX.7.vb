@@ -104,6 +104,14 @@ Partial Public Class NORSALIX
         案件摘要表.Show()
     End Sub
 
+    Private Sub 太陽能資訊表_Click(sender As Object, e As EventArgs) Handles 太陽能資訊表_tsm.Click, 太陽能資訊表_bt.Click
+        太陽能資訊表.Show()
+    End Sub
+
+    Private Sub 客戶資料轉移_Click(sender As Object, e As EventArgs) Handles 客戶資料轉移_tsm.Click, 客戶資料轉移_bt.Click
+        客戶資料轉移.Show()
+    End Sub
+
     Private Sub 報修單_Click(sender As Object, e As EventArgs) Handles 報修單_tsm.Click, 報修單_bt.Click
         報修單.Show()
     End Sub
