@@ -118,4 +118,8 @@ Partial Public Class NORSALIX
         客戶資料轉移.Show()
     End Sub
 
+    Private Sub 報修單_Click(sender As Object, e As EventArgs) Handles 報修單_tsm.Click, 報修單_bt.Click
+        報修單.Show()
+    End Sub
+
 End Class
