@@ -118,6 +118,10 @@ Partial Public Class NORSALIX
         客戶資料轉移.Show()
     End Sub
 
+    Private Sub 報修單_Click(sender As Object, e As EventArgs) Handles 報修單_tsm.Click, 報修單_bt.Click
+        報修單.Show()
+    End Sub
+
     Private Sub 休假歷史紀錄_Click(sender As Object, e As EventArgs) Handles 休假歷史紀錄_tsm.Click, 休假歷史紀錄_bt.Click
         休假歷史紀錄.MdiParent = Me
         休假歷史紀錄.Show()
