@@ -13,7 +13,8 @@ Public NotInheritable Class Ui
     Private Shared ReadOnly Answers As New Queue(Of Object)
     Private Shared ReadOnly Errors As New List(Of Exception)
     Private Shared ReadOnly Handled As New HashSet(Of Form)
-    Private Shared ReadOnly Marshal As Control = StartUiThread()
+    Private Shared Marshal As Control = StartUiThread()
+    Private Const TestTimeoutSeconds As Integer = 180
 
     Private Shared Function StartUiThread() As Control
         Dim ready As New ManualResetEventSlim()
@@ -46,7 +47,7 @@ Public NotInheritable Class Ui
     ''' <summary>Runs a test body on the UI thread after closing what the previous test left open.</summary>
     Public Shared Sub Run(body As Action)
         Dim failure As Exception = Nothing
-        Marshal.Invoke(New MethodInvoker(
+        Dim running = Marshal.BeginInvoke(New MethodInvoker(
             Sub()
                 Try
                     Reset()
@@ -57,6 +58,11 @@ Public NotInheritable Class Ui
                 End Try
                 Reset()
             End Sub))
+        If Not running.AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(TestTimeoutSeconds)) Then
+            ' The UI thread is stuck: leave it and give the next tests a new one.
+            Marshal = StartUiThread()
+            Throw New TimeoutException("test did not end in " & TestTimeoutSeconds & " s")
+        End If
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
