@@ -937,8 +937,6 @@ Partial Class NORSALIX
         '
         'NORSALIX
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1264, 761)
         Me.Controls.Add(Me.流程空間_p)
         Me.Controls.Add(Me.StatusStrip)
