@@ -84,7 +84,7 @@ Partial Public Class 太陽能資訊表
                 xlSheet.Cells(9 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_並聯起租").Value.ToString
                 ' Rows marked "獨" print landlord and address from the grid. All other rows print
                 ' the document number and the land number looked up by that number.
-                If 太陽_dgv.Rows(i).Cells("單據編號").Value.ToString <> "獨" Then
+                If Not 太陽_dgv.Rows(i).Cells("單據編號").Value.ToString.StartsWith("獨") Then
                     xlSheet.Cells(10 + 9 * i, 2) = "單據編號"
                     xlSheet.Cells(10 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("單據編號").Value.ToString
                     xlSheet.Cells(11 + 9 * i, 2) = "地號"

@@ -220,7 +220,7 @@ Public Class 太陽能資訊表Tests
                 Dim At = Function(r As Integer, c As Integer) If(r <= cells.Length AndAlso c <= cells(r - 1).Length, cells(r - 1)(c - 1), "")
                 Assert.Equal("太陽能資訊", At(2, 2))
                 Dim 區塊 = Enumerable.Range(0, 5).Select(Function(i) At(4 + 9 * i, 5) & "|" & At(10 + 9 * i, 2) & "|" & At(10 + 9 * i, 5) & "|" & At(11 + 9 * i, 5)).ToArray()
-                Assert.Equal("台電|單據編號|獨-測試員u1|", 區塊(0))
+                Assert.Equal("台電|地主|陳地主|臺南市安南區海佃路1號", 區塊(0))
                 Assert.Contains("案一公司|單據編號|CS-20240101-001|海佃段100地號", 區塊)
                 Assert.Contains("案二公司|單據編號|CS-20240102-001|路竹段200地號", 區塊)
                 Assert.Equal({"2024/03/01 - 2044/02/29", "出租聯絡人"}, {At(7, 5), At(4, 12)})
