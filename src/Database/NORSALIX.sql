@@ -518,7 +518,6 @@ CREATE TABLE 案件摘要_建坪_租金明細 (
     建坪編號 nvarchar(50),
     租金明細編號 nvarchar(50),
     流水號 nvarchar(50),
-    租金明細流水號 nvarchar(50),
     租金明細內容 nvarchar(4000),
     編號 nvarchar(50),
     租金明細1時間 nvarchar(200),
