@@ -3,6 +3,7 @@
 sqlserver_start() {
     local data="$1" log="$1/sqlserver.log"
     mkdir -p "$data"
+    : >"$log"
     dotnet build -v q -nologo stubs/SqlServer -o "$ROOT/stubs/SqlServer/bin/out" >/dev/null || return 1
     dotnet "$ROOT/stubs/SqlServer/bin/out/SqlServer.dll" --port 0 --data "$data" --schema "$ROOT/src/Database" >"$log" 2>&1 &
     SQL_PID=$!
