@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports NORSALIX.My
 
 ''' <summary>FTP資料夾管理, opened from the main window's 系統執行檔版本管理 button (permission CC(4)).</summary>
@@ -26,8 +25,7 @@ Public Class FTP資料夾管理Tests
 
     ''' <summary>Clicks a grid row the way a person does: the grid's CellClick, which the form handles.</summary>
     Private Shared Sub Pick(f As FTP資料夾管理, row As Integer)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).
-            Invoke(f.資料夾清單_dgv, {New DataGridViewCellEventArgs(0, row)})
+        Ui.Raise(f.資料夾清單_dgv, "OnCellClick", New DataGridViewCellEventArgs(0, row))
     End Sub
 
     <Fact>

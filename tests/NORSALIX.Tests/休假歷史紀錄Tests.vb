@@ -1,7 +1,6 @@
 Imports System.Drawing
 Imports System.Globalization
 Imports System.IO
-Imports System.Reflection
 Imports NORSALIX.My
 Imports Excel = Microsoft.Office.Interop.Excel
 
@@ -75,7 +74,7 @@ Public Class 休假歷史紀錄Tests
     ''' <summary>A person's click on a grid row: the grid's own CellClick.</summary>
     Private Shared Sub 點選(g As DataGridView, 列 As Integer)
         Assert.True(列 >= 0)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(0, 列)})
+        Ui.Raise(g, "OnCellClick", New DataGridViewCellEventArgs(0, 列))
     End Sub
 
     Private Shared Sub 點選人員(f As 休假歷史紀錄, 帳號 As String)

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports NORSALIX.My
 
 ''' <summary>公函 (official letters), opened from the main window (公函 CC(81), 公函審核 CC(82)): the four
@@ -31,7 +30,7 @@ Public Class 公函Tests
     Private Shared Sub Pick(f As 公函, no As String)
         Dim row = Array.IndexOf(Listed(f), no)
         Assert.True(row >= 0, no & " not listed")
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.控制表_dgv, {New DataGridViewCellEventArgs(0, row)})
+        Ui.Raise(f.控制表_dgv, "OnCellClick", New DataGridViewCellEventArgs(0, row))
     End Sub
 
     Private Shared Function Row(no As String) As DataRow

@@ -1,6 +1,5 @@
 Imports System.Drawing
 Imports System.Globalization
-Imports System.Reflection
 Imports NORSALIX.My
 
 ''' <summary>到離職管理 (arrival and resignation, CC(16)), opened from the main window: staff (only oneself
@@ -55,7 +54,7 @@ Public Class 到離職管理Tests
     Private Shared Sub 點選(g As DataGridView, 名稱 As String, 值 As String)
         Dim 列 = Array.IndexOf(欄(g, 名稱), 值)
         Assert.True(列 >= 0, 值 & " not listed")
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(0, 列)})
+        Ui.Raise(g, "OnCellClick", New DataGridViewCellEventArgs(0, 列))
     End Sub
 
     Private Shared Function 請假單(員工編號 As String) As String()

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports NORSALIX.My
 
 ''' <summary>報修單 (repair orders), opened from the main window's 報修單 button or menu item: the list of
@@ -51,7 +50,7 @@ Public Class 報修單Tests
     Private Shared Sub Pick(f As 報修單, no As String)
         Dim row = Array.IndexOf(Listed(f), no)
         Assert.True(row >= 0, no & " not listed")
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.清單_dgv, {New DataGridViewCellEventArgs(0, row)})
+        Ui.Raise(f.清單_dgv, "OnCellClick", New DataGridViewCellEventArgs(0, row))
     End Sub
 
     Private Shared Function Row(no As String) As DataRow

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports NORSALIX.My
 Imports Excel = Microsoft.Office.Interop.Excel
 
@@ -37,7 +36,7 @@ Public Class 太陽能資訊表Tests
     ''' <summary>A person's click on the file's row: the grid's own CellClick.</summary>
     Private Shared Sub Pick(f As 太陽能資訊表, no As String)
         Dim row = f.太陽_dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("流水號").Value.ToString() = no).Index
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.太陽_dgv, {New DataGridViewCellEventArgs(1, row)})
+        Ui.Raise(f.太陽_dgv, "OnCellClick", New DataGridViewCellEventArgs(1, row))
     End Sub
 
     Private Shared Function Row(no As String) As DataRow

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports NORSALIX.My
 
 ''' <summary>客戶資料轉移, opened from the main window's button (permission CC(15)): its six grids, moving

@@ -1,5 +1,4 @@
 Imports System.Drawing
-Imports System.Reflection
 Imports NORSALIX.My
 
 ''' <summary>系統使用者管理: opened from the main window's button, driven through its own controls.</summary>
@@ -50,13 +49,12 @@ Public Class 系統使用者管理Tests
 
     ''' <summary>Clicks a user's row in the list, as the mouse does.</summary>
     Private Shared Sub 點選(f As 系統使用者管理, 帳號 As String)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).
-            Invoke(f.清單1_dgv, {New DataGridViewCellEventArgs(0, 列(f, 帳號))})
+        Ui.Raise(f.清單1_dgv, "OnCellClick", New DataGridViewCellEventArgs(0, 列(f, 帳號)))
     End Sub
 
     ''' <summary>Clicks a check box (CheckBox has no PerformClick): it toggles, then Click runs.</summary>
     Private Shared Sub 點(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+        Ui.Raise(c, "OnClick", EventArgs.Empty)
     End Sub
 
     Private Shared Function 勾選(f As 系統使用者管理) As Integer()

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports NORSALIX.My
 
 ''' <summary>系統組織架構設定, opened from the main window's button (permission CC(41)): titles and the
@@ -47,8 +46,7 @@ Public Class 系統組織架構設定Tests
 
     ''' <summary>A person's click (or double click) on a grid cell: the grid's own event, which the form handles.</summary>
     Private Shared Sub Click(g As DataGridView, row As Integer, Optional col As Integer = 0, Optional twice As Boolean = False)
-        GetType(DataGridView).GetMethod(If(twice, "OnCellDoubleClick", "OnCellClick"), BindingFlags.Instance Or BindingFlags.NonPublic).
-            Invoke(g, {New DataGridViewCellEventArgs(col, row)})
+        Ui.Raise(g, If(twice, "OnCellDoubleClick", "OnCellClick"), New DataGridViewCellEventArgs(col, row))
     End Sub
 
     <Fact>
