@@ -638,7 +638,7 @@ Partial Public Class 公函
         '
         '公函
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1180, 700)
         Me.Controls.Add(Me.QRCode2_pb)
@@ -689,6 +689,7 @@ Partial Public Class 公函
         Me.Controls.Add(Me.已過審_rb)
         Me.Controls.Add(Me.審核中的公函_rb)
         Me.Controls.Add(Me.已儲存的公函_rb)
+        Me.Font = New System.Drawing.Font("微軟正黑體", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
         Me.Name = "公函"
         Me.Text = "公函"
         CType(Me.控制表_dgv, System.ComponentModel.ISupportInitialize).EndInit()

@@ -1600,7 +1600,7 @@ Partial Class 系統使用者管理
         '
         '系統使用者管理
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 15.0!)
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1224, 852)
         Me.Controls.Add(Me.Panel1)
@@ -1647,6 +1647,7 @@ Partial Class 系統使用者管理
         Me.Controls.Add(Me.帳號_lb)
         Me.Controls.Add(Me.姓名_tb)
         Me.Controls.Add(Me.姓名_lb)
+        Me.Font = New System.Drawing.Font("微軟正黑體", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
         Me.Name = "系統使用者管理"
         Me.Text = "系統使用者管理"
         CType(Me.清單1_dgv, System.ComponentModel.ISupportInitialize).EndInit()
