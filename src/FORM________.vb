@@ -215,9 +215,9 @@ Partial Public Class 系統使用者管理
 
     Private Sub 職稱_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 職稱_cb.SelectedIndexChanged
 
+        Set_權限清單()
         職稱1_cb.SelectedIndex = 職稱_cb.SelectedIndex
         級別_cb.SelectedIndex = 職稱_cb.SelectedIndex
-        Set_權限清單()
         PA = 職稱_cb.Text
         SQL_系統使用者管理_組織帶入()
         PA = ""

@@ -182,6 +182,8 @@ Public Class 系統使用者管理Tests
                    f.帳號_tb.Text = "new"
                    f.密碼_tb.Text = "pw-new"
                    f.NAS帳號_tb.Text = "nas-new"
+                   f.職稱_cb.SelectedIndex = 0
+                   Assert.Equal({15, 19, 51}, 勾選(f))
                    f.職稱1_cb.SelectedIndex = 1
                    Assert.Equal({19, 42}, 勾選(f))
                    Ui.Answer(MsgBoxResult.No)
