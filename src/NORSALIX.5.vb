@@ -2,7 +2,7 @@ Partial Public Class NORSALIX
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Shown fires only on first display, so these checks are not re-run later in the session.
+    ''' Shown fires only on first display; a login after an idle logout runs it again from NORSALIX_VisibleChanged.
     ''' </summary>
     Private Sub NORSALIX_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         業務管理系統_tsm.Visible = CC(5)

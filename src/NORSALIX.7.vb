@@ -26,9 +26,13 @@ Partial Public Class NORSALIX
         End If
     End Sub
 
-    ''' <summary>重新登入後主視窗再顯示時，閒置計時重新開始。</summary>
+    ''' <summary>閒置登出後重新登入 (Timer2 仍在計時)：主視窗再顯示時，依新登入者重做標題 (Load) 與權限、閒置計時 (Shown)。</summary>
     Private Sub NORSALIX_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
-        If Visible Then 重登計時()
+        If Visible And Timer2.Enabled Then
+            Text = "NORSALIX"
+            NORSALIX_Load(sender, e)
+            NORSALIX_Shown(sender, e)
+        End If
     End Sub
 
     Private Sub ShowNewForm(ByVal sender As Object, ByVal e As EventArgs) Handles NewWindowToolStripMenuItem.Click

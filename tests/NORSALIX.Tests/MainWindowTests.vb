@@ -114,15 +114,18 @@ Public Class MainWindowTests
         Ui.Run(Sub()
                    Db.Reset()
                    Db.Exec("UPDATE 系統閒置時間設定 SET timeExit = 2, timeExit2 = 30")
-                   Dim main = Session.LogIn("u56", "05")
+                   Dim main = Session.LogIn("u56", "00", 2)
                    Dim login = MyProject.Forms.LoginForm1
                    Ui.WaitUntil(Function() Not main.Visible)
                    Assert.True(login.Visible And main.Timer2.Enabled)
-                   ' Logging in again restarts the idle count.
-                   login.帳號_rtb.Text = "u56"
-                   login.密碼_rtb.Text = "pw-u56"
+                   ' Whoever logs in next gets their own title and permissions, and the idle count restarts.
+                   Session.AddUser("u57", "pw-u57", "測試員u57", "05")
+                   login.帳號_rtb.Text = "u57"
+                   login.密碼_rtb.Text = "pw-u57"
                    login.OK.PerformClick()
                    Assert.True(main.Visible And main.Timer1.Enabled And Not main.Timer2.Enabled)
+                   Assert.Equal("NORSALIX  --  公司伺服器  --  測試員u57  --  系統版本  :" & 版本, main.Text)
+                   Assert.False(main.系統使用者管理_bt.Enabled)
 
                    Db.Exec("UPDATE 系統閒置時間設定 SET timeExit2 = 1")
                    timeExit2 = 1
