@@ -78,6 +78,8 @@ Partial Class 案件摘要表
         Next
 
         土地計算()
+        ' The land fields show the first row again, so they and 土地編號_tb name the same row.
+        If 土地_dgv.Rows.Count > 0 Then 土地_dgv點擊(0) Else 土地編號_tb.Text = ""
 
 
     End Sub

@@ -181,12 +181,14 @@ Partial Public Class 案件摘要表
             Exit Sub
         End If
         ' Saves directly when the maker field is empty or is the current user. Any other maker
-        ' saves only when CC(14) is True. The land, block and solar saves below run either way.
+        ' saves only when CC(14) is True. The land, block and solar saves below run either way,
+        ' unless 確認新增 refused a duplicate address (it clears 地址_tb): the click ends there.
         If 製錶_tb.Text = "" Or 製錶_tb.Text = gUserName Then
             Call 確認新增()
         Else
             If CC(14) = True Then : Call 確認新增() : End If
         End If
+        If 地址_tb.Text = "" Then Exit Sub
         Call 土地存檔()
         Call 建坪存檔()
 

@@ -238,10 +238,13 @@ Public Class 案件摘要表Tests
                 Seed()
                 Dim f = Open()
                 f.新增_bt.PerformClick()
+                f.地址_tb.Text = "桃園市中壢區二段 7 地號"
+                f.確認新增_bt.PerformClick()
+                Assert.False(f.清單1_dgv.Enabled Or f.地址_tb.ReadOnly)
                 f.地址_tb.Text = "新竹市東區三段 9 地號"
                 f.所有權人_tb.Text = "新地主"
                 f.確認新增_bt.PerformClick()
-                Assert.Equal({"存檔完成!!"}, Ui.Messages)
+                Assert.Equal({"[地址/地號]重複，無法新增[地址/地號]資料!!", "存檔完成!!"}, Ui.Messages)
                 Assert.True(f.清單1_dgv.Enabled And f.地址_tb.ReadOnly)
                 Assert.Equal(3, f.清單1_dgv.Rows.Count)
                 Assert.Equal("新地主", Db.Scalar("SELECT 所有權人 FROM 案件摘要總表 WHERE [地址/地號] = N'新竹市東區三段 9 地號'"))
@@ -299,6 +302,7 @@ Public Class 案件摘要表Tests
                 f.土地新增_bt.PerformClick()
                 Assert.Equal({"請先選擇 [案件資料] 或是 [新增案件資料]，才能執行後續動作!!"}, Ui.Messages)
                 Pick(f)
+                Click(f.土地_dgv, 1)
                 f.土地新增_bt.PerformClick()
                 f.土地新增_bt.PerformClick()
                 Assert.Equal({"YT-20240105-001", "YT-20240105-002", "YT-" & 今 & "-001", "YT-" & 今 & "-002"}, Col(f.土地_dgv, "流水號"))
@@ -314,6 +318,9 @@ Public Class 案件摘要表Tests
                 Assert.Equal({"YT-20240105-001", "YT-20240105-002", "YT-" & 今 & "-001"}, Col(f.土地_dgv, "流水號"))
                 Assert.Equal({"330.58", "100.00"}, Got("NORSALIX", "SELECT 土地面積, 坪數 FROM 案件摘要_土地 WHERE 流水號 = @p0", "YT-" & 今 & "-001"))
                 Assert.Equal("刪除完成!!", Ui.Messages.Last())
+                ' the rows shown after a reload are the rows saved: the first row keeps its own values
+                f.確認新增_bt.PerformClick()
+                Assert.Equal({"50000", "一號地"}, Got("NORSALIX", "SELECT 土地月租, 備註 FROM 案件摘要_土地 WHERE 流水號 = @p0", "YT-20240105-001"))
             End Sub)
     End Sub
 
