@@ -2,7 +2,9 @@
 ' COM server cannot be had here. It holds only the members NORSALIX calls, early or late bound, and
 ' does the plain work of a spreadsheet: workbooks, sheets and cell values are kept; formatting is
 ' accepted and kept plain (not applied); ExportAsFixedFormat and SaveAs write the used cells as
-' tab-separated text (see Workbook.Write) to exactly the file the program names.
+' tab-separated text (see Workbook.Write) to exactly the file the program names. While the
+' application is visible, what Excel would show, its active sheet, is kept the same way in a text
+' file on the Desktop named after that sheet (see Application.Refresh).
 ' CreateObject("Excel.Application") finds Application through its ProgId attribute.
 Imports System
 Imports System.Collections.Generic
@@ -14,24 +16,30 @@ Imports System.Text
 
 Namespace Microsoft.Office.Interop.Excel
 
-    ''' <summary>The Excel application. Every one made stays in <see cref="Instances"/>.</summary>
+    ''' <summary>The Excel application.</summary>
     <ProgId("Excel.Application")>
     Public Class Application
-        ''' <summary>Every Application the stand-in made, oldest first, so that a test can read the
-        ''' cells of a workbook the program left open (Quit closes its workbooks).</summary>
-        Public Shared ReadOnly Instances As New List(Of Application)
         Friend ReadOnly Books As New List(Of Workbook)
         Friend Book As Workbook
         Friend Sel As Range
+        Private IsVisible As Boolean
+        ''' <summary>The Desktop file that shows the workbook, while there is one.</summary>
+        Private Shown As String
 
         Public Sub New()
             Workbooks = New Workbooks(Me)
-            SyncLock Instances
-                Instances.Add(Me)
-            End SyncLock
         End Sub
 
         Public Property Visible As Boolean
+            Get
+                Return IsVisible
+            End Get
+            Set(value As Boolean)
+                IsVisible = value
+                Refresh()
+            End Set
+        End Property
+
         Public Property DisplayAlerts As Boolean = True
         Public Property WindowState As XlWindowState = XlWindowState.xlNormal
         Public Property PrintCommunication As Boolean = True
@@ -101,11 +109,23 @@ Namespace Microsoft.Office.Interop.Excel
             Return Centimeters * 72 / 2.54
         End Function
 
-        ''' <summary>Closes every workbook without saving. The Application stays in Instances.</summary>
+        ''' <summary>Closes every workbook without saving.</summary>
         Public Sub Quit()
             Books.Clear()
             Book = Nothing
             Sel = Nothing
+            Refresh()
+        End Sub
+
+        ''' <summary>What Excel shows on screen, kept where a person can read it: while the application is
+        ''' visible and has a workbook, the active sheet's used cells are in &lt;Desktop&gt;\&lt;sheet name&gt;.txt,
+        ''' written as an export writes them. The file goes when the workbook closes.</summary>
+        Friend Sub Refresh()
+            Dim target As String = Nothing
+            If IsVisible AndAlso Book IsNot Nothing Then target = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), Book.Active.Name & ".txt")
+            If Shown IsNot Nothing AndAlso Shown <> target Then File.Delete(Shown)
+            Shown = target
+            If target IsNot Nothing Then Workbook.Write(target, {Book.Active})
         End Sub
     End Class
 
@@ -158,6 +178,7 @@ Namespace Microsoft.Office.Interop.Excel
         Public Sub Close(Optional SaveChanges As Object = Nothing, Optional Filename As Object = Nothing, Optional RouteWorkbook As Object = Nothing)
             App.Books.Remove(Me)
             If App.Book Is Me Then App.Book = If(App.Books.Count = 0, Nothing, App.Books(App.Books.Count - 1))
+            App.Refresh()
         End Sub
 
         Public Sub SaveAs(Filename As Object, Optional FileFormat As Object = Nothing)
@@ -321,7 +342,8 @@ Namespace Microsoft.Office.Interop.Excel
             Return v
         End Function
 
-        ''' <summary>As Excel: Nothing or "" empties the cell; a leading apostrophe marks text and is not kept.</summary>
+        ''' <summary>As Excel: Nothing or "" empties the cell; a leading apostrophe marks text and is not
+        ''' kept. A visible application shows the change.</summary>
         Friend Sub Store(r As Integer, c As Integer, v As Object)
             If TypeOf v Is String AndAlso CStr(v).StartsWith("'", StringComparison.Ordinal) Then v = CStr(v).Substring(1)
             If v Is Nothing OrElse TypeOf v Is String AndAlso CStr(v) = "" Then
@@ -329,6 +351,7 @@ Namespace Microsoft.Office.Interop.Excel
             Else
                 Data(r * Wide + c) = v
             End If
+            Book.App.Refresh()
         End Sub
 
         Friend Shared Function Show(v As Object) As String

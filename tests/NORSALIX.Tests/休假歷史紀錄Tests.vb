@@ -2,7 +2,6 @@ Imports System.Drawing
 Imports System.Globalization
 Imports System.IO
 Imports NORSALIX.My
-Imports Excel = Microsoft.Office.Interop.Excel
 
 ''' <summary>休假歷史紀錄 (leave history, CC(60)), opened from the main window: staff, a person's leave of the
 ''' month and approved totals of the year, year/month change, a leave row with its picture and the zoom,
@@ -182,10 +181,13 @@ Public Class 休假歷史紀錄Tests
         Ui.Run(Sub()
                    Dim f = 開啟()
                    點選人員(f, "A01")
+                   ' Excel stays open with the sheet, which the stand-in shows on the Desktop.
+                   Dim shown = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "請休假申請資料.txt")
+                   File.Delete(shown)
                    f.列印_bt.PerformClick()
                    Assert.Equal({"列印完成"}, Ui.Messages)
-                   Dim s = CType(Excel.Application.Instances.Last().Sheets("請休假申請資料"), Excel.Worksheet)
-                   Dim 列 = Function(r As Integer) Enumerable.Range(1, 7).Select(Function(c) Convert.ToString(s.Cells(r, c).Value)).ToArray()
+                   Dim 表 = File.ReadAllLines(shown)
+                   Dim 列 = Function(r As Integer) 表(r - 1).Split(ChrW(9))
                    Assert.Equal("示範醫療院所請休假資料", 列(1)(0))
                    Assert.Equal((Today.Year - 1911) & "年" & Today.ToString("MM") & "月 - 全月", 列(2)(0))
                    Assert.Equal({"項", "姓名", "日期", "星期", "假別", "事由", "時數"}, 列(3))
@@ -194,7 +196,7 @@ Public Class 休假歷史紀錄Tests
                    For i = 0 To 2
                        Assert.Equal({CStr(i + 1), "王小明"}.Concat(假(i)), 列(4 + i))
                    Next
-                   Assert.Equal("", 列(7)(0))
+                   Assert.Equal(6, 表.Length)
                End Sub)
     End Sub
 End Class

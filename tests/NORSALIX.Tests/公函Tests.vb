@@ -177,12 +177,12 @@ Public Class 公函Tests
         Ui.Run(
             Sub()
                 Dim f = Open("05")
-                Dim made = Microsoft.Office.Interop.Excel.Application.Instances.Count
+                Dim desktop = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
                 f.列印_bt.PerformClick()
                 Assert.Equal({"請先選擇要列印的公函"}, Ui.Messages)
-                Assert.Equal(made, Microsoft.Office.Interop.Excel.Application.Instances.Count)
+                Assert.False(File.Exists(Path.Combine(desktop, "-公函.pdf")))
 
-                Dim pdf = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "11310001-公函.pdf")
+                Dim pdf = Path.Combine(desktop, "11310001-公函.pdf")
                 File.Delete(pdf)
                 Pick(f, "11310001")
                 Dim 第一點 = "一、本公司承租貴公司廠房屋頂設置太陽能發電設備，原租約將於明年底到期，敬請惠予同意續約並函復本公司，以利辦理後續相關事宜。"

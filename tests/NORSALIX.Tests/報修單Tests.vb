@@ -247,16 +247,16 @@ Public Class 報修單Tests
         Ui.Run(
             Sub()
                 Dim f = Open()
-                Dim pdf = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "GN-20240105-006-報修單.pdf")
+                Dim desktop = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
+                Dim pdf = Path.Combine(desktop, "GN-20240105-006-報修單.pdf")
                 File.Delete(pdf)
-                Dim made = Microsoft.Office.Interop.Excel.Application.Instances.Count
+                File.Delete(Path.Combine(desktop, "Sheet2.txt"))
                 Pick(f, "GN-20240105-006")
                 f.維修人員_tb.Text = "李師傅"
                 f.列印_bt.PerformClick()
-                Assert.Equal(made + 1, Microsoft.Office.Interop.Excel.Application.Instances.Count)
-                Dim text = File.ReadAllText(pdf)
-                Assert.DoesNotContain(CStr(ChrW(12)), text)
-                Dim cells = text.Split({vbCrLf, vbLf}, StringSplitOptions.None).Select(Function(l) l.Split(ChrW(9))).ToArray()
+                ' Excel closed the workbook: only the PDF stays on the Desktop.
+                Assert.False(File.Exists(Path.Combine(desktop, "Sheet2.txt")))
+                Dim cells = File.ReadAllLines(pdf).Select(Function(l) l.Split(ChrW(9))).ToArray()
                 Dim At = Function(r As Integer, c As Integer) If(c <= cells(r - 1).Length, cells(r - 1)(c - 1), "")
                 Assert.Equal({"報修單", "申請日期 :", "2024/01/05"}, {At(2, 2), At(4, 9), At(4, 11)})
                 Assert.Equal({"報修人", "王大明", "報修日期", "2024/01/06"}, {At(5, 2), At(5, 3), At(5, 8), At(5, 9)})

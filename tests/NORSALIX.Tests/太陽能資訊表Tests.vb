@@ -1,6 +1,5 @@
 Imports System.IO
 Imports NORSALIX.My
-Imports Excel = Microsoft.Office.Interop.Excel
 
 ''' <summary>太陽能資訊表 (solar leases), opened from the main window (CC(71)): the employee list, the
 ''' 包含摘要資料 list, pick, new, save, delete, the date helpers, and both prints of 太陽能資訊表_列印選項.</summary>
@@ -185,22 +184,21 @@ Public Class 太陽能資訊表Tests
         Ui.Run(
             Sub()
                 Dim f = Open()
-                Dim made = Excel.Application.Instances.Count
+                Dim shown = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "Sheet2.txt")
+                File.Delete(shown)
                 f.列印_bt.PerformClick()
                 Assert.False(MyProject.Forms.太陽能資訊表_列印選項.單印_bt.Enabled)
                 Assert.Equal({"沒有選擇太陽能資訊表!", "沒有選擇列印模式!"}, Ui.Messages)
-                Assert.Equal(made, Excel.Application.Instances.Count)
+                Assert.False(File.Exists(shown))
 
                 Pick(f, "SP-20240301-001")
                 Ui.Answer(New Action(Of Form)(Sub(d) CType(d, 太陽能資訊表_列印選項).單印_bt.PerformClick()))
                 f.列印_bt.PerformClick()
-                Dim app = Excel.Application.Instances.Last()
-                Assert.True(app.Visible)
-                Dim s = CType(app.ActiveSheet, Excel.Worksheet)
-                Dim At = Function(a As String) Convert.ToString(s.Range(a).Value)
+                Dim cells = File.ReadAllLines(shown).Select(Function(l) l.Split(ChrW(9))).ToArray()
+                Dim At = Function(r As Integer, c As Integer) cells(r - 1)(c - 1)
                 Assert.Equal({"太陽能資訊", "可併", "台電", "出租聯絡人", "諾沙利", "499", "2024/03/01 - 2044/02/29", "8", "2024/06/01", "陳地主", "臺南市安南區海佃路1號"},
-                             {At("B2"), At("E3"), At("E4"), At("L4"), At("E5"), At("E6"), At("E7"), At("E8"), At("E9"), At("E10"), At("E11")})
-                Assert.Equal({"地主", "地址"}, {At("B10"), At("B11")})
+                             {At(2, 2), At(3, 5), At(4, 5), At(4, 12), At(5, 5), At(6, 5), At(7, 5), At(8, 5), At(9, 5), At(10, 5), At(11, 5)})
+                Assert.Equal({"地主", "地址"}, {At(10, 2), At(11, 2)})
             End Sub)
     End Sub
 
