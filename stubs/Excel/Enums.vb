@@ -14,7 +14,6 @@ Namespace Microsoft.Office.Interop.Excel
     Public Enum XlWindowState
         xlMaximized = -4137
         xlMinimized = -4140
-        xlNormal = -4143
     End Enum
     Public Enum XlFixedFormatType
         xlTypePDF = 0

@@ -1,8 +1,8 @@
 ' Stand-in for Excel's interop assembly (Microsoft.Office.Interop.Excel), used because Excel and its
 ' COM server cannot be had here. It holds only the members NORSALIX calls, early or late bound, and
 ' does the plain work of a spreadsheet: workbooks, sheets and cell values are kept; formatting is
-' accepted and kept plain (not applied); ExportAsFixedFormat and SaveAs write the used cells as
-' tab-separated text (see Workbook.Write) to exactly the file the program names. While the
+' accepted and kept plain (not applied); a worksheet's ExportAsFixedFormat writes its used cells as
+' tab-separated text (see Worksheet.Write) to exactly the file the program names. While the
 ' application is visible, what Excel would show, its active sheet, is kept the same way in a text
 ' file on the Desktop named after that sheet (see Application.Refresh).
 ' CreateObject("Excel.Application") finds Application through its ProgId attribute.
@@ -10,16 +10,14 @@ Imports System
 Imports System.Collections.Generic
 Imports System.Globalization
 Imports System.IO
-Imports System.Reflection
 Imports System.Runtime.InteropServices
 Imports System.Text
 
 Namespace Microsoft.Office.Interop.Excel
 
-    ''' <summary>The Excel application.</summary>
+    ''' <summary>The Excel application, with at most one workbook open.</summary>
     <ProgId("Excel.Application")>
     Public Class Application
-        Friend ReadOnly Books As New List(Of Workbook)
         Friend Book As Workbook
         Friend Sel As Range
         Private IsVisible As Boolean
@@ -40,9 +38,9 @@ Namespace Microsoft.Office.Interop.Excel
             End Set
         End Property
 
-        Public Property DisplayAlerts As Boolean = True
-        Public Property WindowState As XlWindowState = XlWindowState.xlNormal
-        Public Property PrintCommunication As Boolean = True
+        Public Property DisplayAlerts As Boolean
+        Public Property WindowState As XlWindowState
+        Public Property PrintCommunication As Boolean
         Public ReadOnly Property Workbooks As Workbooks
         Public ReadOnly Property ActiveWindow As New Window
 
@@ -54,7 +52,7 @@ Namespace Microsoft.Office.Interop.Excel
 
         Public ReadOnly Property ActiveSheet As Object
             Get
-                Return If(Book Is Nothing, Nothing, Book.Active)
+                Return Book.Active
             End Get
         End Property
 
@@ -66,12 +64,6 @@ Namespace Microsoft.Office.Interop.Excel
         End Property
 
         Public ReadOnly Property Sheets As Sheets
-            Get
-                Return Book.Sheets
-            End Get
-        End Property
-
-        Public ReadOnly Property Worksheets As Sheets
             Get
                 Return Book.Sheets
             End Get
@@ -95,9 +87,9 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public ReadOnly Property Range(Cell1 As Object, Optional Cell2 As Object = Nothing) As Range
+        Public ReadOnly Property Range(Cell1 As Object) As Range
             Get
-                Return Book.Active.Range(Cell1, Cell2)
+                Return Book.Active.Range(Cell1)
             End Get
         End Property
 
@@ -105,13 +97,8 @@ Namespace Microsoft.Office.Interop.Excel
             Return Inches * 72
         End Function
 
-        Public Function CentimetersToPoints(Centimeters As Double) As Double
-            Return Centimeters * 72 / 2.54
-        End Function
-
-        ''' <summary>Closes every workbook without saving.</summary>
+        ''' <summary>Closes the workbook without saving.</summary>
         Public Sub Quit()
-            Books.Clear()
             Book = Nothing
             Sel = Nothing
             Refresh()
@@ -125,7 +112,7 @@ Namespace Microsoft.Office.Interop.Excel
             If IsVisible AndAlso Book IsNot Nothing Then target = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), Book.Active.Name & ".txt")
             If Shown IsNot Nothing AndAlso Shown <> target Then File.Delete(Shown)
             Shown = target
-            If target IsNot Nothing Then Workbook.Write(target, {Book.Active})
+            If target IsNot Nothing Then Book.Active.Write(target)
         End Sub
     End Class
 
@@ -137,11 +124,9 @@ Namespace Microsoft.Office.Interop.Excel
         End Sub
 
         ''' <summary>A new workbook with one empty sheet "Sheet1"; it becomes the active one.</summary>
-        Public Function Add(Optional Template As Object = Nothing) As Workbook
-            Dim b As New Workbook(App)
-            App.Books.Add(b)
-            App.Book = b
-            Return b
+        Public Function Add() As Workbook
+            App.Book = New Workbook(App)
+            Return App.Book
         End Function
     End Class
 
@@ -164,56 +149,14 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public ReadOnly Property ActiveSheet As Object
-            Get
-                Return Active
-            End Get
-        End Property
-
         Public Sub Activate()
             App.Book = Me
         End Sub
 
         ''' <summary>Closes the workbook; nothing is saved.</summary>
-        Public Sub Close(Optional SaveChanges As Object = Nothing, Optional Filename As Object = Nothing, Optional RouteWorkbook As Object = Nothing)
-            App.Books.Remove(Me)
-            If App.Book Is Me Then App.Book = If(App.Books.Count = 0, Nothing, App.Books(App.Books.Count - 1))
+        Public Sub Close(Optional SaveChanges As Object = Nothing)
+            If App.Book Is Me Then App.Book = Nothing
             App.Refresh()
-        End Sub
-
-        Public Sub SaveAs(Filename As Object, Optional FileFormat As Object = Nothing)
-            Write(Filename, Sheets.List)
-        End Sub
-
-        Public Sub ExportAsFixedFormat(Type As XlFixedFormatType, Optional Filename As Object = Nothing, Optional Quality As Object = Nothing,
-                                       Optional IncludeDocProperties As Object = Nothing, Optional IgnorePrintAreas As Object = Nothing,
-                                       Optional From As Object = Nothing, Optional [To] As Object = Nothing, Optional OpenAfterPublish As Object = Nothing)
-            Write(Filename, Sheets.List)
-        End Sub
-
-        ''' <summary>Writes each sheet's used cells, row 1 to the last used row, column 1 to the last used
-        ''' column, one line per row, cells separated by tabs (UTF-8). In a cell, a backslash, tab and line
-        ''' break are written \\, \t and \n. Sheets after the first are preceded by a line holding a form feed.</summary>
-        Friend Shared Sub Write(path As Object, sheets As IEnumerable(Of Worksheet))
-            Dim sb As New StringBuilder
-            Dim first = True
-            For Each s In sheets
-                If Not first Then sb.Append(ChrW(12)).AppendLine()
-                first = False
-                Dim maxR = 0, maxC = 0
-                For Each k In s.Data.Keys
-                    maxR = Math.Max(maxR, CInt(k \ Worksheet.Wide))
-                    maxC = Math.Max(maxC, CInt(k Mod Worksheet.Wide))
-                Next
-                For r = 1 To maxR
-                    For c = 1 To maxC
-                        If c > 1 Then sb.Append(ChrW(9))
-                        sb.Append(Worksheet.Show(s.Cell(r, c)).Replace("\", "\\").Replace(ChrW(9), "\t").Replace(vbCrLf, "\n").Replace(vbCr, "\n").Replace(vbLf, "\n"))
-                    Next
-                    sb.AppendLine()
-                Next
-            Next
-            File.WriteAllText(CStr(path), sb.ToString(), New UTF8Encoding(False))
         End Sub
     End Class
 
@@ -225,31 +168,18 @@ Namespace Microsoft.Office.Interop.Excel
             Me.Book = book
         End Sub
 
-        ''' <summary>A sheet by its number (from 1) or its name.</summary>
+        ''' <summary>A sheet by its number, from 1.</summary>
         Default Public ReadOnly Property Item(Index As Object) As Object
             Get
-                If TypeOf Index Is String Then Return List.Find(Function(s) String.Equals(s.Name, CStr(Index), StringComparison.OrdinalIgnoreCase))
                 Return List(Convert.ToInt32(Index) - 1)
             End Get
         End Property
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
-            End Get
-        End Property
-
-        ''' <summary>A new sheet before Before, after After, or else before the active sheet; it becomes active.</summary>
+        ''' <summary>A new sheet before the active one (the program names no place); it becomes active.</summary>
         Public Function Add(Optional Before As Object = Nothing, Optional After As Object = Nothing, Optional Count As Object = Nothing, Optional Type As Object = Nothing) As Object
             Book.Made += 1
             Dim s As New Worksheet(Book, "Sheet" & Book.Made)
-            Dim at = If(Book.Active Is Nothing, 0, List.IndexOf(Book.Active))
-            If TypeOf Before Is Worksheet Then
-                at = List.IndexOf(DirectCast(Before, Worksheet))
-            ElseIf TypeOf After Is Worksheet Then
-                at = List.IndexOf(DirectCast(After, Worksheet)) + 1
-            End If
-            List.Insert(at, s)
+            List.Insert(If(Book.Active Is Nothing, 0, List.IndexOf(Book.Active)), s)
             Book.Active = s
             Return s
         End Function
@@ -270,31 +200,29 @@ Namespace Microsoft.Office.Interop.Excel
         Public ReadOnly Property PageSetup As New PageSetup
         Public ReadOnly Property Shapes As New Shapes
 
+        ' Cells, Columns and Rows are the whole sheet; an item of them is a cell or an address.
         Public ReadOnly Property Cells As Range
             Get
-                Return New Range(Me, 1, 1, MaxRow, MaxCol, 0)
+                Return New Range(Me, 1, 1, MaxRow, MaxCol)
             End Get
         End Property
 
         Public ReadOnly Property Columns As Range
             Get
-                Return New Range(Me, 1, 1, MaxRow, MaxCol, 2)
+                Return Cells
             End Get
         End Property
 
         Public ReadOnly Property Rows As Range
             Get
-                Return New Range(Me, 1, 1, MaxRow, MaxCol, 1)
+                Return Cells
             End Get
         End Property
 
-        ''' <summary>An address ("B2:L11", "A:G", "2:3", "F4") or the area spanning two ranges.</summary>
-        Public ReadOnly Property Range(Cell1 As Object, Optional Cell2 As Object = Nothing) As Range
+        ''' <summary>An address: "B2:L11", "A:G", "2:3", "F4".</summary>
+        Public ReadOnly Property Range(Cell1 As Object) As Range
             Get
-                Dim a = If(TypeOf Cell1 Is Range, DirectCast(Cell1, Range), Parse(CStr(Cell1)))
-                If Cell2 Is Nothing OrElse TypeOf Cell2 Is Missing Then Return a
-                Dim b = If(TypeOf Cell2 Is Range, DirectCast(Cell2, Range), Parse(CStr(Cell2)))
-                Return New Range(Me, Math.Min(a.R1, b.R1), Math.Min(a.C1, b.C1), Math.Max(a.R2, b.R2), Math.Max(a.C2, b.C2), 0)
+                Return Parse(CStr(Cell1))
             End Get
         End Property
 
@@ -303,7 +231,7 @@ Namespace Microsoft.Office.Interop.Excel
             Book.App.Book = Book
         End Sub
 
-        Public Sub [Select](Optional Replace As Object = Nothing)
+        Public Sub [Select]()
             Activate()
         End Sub
 
@@ -312,18 +240,37 @@ Namespace Microsoft.Office.Interop.Excel
             If Book.Active Is Me Then Book.Active = If(Book.Sheets.List.Count = 0, Nothing, Book.Sheets.List(0))
         End Sub
 
-        Public Sub ExportAsFixedFormat(Type As XlFixedFormatType, Optional Filename As Object = Nothing, Optional Quality As Object = Nothing,
-                                       Optional IncludeDocProperties As Object = Nothing, Optional IgnorePrintAreas As Object = Nothing,
-                                       Optional From As Object = Nothing, Optional [To] As Object = Nothing, Optional OpenAfterPublish As Object = Nothing)
-            Workbook.Write(Filename, {Me})
+        Public Sub ExportAsFixedFormat(Type As XlFixedFormatType, Filename As Object, Quality As Object, IncludeDocProperties As Object)
+            Write(CStr(Filename))
+        End Sub
+
+        ''' <summary>Writes the used cells, row 1 to the last used row, column 1 to the last used column,
+        ''' one line per row, cells separated by tabs (UTF-8). In a cell, a backslash, tab and line break
+        ''' are written \\, \t and \n.</summary>
+        Friend Sub Write(path As String)
+            Dim sb As New StringBuilder
+            Dim maxR = 0, maxC = 0
+            For Each k In Data.Keys
+                maxR = Math.Max(maxR, CInt(k \ Wide))
+                maxC = Math.Max(maxC, CInt(k Mod Wide))
+            Next
+            For r = 1 To maxR
+                For c = 1 To maxC
+                    If c > 1 Then sb.Append(ChrW(9))
+                    Dim v As Object = Nothing
+                    Data.TryGetValue(r * Wide + c, v)
+                    sb.Append(If(Convert.ToString(v, CultureInfo.InvariantCulture), "").Replace("\", "\\").Replace(ChrW(9), "\t").Replace(vbCrLf, "\n").Replace(vbCr, "\n").Replace(vbLf, "\n"))
+                Next
+                sb.AppendLine()
+            Next
+            File.WriteAllText(path, sb.ToString(), New UTF8Encoding(False))
         End Sub
 
         Friend Function Parse(address As String) As Range
             Dim p = address.Replace("$", "").Trim().ToUpperInvariant().Split(":"c)
             Dim a = Corner(p(0)), b = Corner(p(p.Length - 1))
-            Dim kind = If(a(0) = 0 AndAlso b(0) = 0, 2, If(a(1) = 0 AndAlso b(1) = 0, 1, 0))
             Return New Range(Me, Math.Min(If(a(0) = 0, 1, a(0)), If(b(0) = 0, 1, b(0))), Math.Min(If(a(1) = 0, 1, a(1)), If(b(1) = 0, 1, b(1))),
-                             Math.Max(If(a(0) = 0, MaxRow, a(0)), If(b(0) = 0, MaxRow, b(0))), Math.Max(If(a(1) = 0, MaxCol, a(1)), If(b(1) = 0, MaxCol, b(1))), kind)
+                             Math.Max(If(a(0) = 0, MaxRow, a(0)), If(b(0) = 0, MaxRow, b(0))), Math.Max(If(a(1) = 0, MaxCol, a(1)), If(b(1) = 0, MaxCol, b(1))))
         End Function
 
         ''' <summary>{row, column} of "B12", "B" or "12"; a missing part is 0.</summary>
@@ -334,12 +281,6 @@ Namespace Microsoft.Office.Interop.Excel
                 i += 1
             End While
             Return {If(i < s.Length, Integer.Parse(s.Substring(i), CultureInfo.InvariantCulture), 0), col}
-        End Function
-
-        Friend Function Cell(r As Integer, c As Integer) As Object
-            Dim v As Object = Nothing
-            Data.TryGetValue(r * Wide + c, v)
-            Return v
         End Function
 
         ''' <summary>As Excel: Nothing or "" empties the cell; a leading apostrophe marks text and is not
@@ -353,116 +294,37 @@ Namespace Microsoft.Office.Interop.Excel
             End If
             Book.App.Refresh()
         End Sub
-
-        Friend Shared Function Show(v As Object) As String
-            Return If(Convert.ToString(v, CultureInfo.InvariantCulture), "")
-        End Function
     End Class
 
-    ''' <summary>An area of a sheet: rows R1..R2, columns C1..C2 (from 1). Kind 1 is a Rows and 2 a
-    ''' Columns collection, whose Item(n) is the n-th row or column.</summary>
+    ''' <summary>An area of a sheet: rows R1..R2, columns C1..C2 (from 1).</summary>
     Public Class Range
         Friend ReadOnly Sheet As Worksheet
-        Friend ReadOnly R1, C1, R2, C2, Kind As Integer
+        Friend ReadOnly R1, C1, R2, C2 As Integer
 
-        Friend Sub New(sheet As Worksheet, r1 As Integer, c1 As Integer, r2 As Integer, c2 As Integer, kind As Integer)
-            Me.Sheet = sheet : Me.R1 = r1 : Me.C1 = c1 : Me.R2 = r2 : Me.C2 = c2 : Me.Kind = kind
+        Friend Sub New(sheet As Worksheet, r1 As Integer, c1 As Integer, r2 As Integer, c2 As Integer)
+            Me.Sheet = sheet : Me.R1 = r1 : Me.C1 = c1 : Me.R2 = r2 : Me.C2 = c2
         End Sub
 
-        ''' <summary>Cells(row, column) relative to this range, Rows(n)/Columns(n), an address such as
-        ''' Columns("B:B"), or the n-th cell. Setting it sets the Value of that range.</summary>
+        ''' <summary>Cells(row, column) relative to this range, or an address such as Columns("B:B").
+        ''' Setting a cell sets its value.</summary>
         Default Public Property Item(RowIndex As Object, Optional ColumnIndex As Object = Nothing) As Object
             Get
-                Dim noColumn = ColumnIndex Is Nothing OrElse TypeOf ColumnIndex Is Missing
-                If TypeOf RowIndex Is String AndAlso noColumn Then Return Sheet.Parse(CStr(RowIndex))
-                Dim i = Convert.ToInt32(RowIndex) - 1
-                If Not noColumn Then Return Sub1(R1 + i, C1 + Convert.ToInt32(ColumnIndex) - 1)
-                If Kind = 1 Then Return New Range(Sheet, R1 + i, C1, R1 + i, C2, 1)
-                If Kind = 2 Then Return New Range(Sheet, R1, C1 + i, R2, C1 + i, 2)
-                Return Sub1(R1 + i \ (C2 - C1 + 1), C1 + i Mod (C2 - C1 + 1))
+                If ColumnIndex Is Nothing Then Return Sheet.Parse(CStr(RowIndex))
+                Dim r = R1 + Convert.ToInt32(RowIndex) - 1, c = C1 + Convert.ToInt32(ColumnIndex) - 1
+                Return New Range(Sheet, r, c, r, c)
             End Get
             Set(value As Object)
-                DirectCast(Item(RowIndex, ColumnIndex), Range).Value = value
+                Sheet.Store(R1 + Convert.ToInt32(RowIndex) - 1, C1 + Convert.ToInt32(ColumnIndex) - 1, value)
             End Set
-        End Property
-
-        Private Function Sub1(r As Integer, c As Integer) As Range
-            Return New Range(Sheet, r, c, r, c, 0)
-        End Function
-
-        ''' <summary>One cell's value, or for several cells a 2-D array from (1, 1); setting it sets every cell.</summary>
-        Public Property Value As Object
-            Get
-                If R1 = R2 AndAlso C1 = C2 Then Return Sheet.Cell(R1, C1)
-                Dim a = Array.CreateInstance(GetType(Object), {R2 - R1 + 1, C2 - C1 + 1}, {1, 1})
-                For r = R1 To R2
-                    For c = C1 To C2
-                        a.SetValue(Sheet.Cell(r, c), r - R1 + 1, c - C1 + 1)
-                    Next
-                Next
-                Return a
-            End Get
-            Set(value As Object)
-                If TypeOf value Is Range Then value = DirectCast(value, Range).Value
-                For r = R1 To R2
-                    For c = C1 To C2
-                        Sheet.Store(r, c, value)
-                    Next
-                Next
-            End Set
-        End Property
-
-        Public Property Value2 As Object
-            Get
-                Return Value
-            End Get
-            Set(value As Object)
-                Me.Value = value
-            End Set
-        End Property
-
-        ''' <summary>Kept as the cell's value; formulas are not calculated.</summary>
-        Public Property Formula As Object
-            Get
-                Return Value
-            End Get
-            Set(value As Object)
-                Me.Value = value
-            End Set
-        End Property
-
-        ''' <summary>The first cell's value as text.</summary>
-        Public ReadOnly Property Text As Object
-            Get
-                Return Worksheet.Show(Sheet.Cell(R1, C1))
-            End Get
-        End Property
-
-        Public ReadOnly Property Row As Integer
-            Get
-                Return R1
-            End Get
-        End Property
-
-        Public ReadOnly Property Column As Integer
-            Get
-                Return C1
-            End Get
         End Property
 
         Public ReadOnly Property EntireColumn As Range
             Get
-                Return New Range(Sheet, 1, C1, Worksheet.MaxRow, C2, 2)
+                Return New Range(Sheet, 1, C1, Worksheet.MaxRow, C2)
             End Get
         End Property
 
-        Public ReadOnly Property EntireRow As Range
-            Get
-                Return New Range(Sheet, R1, 1, R2, Worksheet.MaxCol, 1)
-            End Get
-        End Property
-
-        ' Position and size in points, from Excel's default column width (48) and row height (15).
+        ' Position in points, from Excel's default column width (48) and row height (15).
         Public ReadOnly Property Left As Object
             Get
                 Return (C1 - 1) * 48.0
@@ -472,18 +334,6 @@ Namespace Microsoft.Office.Interop.Excel
         Public ReadOnly Property Top As Object
             Get
                 Return (R1 - 1) * 15.0
-            End Get
-        End Property
-
-        Public ReadOnly Property Width As Object
-            Get
-                Return (C2 - C1 + 1) * 48.0
-            End Get
-        End Property
-
-        Public ReadOnly Property Height As Object
-            Get
-                Return (R2 - R1 + 1) * 15.0
             End Get
         End Property
 
@@ -502,37 +352,27 @@ Namespace Microsoft.Office.Interop.Excel
         Public Property MergeCells As Object
         Public Property ColumnWidth As Object
         Public Property RowHeight As Object
-        Public Property NumberFormat As Object
-        Public Property NumberFormatLocal As Object
         Public Property Hidden As Object
 
         ''' <summary>Makes this range the Application's Selection.</summary>
-        Public Function [Select]() As Object
+        Public Sub [Select]()
             Sheet.Book.App.Sel = Me
-            Return True
-        End Function
-
-        Public Sub Merge(Optional Across As Object = Nothing)
         End Sub
 
-        Public Sub UnMerge()
+        Public Sub Merge()
         End Sub
 
-        Public Function AutoFit() As Object
-            Return True
-        End Function
+        Public Sub AutoFit()
+        End Sub
 
-        Public Function AutoFilter(Optional Field As Object = Nothing, Optional Criteria1 As Object = Nothing, Optional [Operator] As Object = Nothing,
-                                   Optional Criteria2 As Object = Nothing, Optional VisibleDropDown As Object = Nothing) As Object
-            Return True
-        End Function
+        Public Sub AutoFilter()
+        End Sub
     End Class
 
     Public Class Font
         Public Property Name As Object
         Public Property Size As Object
         Public Property Bold As Object
-        Public Property Color As Object
         Public Property Underline As Object
         Public Property Strikethrough As Object
         Public Property Superscript As Object
@@ -548,13 +388,10 @@ Namespace Microsoft.Office.Interop.Excel
         Public Property LineStyle As Object
         Public Property Weight As Object
         Public Property ColorIndex As Object
-        Public Property Color As Object
         Public Property TintAndShade As Object
     End Class
 
-    ''' <summary>Setting LineStyle etc. here stands for all borders, as in Excel.</summary>
     Public Class Borders
-        Inherits Border
         Private ReadOnly Edges As New Dictionary(Of XlBordersIndex, Border)
 
         Default Public ReadOnly Property Item(Index As XlBordersIndex) As Border
@@ -566,8 +403,6 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     Public Class Interior
-        Public Property Color As Object
-        Public Property ColorIndex As Object
         Public Property Pattern As Object
         Public Property PatternColorIndex As Object
         Public Property ThemeColor As Object
@@ -576,8 +411,7 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     Public Class Window
-        Public Property Zoom As Object
-        Public Property DisplayGridlines As Boolean = True
+        Public Property DisplayGridlines As Boolean
         Public Property FreezePanes As Boolean
     End Class
 
