@@ -37,7 +37,7 @@ Friend Class Catalog
     Private Shared ReadOnly All As New Dictionary(Of String, Catalog)(StringComparer.OrdinalIgnoreCase)
     Public Shared DataDir, SchemaDir As String
 
-    Public ReadOnly Db As SqliteConnection   ' a session locks it for a whole batch, so @@IDENTITY is its own
+    Public ReadOnly Db As SqliteConnection   ' a session locks it for a whole batch
 
     ' Replaced whole by Refresh, so sessions translating meanwhile see the old or the new, never half.
     Private Tables As New Dictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
@@ -225,41 +225,33 @@ Friend Class Catalog
     ' ---------------------------------------------------------------- SQL Server functions for SQLite
 
     Private Shared Sub AddFunctions(db As SqliteConnection)
-        db.CreateFunction(Of Object, Object, Object)("like", Function(p, v) LikeFn(p, v, Nothing), True)
-        db.CreateFunction(Of Object, Object, Object, Object)("like", AddressOf LikeFn, True)
+        db.CreateFunction(Of Object, Object, Object)("like", AddressOf LikeFn, True)
         db.CreateFunction(Of Object, Object, Object, Object)("ms_text", AddressOf MsText, True)
         db.CreateFunction(Of Object, Object)("ms_int", Function(v) Conv(v, AddressOf ToInt, "int"), True)
         db.CreateFunction(Of Object, Object)("ms_num", Function(v) Conv(v, AddressOf ToNum, "float"), True)
-        db.CreateFunction(Of Object, Object)("ms_bit", Function(v) Conv(v, Function(x) If(ToBool(x).HasValue, CObj(If(ToBool(x).Value, 1L, 0L)), Nothing), "bit"), True)
-        db.CreateFunction(Of Object, Object, Object)("ms_date", AddressOf MsDate, True)
         db.CreateFunction(Of Object, Object)("ms_time", AddressOf MsTime, True)
         db.CreateFunction(Of Object, Object, Object, Object)("ms_dateadd", AddressOf MsDateAdd, True)
-        db.CreateFunction(Of Object, Object, Object, Object)("ms_datediff", AddressOf MsDateDiff, True)
         db.CreateFunction(Of Object, Object, Object)("ms_datepart", AddressOf MsDatePart, True)
         db.CreateFunction(Of Object, Object, Object)("ms_right", AddressOf MsRight, True)
-        db.CreateFunction(Of Object, Object, Object, Object)("ms_charindex", AddressOf MsCharIndex, True)
     End Sub
 
     Private Shared ReadOnly LikeCache As New Concurrent.ConcurrentDictionary(Of String, Regex)
 
-    ' SQL Server LIKE: case-insensitive, % _ [abc] [^abc] [a-z], optional ESCAPE.
-    Private Shared Function LikeFn(p As Object, v As Object, esc As Object) As Object
+    ' SQL Server LIKE: case-insensitive, % _ [abc] [^abc] [a-z].
+    Private Shared Function LikeFn(p As Object, v As Object) As Object
         If IsNull(p) OrElse IsNull(v) Then Return Nothing
-        Dim pat = Txt(p), e = If(IsNull(esc), "", Txt(esc))
+        Dim pat = Txt(p)
         If LikeCache.Count > 5000 Then LikeCache.Clear()
-        Dim rx = LikeCache.GetOrAdd(e & ChrW(0) & pat, Function(k) New Regex(LikeRx(pat, e), RegexOptions.IgnoreCase Or RegexOptions.Singleline Or RegexOptions.CultureInvariant))
+        Dim rx = LikeCache.GetOrAdd(pat, Function(k) New Regex(LikeRx(pat), RegexOptions.IgnoreCase Or RegexOptions.Singleline Or RegexOptions.CultureInvariant))
         Return If(rx.IsMatch(Txt(v)), 1L, 0L)
     End Function
 
-    Private Shared Function LikeRx(p As String, esc As String) As String
+    Private Shared Function LikeRx(p As String) As String
         Dim sb As New StringBuilder("^")
         Dim i = 0
         While i < p.Length
             Dim c = p(i)
-            If esc.Length > 0 AndAlso c = esc(0) AndAlso i + 1 < p.Length Then
-                sb.Append(Regex.Escape(p(i + 1).ToString()))
-                i += 1
-            ElseIf c = "%"c Then
+            If c = "%"c Then
                 sb.Append(".*")
             ElseIf c = "_"c Then
                 sb.Append("."c)
@@ -278,7 +270,7 @@ Friend Class Catalog
         Return sb.Append("$").ToString()
     End Function
 
-    ' CONVERT/CAST to a character type: dates by style (111, 120, 24, ...), cut to the length.
+    ' CONVERT to a character type: dates by style (111, 120, 24), cut to the length.
     Private Shared Function MsText(v As Object, style As Object, n As Object) As Object
         If IsNull(v) Then Return Nothing
         Dim d = If(IsNull(style) OrElse Not TypeOf v Is String, Nothing, ParseDate(v))
@@ -291,20 +283,11 @@ Friend Class Catalog
     End Function
 
     Private Shared ReadOnly Styles As New Dictionary(Of Integer, String) From {
-        {111, "yyyy/MM/dd"}, {11, "yy/MM/dd"}, {120, "yyyy-MM-dd HH:mm:ss"}, {20, "yyyy-MM-dd HH:mm:ss"}, {126, "yyyy-MM-ddTHH:mm:ss.fff"},
-        {23, "yyyy-MM-dd"}, {24, "HH:mm:ss"}, {108, "HH:mm:ss"}, {8, "HH:mm:ss"}, {112, "yyyyMMdd"}, {12, "yyMMdd"}, {101, "MM/dd/yyyy"},
-        {103, "dd/MM/yyyy"}, {102, "yyyy.MM.dd"}, {110, "MM-dd-yyyy"}, {114, "HH:mm:ss:fff"}}
+        {111, "yyyy/MM/dd"}, {120, "yyyy-MM-dd HH:mm:ss"}, {24, "HH:mm:ss"}}
 
     Private Shared Function FormatStyle(d As DateTime, style As Integer) As String
         Dim f As String = Nothing
         Return d.ToString(If(Styles.TryGetValue(style, f), f, "yyyy-MM-dd HH:mm:ss.fff"), CultureInfo.InvariantCulture)
-    End Function
-
-    Private Shared Function MsDate(v As Object, kind As Object) As Object
-        If IsNull(v) Then Return Nothing
-        Dim d = ParseDate(v)
-        If Not d.HasValue Then Throw New InvalidOperationException("Conversion failed when converting date and/or time from character string.")
-        Return Iso(If(Txt(kind) = "date", d.Value.Date, d.Value))
     End Function
 
     Private Shared Function MsTime(v As Object) As Object
@@ -316,84 +299,30 @@ Friend Class Catalog
         Return t
     End Function
 
-    Private Shared ReadOnly Parts As New Dictionary(Of String, String) From {
-        {"year", "y"}, {"yy", "y"}, {"yyyy", "y"}, {"quarter", "q"}, {"qq", "q"}, {"q", "q"}, {"month", "m"}, {"mm", "m"}, {"m", "m"},
-        {"dayofyear", "dy"}, {"dy", "dy"}, {"y", "dy"}, {"day", "d"}, {"dd", "d"}, {"d", "d"}, {"week", "wk"}, {"wk", "wk"}, {"ww", "wk"},
-        {"weekday", "dw"}, {"dw", "dw"}, {"w", "dw"}, {"hour", "h"}, {"hh", "h"}, {"minute", "mi"}, {"mi", "mi"}, {"n", "mi"},
-        {"second", "s"}, {"ss", "s"}, {"s", "s"}, {"millisecond", "ms"}, {"ms", "ms"}}
-
-    Private Shared Function Part(p As Object) As String
-        Dim r As String = Nothing
-        If Parts.TryGetValue(Txt(p).ToLowerInvariant(), r) Then Return r
-        Throw New InvalidOperationException("'" & Txt(p) & "' is not a recognized datepart option.")
-    End Function
-
+    ' The date parts the program names: DATEADD(DAY, …), DATEPART(HOUR, …), YEAR/MONTH/DAY.
     Private Shared Function MsDateAdd(p As Object, n As Object, v As Object) As Object
         Dim d = ParseDate(v)
         If Not d.HasValue OrElse IsNull(n) Then Return Nothing
-        Dim k = CInt(ToInt(n)), x = d.Value
-        Select Case Part(p)
-            Case "y" : x = x.AddYears(k)
-            Case "q" : x = x.AddMonths(3 * k)
-            Case "m" : x = x.AddMonths(k)
-            Case "wk" : x = x.AddDays(7 * k)
-            Case "h" : x = x.AddHours(k)
-            Case "mi" : x = x.AddMinutes(k)
-            Case "s" : x = x.AddSeconds(k)
-            Case "ms" : x = x.AddMilliseconds(k)
-            Case Else : x = x.AddDays(k)
-        End Select
-        Return Iso(x)
-    End Function
-
-    ' Boundaries crossed between a and b, as SQL Server counts them.
-    Private Shared Function MsDateDiff(p As Object, a As Object, b As Object) As Object
-        Dim x = ParseDate(a), y = ParseDate(b)
-        If Not x.HasValue OrElse Not y.HasValue Then Return Nothing
-        Dim f = x.Value, t = y.Value
-        Select Case Part(p)
-            Case "y" : Return CLng(t.Year - f.Year)
-            Case "q" : Return CLng((t.Year * 4 + (t.Month - 1) \ 3) - (f.Year * 4 + (f.Month - 1) \ 3))
-            Case "m" : Return CLng((t.Year * 12 + t.Month) - (f.Year * 12 + f.Month))
-            Case "wk" : Return CLng((t.Date.AddDays(-CInt(t.DayOfWeek)) - f.Date.AddDays(-CInt(f.DayOfWeek))).Days \ 7)
-            Case "h" : Return t.Ticks \ TimeSpan.TicksPerHour - f.Ticks \ TimeSpan.TicksPerHour
-            Case "mi" : Return t.Ticks \ TimeSpan.TicksPerMinute - f.Ticks \ TimeSpan.TicksPerMinute
-            Case "s" : Return t.Ticks \ TimeSpan.TicksPerSecond - f.Ticks \ TimeSpan.TicksPerSecond
-            Case "ms" : Return t.Ticks \ TimeSpan.TicksPerMillisecond - f.Ticks \ TimeSpan.TicksPerMillisecond
-            Case Else : Return CLng((t.Date - f.Date).Days)
-        End Select
+        If Txt(p) <> "day" Then Throw New InvalidOperationException("'" & Txt(p) & "' is not a recognized dateadd option.")
+        Return Iso(d.Value.AddDays(CInt(ToInt(n))))
     End Function
 
     Private Shared Function MsDatePart(p As Object, v As Object) As Object
         Dim d = ParseDate(v)
         If Not d.HasValue Then Return Nothing
-        Dim x = d.Value
-        Select Case Part(p)
-            Case "y" : Return CLng(x.Year)
-            Case "q" : Return CLng((x.Month - 1) \ 3 + 1)
-            Case "m" : Return CLng(x.Month)
-            Case "dy" : Return CLng(x.DayOfYear)
-            Case "wk" : Return CLng((x.DayOfYear + CInt(New DateTime(x.Year, 1, 1).DayOfWeek) - 1) \ 7 + 1)
-            Case "dw" : Return CLng(CInt(x.DayOfWeek) + 1)
-            Case "h" : Return CLng(x.Hour)
-            Case "mi" : Return CLng(x.Minute)
-            Case "s" : Return CLng(x.Second)
-            Case "ms" : Return CLng(x.Millisecond)
-            Case Else : Return CLng(x.Day)
+        Select Case Txt(p)
+            Case "year" : Return CLng(d.Value.Year)
+            Case "month" : Return CLng(d.Value.Month)
+            Case "day" : Return CLng(d.Value.Day)
+            Case "hour" : Return CLng(d.Value.Hour)
         End Select
+        Throw New InvalidOperationException("'" & Txt(p) & "' is not a recognized datepart option.")
     End Function
 
     Private Shared Function MsRight(v As Object, n As Object) As Object
         If IsNull(v) OrElse IsNull(n) Then Return Nothing
         Dim s = Txt(v), k = CInt(ToInt(n))
         Return If(k <= 0, "", If(k >= s.Length, s, s.Substring(s.Length - k)))
-    End Function
-
-    Private Shared Function MsCharIndex(needle As Object, hay As Object, start As Object) As Object
-        If IsNull(needle) OrElse IsNull(hay) Then Return Nothing
-        Dim h = Txt(hay), st = Math.Max(CInt(ToInt(start)), 1) - 1
-        If st >= h.Length Then Return 0L
-        Return CLng(h.IndexOf(Txt(needle), st, StringComparison.OrdinalIgnoreCase) + 1)
     End Function
 End Class
 

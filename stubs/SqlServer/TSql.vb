@@ -11,7 +11,7 @@ Friend Enum TK
     Name    ' [bracketed] or "quoted" identifier; Text is the bare name
     Str     ' string literal; Text is its content
     Num
-    Var     ' @name, @@name
+    Var     ' @name
     Op
     Raw     ' SQLite text made by a pass
 End Enum
@@ -66,8 +66,6 @@ End Interface
 Friend Enum StmtKind
     Query
     Noop
-    NoCountOn
-    NoCountOff
 End Enum
 
 Friend Class Stmt
@@ -85,11 +83,10 @@ Friend Module TSql
         "SELECT", "FROM", "WHERE", "AND", "OR", "NOT", "IN", "ON", "JOIN", "INNER", "LEFT", "RIGHT", "FULL",
         "OUTER", "CROSS", "GROUP", "ORDER", "BY", "HAVING", "AS", "CASE", "WHEN", "THEN", "ELSE", "END", "IS",
         "NULL", "LIKE", "BETWEEN", "UNION", "ALL", "DISTINCT", "TOP", "INTO", "VALUES", "SET", "UPDATE",
-        "DELETE", "INSERT", "EXISTS", "ASC", "DESC", "WITH", "LIMIT", "ESCAPE", "EXCEPT", "INTERSECT"}
+        "DELETE", "INSERT", "EXISTS", "ASC", "DESC", "LIMIT", "ESCAPE", "EXCEPT", "INTERSECT"}
     ' Keywords that may stand before "(" without being a function.
-    Private ReadOnly NotFunc As New HashSet(Of String)(Keywords.Except({"LEFT", "RIGHT"}), StringComparer.OrdinalIgnoreCase)
+    Private ReadOnly NotFunc As New HashSet(Of String)(Keywords.Except({"RIGHT"}), StringComparer.OrdinalIgnoreCase)
     Private ReadOnly CmpOps As String() = {"=", "<>", "!=", "<", ">", "<=", ">="}
-    Friend Const NowSql As String = "strftime('%Y-%m-%d %H:%M:%f','now','localtime')"
 
     ' ---------------------------------------------------------------- lexer and statement split
 
@@ -122,7 +119,6 @@ Friend Module TSql
                 i = j
             ElseIf c = "@"c OrElse IsWordChar(c) Then
                 Dim j = i + 1
-                If c = "@"c AndAlso c1 = "@"c Then j += 1
                 While j < n AndAlso IsWordChar(s(j)) : j += 1 : End While
                 r.Add(New Tok(If(c = "@"c, TK.Var, TK.Word), s.Substring(i, j - i)))
                 i = j
@@ -164,33 +160,29 @@ Friend Module TSql
     ' Cuts a batch into statements: at ";" and where a new statement keyword starts.
     Friend Function Split(text As String) As List(Of List(Of Tok))
         Dim res As New List(Of List(Of Tok)), cur As New List(Of Tok)
-        Dim depth = 0, bodySeen = False, setSeen = False
+        Dim depth = 0, bodySeen = False
         For Each t In Lex(text)
             If depth = 0 AndAlso t.IsOp(";") Then
                 If cur.Count > 0 Then res.Add(cur)
-                cur = New List(Of Tok) : bodySeen = False : setSeen = False
+                cur = New List(Of Tok) : bodySeen = False
                 Continue For
             End If
             If depth = 0 AndAlso cur.Count > 0 AndAlso t.Kind = TK.Word Then
                 Dim first = cur(0).U, prev = cur(cur.Count - 1), starts = False
                 Select Case t.U
-                    Case "INSERT", "UPDATE", "DELETE", "USE", "DECLARE", "CREATE", "DROP", "ALTER", "TRUNCATE",
-                         "EXEC", "EXECUTE", "PRINT", "BEGIN", "COMMIT", "ROLLBACK", "GO"
-                        starts = Not (first = "ALTER" AndAlso t.Is_("DROP"))
+                    Case "INSERT", "UPDATE", "DELETE", "CREATE", "GO"
+                        starts = True
                     Case "SELECT"
                         starts = Not prev.Is_("UNION", "ALL", "EXCEPT", "INTERSECT", "AS") AndAlso Not (first = "INSERT" AndAlso Not bodySeen)
-                    Case "SET"
-                        starts = Not (first = "UPDATE" AndAlso Not setSeen)
                 End Select
                 If starts Then
                     res.Add(cur)
-                    cur = New List(Of Tok) : bodySeen = False : setSeen = False
+                    cur = New List(Of Tok) : bodySeen = False
                 End If
             End If
             If t.IsOp("(") Then depth += 1
             If t.IsOp(")") Then depth -= 1
             If depth = 0 AndAlso t.Is_("VALUES", "SELECT") AndAlso cur.Count > 0 Then bodySeen = True
-            If depth = 0 AndAlso t.Is_("SET") Then setSeen = True
             cur.Add(t)
         Next
         If cur.Count > 0 Then res.Add(cur)
@@ -202,32 +194,13 @@ Friend Module TSql
     Friend Function Translate(t0 As List(Of Tok), sc As ISchema) As Stmt
         Dim t As New List(Of Tok)(t0)
         Dim st As New Stmt
-        For i = t.Count - 3 To 0 Step -1   ' dbo.x -> x
-            If IsName(t(i)) AndAlso t(i).Text.Equals("dbo", StringComparison.OrdinalIgnoreCase) AndAlso t(i + 1).IsOp(".") AndAlso IsName(t(i + 2)) Then t.RemoveRange(i, 2)
-        Next
         Dim first = t(0).U
         Select Case first
-            Case "SET"
-                st.Kind = StmtKind.Noop
-                If t.Count >= 3 AndAlso t(1).Is_("NOCOUNT") Then st.Kind = If(t(2).Is_("ON"), StmtKind.NoCountOn, StmtKind.NoCountOff)
-                Return st
-            Case "USE", "BEGIN", "COMMIT", "ROLLBACK", "GO", "PRINT"
+            Case "GO"
                 st.Kind = StmtKind.Noop
                 Return st
-            Case "EXEC", "EXECUTE"
-                If t.Count > 1 AndAlso t(1).Text.Equals("sp_reset_connection", StringComparison.OrdinalIgnoreCase) Then
-                    st.Kind = StmtKind.Noop
-                    Return st
-                End If
-                Throw New SqlError(2812, "Could not find stored procedure '" & If(t.Count > 1, t(1).Text, "") & "'.")
             Case "CREATE" : Return CreateDdl(t)
-            Case "ALTER" : Return AlterDdl(t)
-            Case "DROP" : st.IsDdl = True
-            Case "TRUNCATE"
-                If t.Count < 3 Then Throw New SqlError(102, "Incorrect syntax near 'TRUNCATE'.")
-                t = New List(Of Tok) From {W("DELETE"), W("FROM"), t(2)}
-                first = "DELETE"
-            Case "SELECT", "INSERT", "UPDATE", "DELETE", "WITH"
+            Case "SELECT", "INSERT", "UPDATE", "DELETE"
             Case Else
                 Throw New SqlError(102, "Incorrect syntax near '" & t(0).Text & "'.")
         End Select
@@ -446,14 +419,14 @@ Friend Module TSql
         If Not (IsFunc(t, a) AndAlso Match(t, a + 1) = b) Then Return Nothing
         Dim args = SplitArgs(t, a + 2, b - 1)
         Select Case t(a).U
-            Case "COUNT", "YEAR", "MONTH", "DAY", "DATEPART", "DATEDIFF", "LEN", "CHARINDEX" : Return "int"
-            Case "DATEADD", "GETDATE", "SYSDATETIME" : Return "datetime"
-            Case "LEFT", "RIGHT", "SUBSTRING", "REPLACE", "LTRIM", "RTRIM", "UPPER", "LOWER", "CONCAT" : Return "nvarchar"
+            Case "COUNT", "YEAR", "MONTH", "DAY", "DATEPART" : Return "int"
+            Case "DATEADD" : Return "datetime"
+            Case "RIGHT" : Return "nvarchar"
             Case "CAST" : Return TypeDecl(t, FindAs(t, a + 2, b - 1) + 1, b - 1)
             Case "CONVERT" : Return TypeDecl(t, args(0).Item1, args(0).Item2)
-            Case "SUM", "AVG", "MAX", "MIN", "ISNULL", "COALESCE", "ROUND", "ABS"
+            Case "SUM", "ISNULL"
                 Dim r = If(args.Count = 0, Nothing, TypeOfExpr(t, args(0).Item1, args(0).Item2, cx, True))
-                If r IsNot Nothing AndAlso t(a).Is_("SUM", "AVG") AndAlso ScaleOf(r) >= 0 Then r = "decimal_38_" & ScaleOf(r)
+                If r IsNot Nothing AndAlso t(a).Is_("SUM") AndAlso ScaleOf(r) >= 0 Then r = "decimal_38_" & ScaleOf(r)
                 Return r
         End Select
         Return Nothing
@@ -664,13 +637,7 @@ Friend Module TSql
         While i <= e
             Dim x = t(i)
             If x.Kind = TK.Var Then
-                Select Case x.U
-                    Case "@@IDENTITY" : o.Add(RawT("last_insert_rowid()"))
-                    Case "@@ROWCOUNT" : o.Add(RawT("changes()"))
-                    Case Else : o.Add(New Tok(TK.Var, x.Text.ToLowerInvariant()))
-                End Select
-            ElseIf x.Is_("CURRENT_TIMESTAMP") Then
-                o.Add(RawT(NowSql))
+                o.Add(New Tok(TK.Var, x.Text.ToLowerInvariant()))
             ElseIf i < e AndAlso IsFunc(t, i) Then
                 Dim m = Match(t, i + 1)
                 Dim f = Fn(x.U, t, i, m)
@@ -709,26 +676,19 @@ Friend Module TSql
                     Return Rw(t, args(k).Item1, args(k).Item2)
                 End Function
         Select Case name
-            Case "CONVERT", "TRY_CONVERT"
+            Case "CONVERT"
                 Return CastTo(TypeDecl(t, args(0).Item1, args(0).Item2), A(1), If(args.Count > 2, A(2), Nothing))
-            Case "CAST", "TRY_CAST"
+            Case "CAST"
                 Dim k = FindAs(t, i + 2, m - 1)
                 Return CastTo(TypeDecl(t, k + 1, m - 1), Rw(t, i + 2, k - 1), Nothing)
-            Case "DATEADD", "DATEDIFF", "DATEPART"
+            Case "DATEADD", "DATEPART"
                 Dim parts As New List(Of List(Of Tok)) From {L(New Tok(TK.Str, t(args(0).Item1).Text.ToLowerInvariant()))}
                 For k = 1 To args.Count - 1 : parts.Add(A(k)) : Next
                 Return Callf("ms_" & name.ToLowerInvariant(), parts.ToArray())
             Case "YEAR", "MONTH", "DAY"
                 Return Callf("ms_datepart", L(New Tok(TK.Str, name.ToLowerInvariant())), A(0))
-            Case "GETDATE", "SYSDATETIME" : Return L(RawT(NowSql))
-            Case "LEN" : Return Callf("length", Callf("rtrim", A(0)))
-            Case "LEFT" : Return Callf("substr", A(0), L(RawT("1")), A(1))
             Case "RIGHT" : Return Callf("ms_right", A(0), A(1))
-            Case "SUBSTRING" : Return Callf("substr", A(0), A(1), A(2))
             Case "ISNULL" : Return Callf("ifnull", A(0), A(1))
-            Case "CHARINDEX" : Return Callf("ms_charindex", A(0), A(1), If(args.Count > 2, A(2), L(RawT("1"))))
-            Case "SCOPE_IDENTITY" : Return L(RawT("last_insert_rowid()"))
-
         End Select
         Return Nothing
     End Function
@@ -736,119 +696,35 @@ Friend Module TSql
     Private Function CastTo(decl As String, expr As List(Of Tok), style As List(Of Tok)) As List(Of Tok)
         Dim d = decl.ToLowerInvariant()
         Select Case Cat(d)
-            Case "text"
-                Dim n = "NULL"
-                Dim p = d.IndexOf("("c)
-                If p > 0 Then
-                    n = d.Substring(p + 1).TrimEnd(")"c)
-                ElseIf Not d.EndsWith("_max") AndAlso Not d.Contains("text") Then
-                    n = "30"
-                End If
-                Return Callf("ms_text", expr, If(style, L(RawT("NULL"))), L(RawT(n)))
-            Case "date" : Return Callf("ms_date", expr, L(New Tok(TK.Str, If(d = "date", "date", "datetime"))))
+            Case "text" : Return Callf("ms_text", expr, If(style, L(RawT("NULL"))), L(RawT(d.Substring(d.IndexOf("("c) + 1).TrimEnd(")"c))))
             Case "time" : Return Callf("ms_time", expr)
-            Case "bit" : Return Callf("ms_bit", expr)
             Case "num"
                 If d.Contains("int") Then Return Callf("ms_int", expr)
-                Dim sc = ScaleOf(d)
-                If sc >= 0 Then Return Callf("round", Callf("ms_num", expr), L(RawT(sc.ToString(CultureInfo.InvariantCulture))))
-                Return Callf("ms_num", expr)
+                Return Callf("round", Callf("ms_num", expr), L(RawT(ScaleOf(d).ToString(CultureInfo.InvariantCulture))))
         End Select
         Return Callf("", expr)
     End Function
 
     ' ---------------------------------------------------------------- schema statements
 
+    ' CREATE TABLE name (column, ...), the schema files' only DDL.
     Private Function CreateDdl(t As List(Of Tok)) As Stmt
-        Dim st As New Stmt With {.IsDdl = True}
-        Dim i = 1, uniq = False
-        If i < t.Count AndAlso t(i).Is_("UNIQUE") Then uniq = True : i += 1
-        If i < t.Count AndAlso t(i).Is_("CLUSTERED", "NONCLUSTERED") Then i += 1
-        If i + 4 < t.Count AndAlso t(i).Is_("INDEX") AndAlso t(i + 2).Is_("ON") Then
-            Dim p = i + 4, m = Match(t, p)
-            st.Sql = "CREATE " & If(uniq, "UNIQUE ", "") & "INDEX " & Q(t(i + 1).Text) & " ON " & Q(t(i + 3).Text) & " " & Emit(t.GetRange(p, m - p + 1))
-            Return st
-        End If
-        If i + 2 >= t.Count OrElse Not t(i).Is_("TABLE") OrElse Not t(i + 2).IsOp("(") Then Throw New SqlError(102, "The stand-in takes only CREATE TABLE and CREATE INDEX.")
-        Dim items = SplitArgs(t, i + 3, Match(t, i + 2) - 1)
-        Dim isCon = Function(x As Tok) x.Is_("CONSTRAINT", "PRIMARY", "UNIQUE", "FOREIGN", "CHECK", "INDEX")
-        Dim idCol As String = Nothing
-        For Each r In items
-            For k = r.Item1 To r.Item2
-                If Not isCon(t(r.Item1)) AndAlso t(k).Is_("IDENTITY") Then idCol = t(r.Item1).Text
-            Next
-        Next
-        Dim defs As New List(Of String)
-        For Each r In items
-            If Not isCon(t(r.Item1)) Then
-                defs.Add(ColumnDef(t, r.Item1, r.Item2, idCol IsNot Nothing))
-                Continue For
-            End If
-            Dim k = r.Item1
-            If t(k).Is_("CONSTRAINT") Then k += 2
-            If k > r.Item2 OrElse Not t(k).Is_("PRIMARY", "UNIQUE") Then Continue For
-            Dim pk = t(k).Is_("PRIMARY")
-            While k <= r.Item2 AndAlso Not t(k).IsOp("(") : k += 1 : End While
-            If k > r.Item2 Then Continue For
-            Dim cols = SplitArgs(t, k + 1, Match(t, k) - 1).Select(Function(c) Q(t(c.Item1).Text)).ToList()
-            If pk AndAlso idCol IsNot Nothing AndAlso cols.Count = 1 AndAlso cols(0) = Q(idCol) Then Continue For
-            defs.Add(If(pk AndAlso idCol Is Nothing, "PRIMARY KEY (", "UNIQUE (") & String.Join(", ", cols) & ")")
-        Next
-        st.Sql = "CREATE TABLE " & Q(t(i + 1).Text) & " (" & String.Join(", ", defs) & ")"
-        Return st
+        If t.Count < 4 OrElse Not t(1).Is_("TABLE") OrElse Not t(3).IsOp("(") Then Throw New SqlError(102, "The stand-in takes only CREATE TABLE.")
+        Dim defs = SplitArgs(t, 4, Match(t, 3) - 1).Select(Function(r) ColumnDef(t, r.Item1, r.Item2))
+        Return New Stmt With {.IsDdl = True, .Sql = "CREATE TABLE " & Q(t(2).Text) & " (" & String.Join(", ", defs) & ")"}
     End Function
 
-    Private Function AlterDdl(t As List(Of Tok)) As Stmt
-        Dim st As New Stmt With {.IsDdl = True}
-        If t.Count > 4 AndAlso t(1).Is_("TABLE") AndAlso t(3).Is_("ADD") AndAlso Not t(4).Is_("CONSTRAINT", "PRIMARY", "UNIQUE", "FOREIGN", "CHECK", "DEFAULT") Then
-            Dim s = If(t(4).Is_("COLUMN"), 5, 4)
-            st.Sql = String.Join("; ", SplitArgs(t, s, t.Count - 1).Select(Function(r) "ALTER TABLE " & Q(t(2).Text) & " ADD COLUMN " & ColumnDef(t, r.Item1, r.Item2, True)))
-        Else
-            st.Kind = StmtKind.Noop
-        End If
-        Return st
-    End Function
-
-    ' name type [(n)] [IDENTITY] [NOT NULL] [PRIMARY KEY] [DEFAULT x] ...; text columns compare case-insensitively.
-    Private Function ColumnDef(t As List(Of Tok), s As Integer, e As Integer, hasId As Boolean) As String
+    ' name type [(n)] [NOT NULL] [DEFAULT x]; text columns compare case-insensitively.
+    Private Function ColumnDef(t As List(Of Tok), s As Integer, e As Integer) As String
         If s + 1 > e Then Throw New SqlError(173, "The definition for column '" & t(s).Text & "' must include a data type.")
         Dim tEnd = If(s + 2 <= e AndAlso t(s + 2).IsOp("("), Match(t, s + 2), s + 1)
         Dim decl = TypeDecl(t, s + 1, tEnd)
-        Dim c = Cat(decl)
-        Dim notNull = False, pk = False, uniq = False, ident = False, def As String = Nothing
-        Dim k = tEnd + 1
-        While k <= e
-            Dim x = t(k)
-            If x.Is_("IDENTITY") Then
-                ident = True
-                If k + 1 <= e AndAlso t(k + 1).IsOp("(") Then k = Match(t, k + 1)
-            ElseIf x.Is_("NOT") AndAlso k + 1 <= e AndAlso t(k + 1).Is_("NULL") Then
-                notNull = True : k += 1
-            ElseIf x.Is_("PRIMARY") Then
-                pk = True : k += 1
-            ElseIf x.Is_("UNIQUE") Then
-                uniq = True
-            ElseIf x.Is_("CONSTRAINT", "COLLATE") Then
-                k += 1
-            ElseIf x.Is_("DEFAULT") AndAlso k < e Then
-                Dim de = OperandEnd(t, k + 1)
-                Dim dt = t.GetRange(k + 1, de - k)
-                If dt.Count = 1 Then dt(0) = Coerce(dt(0), c)
-                def = Emit(Rw(dt, 0, dt.Count - 1))
-                k = de
-            ElseIf (x.Is_("CHECK") OrElse x.Is_("REFERENCES")) AndAlso k + 1 <= e Then
-                If x.Is_("REFERENCES") Then k += 1
-                If k + 1 <= e AndAlso t(k + 1).IsOp("(") Then k = Match(t, k + 1)
-            End If
-            k += 1
-        End While
-        If ident Then Return Q(t(s).Text) & " INTEGER PRIMARY KEY AUTOINCREMENT"
         Dim sb As New StringBuilder(Q(t(s).Text) & " " & decl)
-        If pk Then sb.Append(If(hasId, " UNIQUE", " PRIMARY KEY"))
-        If uniq Then sb.Append(" UNIQUE")
-        If notNull Then sb.Append(" NOT NULL")
-        If def IsNot Nothing Then sb.Append(" DEFAULT (" & def & ")")
-        If c = "text" Then sb.Append(" COLLATE NOCASE")
+        For k = tEnd + 1 To e - 1
+            If t(k).Is_("NOT") AndAlso t(k + 1).Is_("NULL") Then sb.Append(" NOT NULL")
+            If t(k).Is_("DEFAULT") Then sb.Append(" DEFAULT (" & t(k + 1).Text & ")")
+        Next
+        If Cat(decl) = "text" Then sb.Append(" COLLATE NOCASE")
         Return sb.ToString()
     End Function
 End Module

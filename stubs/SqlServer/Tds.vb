@@ -18,7 +18,6 @@ Friend Class Session
     Private PacketSize As Integer = 4096
     Private PacketId As Byte
     Private Cat As Catalog
-    Private NoCount As Boolean
     Private Out As MemoryStream
     Private W As BinaryWriter
 
@@ -37,7 +36,6 @@ Friend Class Session
                 Out = New MemoryStream
                 W = New BinaryWriter(Out)
                 If (status And &H18) <> 0 Then   ' RESETCONNECTION / RESETCONNECTIONSKIPTRAN
-                    NoCount = False
                     W.Write(New Byte() {&HE3, 3, 0, 18, 0, 0})
                 End If
                 Select Case type
@@ -174,7 +172,6 @@ Friend Class Session
                 Return
             End If
             If proc.Equals("sp_reset_connection", StringComparison.OrdinalIgnoreCase) Then
-                NoCount = False
                 Done(&HFE, 0, 0, 0)
                 Return
             End If
@@ -195,11 +192,9 @@ Friend Class Session
                 For Each toks In TSql.Split(text)
                     Dim st = TSql.Translate(toks, Cat)
                     Select Case st.Kind
-                        Case StmtKind.NoCountOn : NoCount = True
-                        Case StmtKind.NoCountOff : NoCount = False
                         Case StmtKind.Query
                             Dim r = Cat.Run(st, args)
-                            Dim status = If(NoCount, 1, &H11)   ' DONE_MORE (+ DONE_COUNT)
+                            Dim status = &H11   ' DONE_MORE + DONE_COUNT
                             If r.Columns IsNot Nothing Then
                                 ColMetadata(r.Columns)
                                 For Each row In r.Rows : RowToken(r.Columns, row) : Next
