@@ -466,15 +466,10 @@ Friend Module Values
         End Try
     End Function
 
-    ' A parameter value as SQLite stores it: dates as ISO text, bits as 0/1.
+    ' A parameter value as SQLite stores it: bits as 0/1.
     Function ToDb(v As Object) As Object
         If IsNull(v) Then Return DBNull.Value
         If TypeOf v Is Boolean Then Return If(CBool(v), 1L, 0L)
-        If TypeOf v Is DateTime Then Return Iso(CDate(v))
-        If TypeOf v Is Decimal Then Return CDbl(CDec(v))
-        If TypeOf v Is Guid Then Return v.ToString()
-        If TypeOf v Is TimeSpan Then Return TimeText(CType(v, TimeSpan))
-
         Return v
     End Function
 End Module

@@ -5,7 +5,6 @@
 Option Strict On
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Text
 Imports System.Threading
 
 Module Program
@@ -20,7 +19,6 @@ Module Program
             Console.Error.WriteLine("usage: SqlServer --port <P> --data <dir> --schema <folder of *.sql>")
             Return 2
         End If
-        Encoding.RegisterProvider(CodePagesEncodingProvider.Instance)
         IO.Directory.CreateDirectory(opt("data"))
         Catalog.DataDir = IO.Path.GetFullPath(opt("data"))
         Catalog.SchemaDir = IO.Path.GetFullPath(opt("schema"))

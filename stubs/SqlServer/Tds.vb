@@ -224,7 +224,7 @@ Friend Class Session
         Dim m = Text.RegularExpressions.Regex.Match(ex.Message, "^SQLite Error \d+: '(.*)'\.?$", Text.RegularExpressions.RegexOptions.Singleline)
         Dim msg = If(m.Success, m.Groups(1).Value, ex.Message)
         For Each e In {(208, "no such table: ", "Invalid object name '{0}'."), (207, "no such column: ", "Invalid column name '{0}'."),
-                       (2627, "UNIQUE constraint failed: ", "Violation of UNIQUE KEY constraint: {0}."), (515, "NOT NULL constraint failed: ", "Cannot insert the value NULL into column '{0}'.")}
+                       (515, "NOT NULL constraint failed: ", "Cannot insert the value NULL into column '{0}'.")}
             If msg.StartsWith(e.Item2) Then Return (e.Item1, String.Format(e.Item3, msg.Substring(e.Item2.Length).Split(" "c)(0)))
         Next
         Return (If(msg.Contains("syntax error"), 102, If(msg.Contains("Conversion failed"), 245, 50000)), msg)
@@ -389,49 +389,20 @@ Friend Class Reader
         Return Encoding.Unicode.GetString(Bytes(2 * chars))
     End Function
 
-    ' TYPE_INFO followed by the value, as a .NET value (Nothing for NULL).
+    ' TYPE_INFO followed by the value, as a .NET value (Nothing for NULL): the types SqlClient sends for
+    ' the values given here - String (nvarchar), Boolean (bit), Integer (int), Byte() (varbinary, image).
     Public Function Value() As Object
         Dim t = U8()
         Select Case t
-            Case &H1F : Return Nothing
-            Case &H30 : Return CLng(U8())
-            Case &H32 : Return U8() <> 0
-            Case &H34 : Return Int(Bytes(2))
-            Case &H38 : Return Int(Bytes(4))
-            Case &H7F : Return Int(Bytes(8))
-            Case &H3B : Return CDbl(BitConverter.ToSingle(Bytes(4), 0))
-            Case &H3E : Return BitConverter.ToDouble(Bytes(8), 0)
-            Case &H3D, &H3A : Return OldDate(Bytes(If(t = &H3D, 8, 4)))
-            Case &H26, &H68, &H6D, &H6F, &H24, &H6A, &H6C
+            Case &H26, &H68   ' intn, bitn
                 U8()   ' max length
-                Dim scale = 0
-                If t = &H6A OrElse t = &H6C Then U8() : scale = U8()
                 Dim n = U8()
                 If n = 0 Then Return Nothing
                 Dim b = Bytes(n)
-                Select Case t
-                    Case &H26 : Return Int(b)
-                    Case &H68 : Return b(0) <> 0
-                    Case &H6D : Return If(n = 4, CDbl(BitConverter.ToSingle(b, 0)), BitConverter.ToDouble(b, 0))
-                    Case &H6F : Return OldDate(b)
-                    Case &H24 : Return New Guid(b)
-                End Select
-                Dim m(16) As Byte
-                Array.Copy(b, m, b.Length)
-                Return New Decimal(BitConverter.ToInt32(m, 1), BitConverter.ToInt32(m, 5), BitConverter.ToInt32(m, 9), m(0) = 0, CByte(scale))
-            Case &H28, &H29, &H2A   ' date, time, datetime2
-                Dim scale = If(t = &H28, 0, U8()), n = U8()
-                If n = 0 Then Return Nothing
-                Dim b = Bytes(n)
-                Dim tl = If(t = &H28, 0, If(t = &H29, n, n - 3))
-                Dim units = 0L
-                For k = tl - 1 To 0 Step -1 : units = units * 256 + b(k) : Next
-                Dim ts = TimeSpan.FromTicks(units * CLng(Math.Pow(10, 7 - scale)))
-                If t = &H29 Then Return ts
-                Return New DateTime(1, 1, 1).AddDays(b(tl) Or (CInt(b(tl + 1)) << 8) Or (CInt(b(tl + 2)) << 16)) + ts
-            Case &HA7, &HAF, &HE7, &HEF, &HA5, &HAD   ' (n)var/char, var/binary: USHORT length or PLP
+                Return If(t = &H68, CObj(b(0) <> 0), Int(b))
+            Case &HE7, &HA5   ' nvarchar, varbinary: USHORT length or PLP
                 Dim max = U16()
-                Dim coll = If(t = &HA5 OrElse t = &HAD, Nothing, Bytes(5))
+                If t = &HE7 Then Bytes(5)   ' collation
                 Dim b As Byte()
                 If max = &HFFFF Then
                     b = PlpBytes()
@@ -439,12 +410,12 @@ Friend Class Reader
                     Dim n = U16()
                     b = If(n = &HFFFF, Nothing, Bytes(n))
                 End If
-                Return If(b Is Nothing, Nothing, Decode(t, b, coll))
-            Case &H23, &H63, &H22   ' text, ntext, image: LONG length
+                If b Is Nothing OrElse t = &HA5 Then Return b
+                Return Encoding.Unicode.GetString(b)
+            Case &H22   ' image: LONG length
                 I32()
-                Dim coll = If(t = &H22, Nothing, Bytes(5))
                 Dim n = I32()
-                Return If(n = -1, Nothing, Decode(t, Bytes(n), coll))
+                Return If(n = -1, Nothing, Bytes(n))
         End Select
         Throw New SqlError(8016, "The stand-in does not take parameters of TDS type 0x" & t.ToString("X2") & ".")
     End Function
@@ -458,12 +429,6 @@ Friend Class Reader
         Return BitConverter.ToInt64(b, 0)
     End Function
 
-    Private Shared Function OldDate(b As Byte()) As DateTime
-        If b.Length = 4 Then Return New DateTime(1900, 1, 1).AddDays(BitConverter.ToUInt16(b, 0)).AddMinutes(BitConverter.ToUInt16(b, 2))
-        Return New DateTime(1900, 1, 1).AddDays(BitConverter.ToInt32(b, 0)).AddMilliseconds(Math.Round(BitConverter.ToUInt32(b, 4) * 10 / 3.0))
-    End Function
-
-
     Private Function PlpBytes() As Byte()
         Dim total = BitConverter.ToUInt64(Bytes(8), 0)
         If total = ULong.MaxValue Then Return Nothing
@@ -474,17 +439,5 @@ Friend Class Reader
             ms.Write(Bytes(n), 0, n)
         Loop
         Return ms.ToArray()
-    End Function
-
-    Private Shared Function Decode(t As Integer, b As Byte(), coll As Byte()) As Object
-        If t = &HA5 OrElse t = &HAD OrElse t = &H22 Then Return b
-        If t = &HE7 OrElse t = &HEF OrElse t = &H63 Then Return Encoding.Unicode.GetString(b)
-        Dim enc As Encoding = Encoding.Latin1
-        Try
-            Dim lcid = coll(0) Or (CInt(coll(1)) << 8) Or ((coll(2) And &HF) << 16)
-            enc = Encoding.GetEncoding(New Globalization.CultureInfo(lcid).TextInfo.ANSICodePage)
-        Catch
-        End Try
-        Return enc.GetString(b)
     End Function
 End Class
