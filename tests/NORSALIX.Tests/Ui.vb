@@ -2,6 +2,8 @@ Imports System.Reflection
 Imports System.Runtime.ExceptionServices
 Imports System.Threading
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs each test's body on one UI thread (the program's default form instances are per thread), and
 ''' answers the modal dialogs the program opens: message boxes, InputBox and the program's own dialogs.

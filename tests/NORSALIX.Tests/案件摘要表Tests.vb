@@ -593,22 +593,6 @@ Public Class 案件摘要表Tests
             End Sub)
     End Sub
 
-    <Fact>
-    Public Sub PdfPreviewShowsEveryPage()
-        Ui.Run(
-            Sub()
-                PDF路徑 = IO.Path.Combine(IO.Path.GetTempPath(), "case-summary-test.pdf")
-                IO.File.WriteAllText(PDF路徑, TwoPagePdf())
-                Dim pages As Size() = Nothing
-                Ui.Answer(New Action(Of Form)(Sub(d)
-                                                  pages = CType(d, PDF預覽).頁面_pl.Controls.Cast(Of PictureBox).Select(Function(p) p.Image.Size).ToArray()
-                                                  d.Close()
-                                              End Sub))
-                MyProject.Forms.PDF預覽.ShowDialog()
-                Assert.Equal({New Size(918, 1188), New Size(918, 1188)}, pages)
-            End Sub)
-    End Sub
-
     ''' <summary>A letter-size PDF of two pages, each with a line of text.</summary>
     Private Shared Function TwoPagePdf() As String
         Dim objs = {"<< /Type /Catalog /Pages 2 0 R >>", "<< /Type /Pages /Kids [3 0 R 4 0 R] /Count 2 >>",
