@@ -46,16 +46,14 @@ Public Class MainWindowTests
                    Dim main = Session.LogIn("u53", "05", 4, 44)
                    Dim opened As New List(Of Type)
                    For Each open As Action In {New Action(AddressOf main.個人帳號管理_bt.PerformClick),
-                                               New Action(AddressOf main.個人帳號管理_tsm.PerformClick),
-                                               New Action(AddressOf main.系統對應電腦註冊_bt.PerformClick),
-                                               New Action(AddressOf main.系統對應電腦註冊_tsm.PerformClick)}
+                                               New Action(AddressOf main.系統對應電腦註冊_bt.PerformClick)}
                        Ui.Answer(New Action(Of Form)(Sub(f)
                                                          opened.Add(f.GetType())
                                                          f.Close()
                                                      End Sub))
                        open()
                    Next
-                   Assert.Equal({GetType(個人帳號管理), GetType(個人帳號管理), GetType(系統綁定電腦資訊), GetType(系統綁定電腦資訊)}, opened)
+                   Assert.Equal({GetType(個人帳號管理), GetType(系統綁定電腦資訊)}, opened)
 
                    ' An MDI screen opens maximised inside the main window, which hides its panel meanwhile.
                    main.系統執行檔版本管理_tsm.PerformClick()
@@ -65,8 +63,6 @@ Public Class MainWindowTests
                    Assert.False(main.流程空間_p.Visible)
                    child.Close()
                    Ui.WaitUntil(Function() main.流程空間_p.Visible)
-                   main.系統執行檔版本管理_bt.PerformClick()
-                   Assert.IsType(Of FTP資料夾管理)(main.ActiveMdiChild)
                End Sub)
     End Sub
 

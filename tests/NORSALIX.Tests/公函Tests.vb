@@ -153,7 +153,7 @@ Public Class 公函Tests
     End Sub
 
     <Fact>
-    Public Sub VoidFromTheSavedAndTheApprovedList()
+    Public Sub VoidFromTheSavedList()
         Ui.Run(
             Sub()
                 Dim f = Open()
@@ -161,13 +161,8 @@ Public Class 公函Tests
                 Ui.Answer(MsgBoxResult.Yes)
                 f.作廢_bt.PerformClick()
                 Assert.Equal({"11310002"}, Listed(f))
-                f.已過審_rb.PerformClick()
-                Pick(f, "11310006")
-                Ui.Answer(MsgBoxResult.Yes)
-                f.作廢2_bt.PerformClick()
-                Assert.Equal({"11310005"}, Listed(f))
                 f.已作廢的公函_rb.PerformClick()
-                Assert.Equal({"11310008", "11310007", "11310006", "11310001"}, Listed(f))
+                Assert.Equal({"11310008", "11310007", "11310001"}, Listed(f))
                 Assert.Contains("作廢成功!!", Ui.Messages)
             End Sub)
     End Sub

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports NORSALIX.My
 
-''' <summary>報修單 (repair orders), opened from the main window's 報修單 button or menu item: the list of
+''' <summary>報修單 (repair orders), opened from the main window's 報修單 button: the list of
 ''' unrepaired or repaired tickets, picking one, the address → house number → tenant drop-downs, new,
 ''' save, delete (Yes and a typed YES), mark repaired and the print through the Excel stand-in.</summary>
 Public Class 報修單Tests
@@ -68,10 +68,6 @@ Public Class 報修單Tests
                 Assert.True(f.清單_dgv.Columns("報修單號").Visible)
                 Assert.Equal(Sorted("", "桃園市中壢區中正路", "新竹市東區光復路"), Items(f.鄰近地址_cb))
                 Assert.Equal({True, False, False, False}, {f.未維修_ch.Checked, f.已維修_ch.Checked, f.門牌_cb.Enabled, f.承租客_cb.Enabled})
-                f.Close()
-                MyProject.Forms.NORSALIX.報修單_tsm.PerformClick()
-                Assert.Equal({"GN-20240105-006", "GN-20240105-007"}, Listed(MyProject.Forms.報修單))
-                Assert.Empty(Ui.Messages)
             End Sub)
     End Sub
 

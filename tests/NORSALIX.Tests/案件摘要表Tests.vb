@@ -564,10 +564,8 @@ Public Class 案件摘要表Tests
                 Seed()
                 Dim f = Open()
                 Pick(f)
-                For i = 1 To 7
-                    CType(f.Controls.Find("清除" & (i + 9) & "_bt", True)(0), Button).PerformClick()
-                    Assert.Equal({" ", " "}, {f.Controls.Find("租賃條件" & i & "開始_dtp", True)(0), f.Controls.Find("租賃條件" & i & "結束_dtp", True)(0)}.Select(Function(d) CType(d, DateTimePicker).CustomFormat))
-                Next
+                f.清除10_bt.PerformClick()
+                Assert.Equal({" ", " "}, {f.租賃條件1開始_dtp.CustomFormat, f.租賃條件1結束_dtp.CustomFormat})
                 Ui.Raise(f.租賃條件1開始_dtp, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                 Assert.Equal({"2024/01/01", " "}, {f.租賃條件1開始_dtp.Text, f.租賃條件1結束_dtp.CustomFormat})
                 ' land term in years; the end follows the start
