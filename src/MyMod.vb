@@ -3,6 +3,6 @@ Module MyMod
     Friend Sub 進度條()
         最終數 += 1
         NORSALIX.ToolStripProgressBar1.Maximum = 資料數
-        NORSALIX.ToolStripProgressBar1.Value = Math.Min(最終數, 資料數)
+        NORSALIX.ToolStripProgressBar1.Value = 最終數
     End Sub
 End Module
