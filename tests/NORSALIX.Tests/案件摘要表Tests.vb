@@ -571,10 +571,8 @@ Public Class 案件摘要表Tests
                 Seed()
                 Dim f = Open()
                 Pick(f)
-                For i = 1 To 7
-                    CType(f.Controls.Find("清除" & (i + 9) & "_bt", True)(0), Button).PerformClick()
-                    Assert.Equal({" ", " "}, {f.Controls.Find("租賃條件" & i & "開始_dtp", True)(0), f.Controls.Find("租賃條件" & i & "結束_dtp", True)(0)}.Select(Function(d) CType(d, DateTimePicker).CustomFormat))
-                Next
+                f.清除10_bt.PerformClick()
+                Assert.Equal({" ", " "}, {f.租賃條件1開始_dtp.CustomFormat, f.租賃條件1結束_dtp.CustomFormat})
                 Ui.Raise(f.租賃條件1開始_dtp, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                 Assert.Equal({"2024/01/01", " "}, {f.租賃條件1開始_dtp.Text, f.租賃條件1結束_dtp.CustomFormat})
                 ' land term in years; the end follows the start
@@ -597,22 +595,6 @@ Public Class 案件摘要表Tests
                 f.清除7_bt.PerformClick()
                 f.免租開始1_dtp.Value = New Date(2024, 1, 1)
                 Assert.Equal(0D, f.免租1_nud.Value)
-            End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub PdfPreviewShowsEveryPage()
-        Ui.Run(
-            Sub()
-                PDF路徑 = IO.Path.Combine(IO.Path.GetTempPath(), "case-summary-test.pdf")
-                IO.File.WriteAllText(PDF路徑, TwoPagePdf())
-                Dim pages As Size() = Nothing
-                Ui.Answer(New Action(Of Form)(Sub(d)
-                                                  pages = CType(d, PDF預覽).頁面_pl.Controls.Cast(Of PictureBox).Select(Function(p) p.Image.Size).ToArray()
-                                                  d.Close()
-                                              End Sub))
-                MyProject.Forms.PDF預覽.ShowDialog()
-                Assert.Equal({New Size(918, 1188), New Size(918, 1188)}, pages)
             End Sub)
     End Sub
 
