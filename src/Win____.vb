@@ -36,6 +36,7 @@ Public Class 報修單
         For i = 1 To 清單_dgv.Columns.Count - 1
             清單_dgv.Columns(i).Visible = False
         Next
+        清單_dgv.PerformLayout()  ' Fill widths anew for the shown columns (Mono keeps the old ones)
     End Sub
 
     Private Sub Set_下拉租客()

@@ -26,6 +26,7 @@ Partial Public Class 案件摘要表
         案件附件_dgv.Columns(0).Visible = False
         案件附件_dgv.Columns(1).ReadOnly = True
         案件附件_dgv.Columns(2).Visible = False
+        案件附件_dgv.PerformLayout()  ' Fill widths anew for the shown columns (Mono keeps the old ones)
 
         ' Column 1 shows "附件-" plus the row number, replacing its loaded value; the third row
         ' shows "附件-3". Column 0 stays hidden and holds the code used below.

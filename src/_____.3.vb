@@ -609,6 +609,7 @@ Partial Class 案件摘要表
         For i = 7 To 區塊_dgv.Columns.Count - 1
             區塊_dgv.Columns(i).Visible = False
         Next
+        區塊_dgv.PerformLayout()  ' Fill widths anew for the shown columns (Mono keeps the old ones)
 
         區塊計算()
         ' dr is read to the end and conn is closed after the loop, so the reader is fully used up

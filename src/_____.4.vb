@@ -40,6 +40,7 @@ Partial Public Class 案件摘要表
 
         承租_dgv.Columns(23).ReadOnly = True
         承租_dgv.Columns(24).Visible = False
+        承租_dgv.PerformLayout()  ' Fill widths anew for the shown columns (Mono keeps the old ones)
 
         ' A NULL 免稅 becomes False so code reading it as a Boolean never gets DBNull. The 承租 cell
         ' is built as 建坪編號-客戶名稱, for example "A3-客戶名".
@@ -97,6 +98,7 @@ Partial Public Class 案件摘要表
         '指定顯示欄位
         太陽_dgv.Columns(1).Visible = True
         太陽_dgv.Columns(1).ReadOnly = True
+        太陽_dgv.PerformLayout()  ' Fill widths anew for the shown columns (Mono keeps the old ones)
 
 
         ' Labels are numbered from 1 in grid order, so the third row reads "檔案-3". The numbers

@@ -52,6 +52,7 @@ Partial Public Class 太陽能資訊表
         太陽_dgv.Columns(1).Visible = True
 
         太陽_dgv.Columns(1).ReadOnly = True
+        太陽_dgv.PerformLayout()  ' Fill widths anew for the shown columns (Mono keeps the old ones)
 
         ' Column 1 (檔案, added beside the data) gets 1-based labels in grid order, such as "檔案-3"
         ' for the third row.

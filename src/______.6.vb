@@ -106,6 +106,7 @@ Public Class 休假歷史紀錄
         月清單_DGV.Columns("圖片編號").Visible = False
 
         月清單_DGV.Columns("申請時數").FillWeight = 50
+        月清單_DGV.PerformLayout()  ' Fill widths anew for the shown columns (Mono keeps the old ones)
 
         ' With rows, the first row's date becomes the totals date. With none, the totals grid is
         ' only unbound.

@@ -41,6 +41,7 @@ Public Class 到離職管理
         人員_dgv.Columns(9).Visible = False '隱藏COL
         人員_dgv.Columns.Item("到職日").Visible = False  '隱藏COL
         人員_dgv.Columns.Item("CC18").Visible = False  '隱藏COL
+        人員_dgv.PerformLayout()  ' Fill widths anew for the shown columns (Mono keeps the old ones)
 
         'No INDEX
         For i As Integer = 0 To 人員_dgv.Rows.Count - 1
