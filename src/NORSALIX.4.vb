@@ -431,6 +431,14 @@ Partial Public Class NORSALIX
         WX1(13) = Label14.Location.X
         WY1(13) = Label14.Location.Y
 
+        主頁標題()
+
+        主頁開啟 = True
+
+    End Sub
+
+    ''' <summary>The title: the designer caption plus the line, the user and the version.</summary>
+    Private Sub 主頁標題()
         ' Only level "00" sees the login IP in the title. Every other level gets the same title
         ' without it. The comparison is against the string "00", so a level stored as "0" or with
         ' padding falls to the shorter title.
@@ -441,8 +449,5 @@ Partial Public Class NORSALIX
         Else
             Me.Text = Me.Text + "  --  " + g_conn_type + "  --  " + gUserName + "  --  系統版本  :" + 版本
         End If
-
-        主頁開啟 = True
-
     End Sub
 End Class

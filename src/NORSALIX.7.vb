@@ -26,11 +26,11 @@ Partial Public Class NORSALIX
         End If
     End Sub
 
-    ''' <summary>閒置登出後重新登入 (Timer2 仍在計時)：主視窗再顯示時，依新登入者重做標題 (Load) 與權限、閒置計時 (Shown)。</summary>
+    ''' <summary>閒置登出後重新登入 (Timer2 仍在計時)：主視窗再顯示時，依新登入者重做標題 (主頁標題) 與權限、閒置計時 (Shown)。</summary>
     Private Sub NORSALIX_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
         If Visible And Timer2.Enabled Then
             Text = "NORSALIX"
-            NORSALIX_Load(sender, e)
+            主頁標題()
             NORSALIX_Shown(sender, e)
         End If
     End Sub
