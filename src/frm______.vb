@@ -91,6 +91,7 @@ Public Class 到離職管理
         月清單_DGV.Columns.Item("圖片資料庫").Visible = False '隱藏COL
         月清單_DGV.Columns.Item("圖片編號").Visible = False '隱藏COL
         月清單_DGV.Columns.Item("申請時數").Visible = False '隱藏COL
+        月清單_DGV.PerformLayout()  ' Fill widths anew for the shown columns (Mono keeps the old ones)
 
         '行背景顏色
         For i As Integer = 0 To 月清單_DGV.Rows.Count - 1
