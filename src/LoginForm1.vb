@@ -33,6 +33,7 @@ Public Class LoginForm1
         系統登入_dgv.Columns(1).FillWeight = 30
         系統登入_dgv.Columns(2).Visible = False
         系統登入_dgv.Columns(3).FillWeight = 50
+        系統登入_dgv.PerformLayout()  ' Fill widths anew for the shown columns (Mono keeps the old ones)
 
     End Sub
 
@@ -179,9 +180,12 @@ Public Class LoginForm1
             Dim processes() As Process = Process.GetProcesses()
 
             For Each tempProcess As Process In processes
-                If "SYS-UPDATE".Equals(tempProcess.ProcessName) Then
-                    newP = True
-                End If
+                Try
+                    If "SYS-UPDATE".Equals(tempProcess.ProcessName) Then
+                        newP = True
+                    End If
+                Catch ex As InvalidOperationException ' exited since the list was taken: not SYS-UPDATE
+                End Try
             Next
             If newP = False Then
                 Timer1.Enabled = False
@@ -194,9 +198,12 @@ Public Class LoginForm1
             Dim processes() As Process = Process.GetProcesses()
 
             For Each tempProcess As Process In processes
-                If "SYS-UPDATE".Equals(tempProcess.ProcessName) Then
-                    newP = True
-                End If
+                Try
+                    If "SYS-UPDATE".Equals(tempProcess.ProcessName) Then
+                        newP = True
+                    End If
+                Catch ex As InvalidOperationException ' exited since the list was taken: not SYS-UPDATE
+                End Try
             Next
             If newP = False Then
                 Timer1.Enabled = False
