@@ -20,7 +20,7 @@ Public Class 休假歷史紀錄Tests
     End Function
 
     ''' <summary>王小明 (A01) and 李小華 (A02) in service, 陳離職 (A09) resigned; their leave (A01's 特休 with a
-    ''' picture in the catalog 圖片庫) and its days; logs in at the level and with the name given and opens the
+    ''' picture in the catalog 圖片庫); logs in at the level and with the name given and opens the
     ''' screen from its main-window button (the login's messages dropped).</summary>
     Private Shared Function 開啟(Optional 級別 As String = "00", Optional 姓名 As String = Nothing) As 休假歷史紀錄
         Db.Reset()
@@ -28,9 +28,6 @@ Public Class 休假歷史紀錄Tests
         Session.AddUser("A01", "x", "王小明", "05")
         Session.AddUser("A02", "x", "李小華", "05")
         Session.AddUser("A09", "x", "陳離職", "05", 63)
-        For Each d In {平日(0), 平日(1), 週六, 他月, 去年}
-            Db.Exec("INSERT INTO 萬年曆 (日期, 星期) VALUES (@p0, @p1)", 日(d), 星期名(d.DayOfWeek))
-        Next
         For Each r In {({"A01", 日(平日(0)), "特休", "家庭旅遊", "已核准", "8", "P001"}), ({"A01", 日(平日(1)), "病假", "看診", "已核准", "4", ""}),
                        ({"A01", 日(週六), "事假", "搬家", "申請中", "8", ""}), ({"A01", 日(他月), "婚假", "結婚", "已核准", "8", ""}),
                        ({"A01", 日(去年), "喪假", "奔喪", "已核准", "8", ""}), ({"A02", 日(平日(0)), "事假", "辦證件", "已核准", "8", ""})}

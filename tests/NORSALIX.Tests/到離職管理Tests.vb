@@ -16,7 +16,12 @@ Public Class 到離職管理Tests
         Return d.ToString("yyyy/MM/dd", CultureInfo.InvariantCulture)
     End Function
 
-    ''' <summary>王小明 (A01) and 李小華 (A02) in service, 陳離職 (A09) resigned, the days and their leave; logs in
+    ''' <summary>Every day of d's month, as the shipped calendar 萬年曆 lists it.</summary>
+    Private Shared Function 整月(d As Date) As Date()
+        Return Enumerable.Range(1, Date.DaysInMonth(d.Year, d.Month)).Select(Function(i) New Date(d.Year, d.Month, i)).ToArray()
+    End Function
+
+    ''' <summary>王小明 (A01) and 李小華 (A02) in service, 陳離職 (A09) resigned, their leave; logs in
     ''' with CC(16) at the level given and opens the screen from its main-window button (the login's messages dropped).</summary>
     Private Shared Function 開啟(Optional 級別 As String = "00") As 到離職管理
         資料()
@@ -30,9 +35,6 @@ Public Class 到離職管理Tests
         Session.AddUser("A01", "x", "王小明", "05")
         Session.AddUser("A02", "x", "李小華", "05")
         Session.AddUser("A09", "x", "陳離職", "05", 63)
-        For Each d In 本週.Concat(他月)
-            Db.Exec("INSERT INTO 萬年曆 (日期, 星期) VALUES (@p0, @p1)", 日(d), 星期名(d.DayOfWeek))
-        Next
         For Each r In {({"A01", 日(平日(0)), "特休", "旅遊", "已核准"}), ({"A01", 日(平日(1)), "國定假日", "國慶", "已核准"}),
                        ({"A01", 日(平日(2)), "未到", "未報到", "未核准"}), ({"A02", 日(平日(0)), "事假", "辦證件", "申請中"}),
                        ({"A01", 日(他月(0)), "病假", "看診", "已核准"}), ({"B01", 日(平日(0)), "病假", "感冒", "已核准"})}
@@ -72,7 +74,7 @@ Public Class 到離職管理Tests
                    Assert.Equal({"A01", "A02", "A09"}, 欄(f.人員_dgv, "帳號"))
                    Assert.True(f.人員_dgv.Enabled)
                    ' No one picked yet: the month's days without leave.
-                   Assert.Equal(本週.Select(AddressOf 日), 欄(f.月清單_DGV, "日期"))
+                   Assert.Equal(整月(Today).Select(AddressOf 日), 欄(f.月清單_DGV, "日期"))
                    Assert.Empty(假(f))
                End Sub)
         Ui.Run(Sub()
@@ -95,10 +97,10 @@ Public Class 到離職管理Tests
         Ui.Run(Sub()
                    Dim f = 開啟()
                    點選(f.人員_dgv, "帳號", "A01")
-                   Assert.Equal(本週.Select(AddressOf 日), 欄(f.月清單_DGV, "日期"))
-                   Assert.Equal(本週.Select(Function(d) 星期名(d.DayOfWeek)), 欄(f.月清單_DGV, "星期"))
+                   Assert.Equal(整月(Today).Select(AddressOf 日), 欄(f.月清單_DGV, "日期"))
+                   Assert.Equal(整月(Today).Select(Function(d) 星期名(d.DayOfWeek)), 欄(f.月清單_DGV, "星期"))
                    Assert.Equal({日(平日(0)) & " 特休", 日(平日(1)) & " 國定假日", 日(平日(2)) & " 未到"}, 假(f))
-                   Dim 應 = 本週.Select(Function(d) If(d.DayOfWeek = DayOfWeek.Saturday OrElse d.DayOfWeek = DayOfWeek.Sunday OrElse d = 平日(1), Color.LightPink,
+                   Dim 應 = 整月(Today).Select(Function(d) If(d.DayOfWeek = DayOfWeek.Saturday OrElse d.DayOfWeek = DayOfWeek.Sunday OrElse d = 平日(1), Color.LightPink,
                                                    If(d = 平日(0) OrElse d = 平日(2), Color.LightYellow, Color.Empty)))
                    Assert.Equal(應, f.月清單_DGV.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.DefaultCellStyle.BackColor))
                End Sub)
@@ -162,7 +164,7 @@ Public Class 到離職管理Tests
                    Dim f = 開啟()
                    點選(f.人員_dgv, "帳號", "A01")
                    f.月份_cb.SelectedIndex = 他月(0).Month - 1
-                   Assert.Equal(他月.Select(AddressOf 日), 欄(f.月清單_DGV, "日期"))
+                   Assert.Equal(整月(他月(0)).Select(AddressOf 日), 欄(f.月清單_DGV, "日期"))
                    Assert.Equal({日(他月(0)) & " 病假"}, 假(f))
                    Assert.Equal({"A01", "A02", "A09"}, 欄(f.人員_dgv, "帳號"))
                End Sub)
