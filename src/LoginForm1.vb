@@ -176,25 +176,7 @@ Public Class LoginForm1
         Dim newP As Boolean = False
         Dim MMs As String = Application.StartupPath
 
-        If System.IO.File.Exists(My.Computer.FileSystem.SpecialDirectories.Desktop & "\SYS-UPDATE.exe") = True Then
-            Dim processes() As Process = Process.GetProcesses()
-
-            For Each tempProcess As Process In processes
-                Try
-                    If "SYS-UPDATE".Equals(tempProcess.ProcessName) Then
-                        newP = True
-                    End If
-                Catch ex As InvalidOperationException ' exited since the list was taken: not SYS-UPDATE
-                End Try
-            Next
-            If newP = False Then
-                Timer1.Enabled = False
-                If File.Exists(Str & "\SYS-UPDATE.exe") Then
-                    File.Delete(Str & "\SYS-UPDATE.exe")
-                End If
-                後續動作()
-            End If
-        ElseIf System.IO.File.Exists(MMs & "\SYS-UPDATE.exe") = True Then
+        If System.IO.File.Exists(My.Computer.FileSystem.SpecialDirectories.Desktop & "\SYS-UPDATE.exe") = True OrElse System.IO.File.Exists(MMs & "\SYS-UPDATE.exe") = True Then
             Dim processes() As Process = Process.GetProcesses()
 
             For Each tempProcess As Process In processes
