@@ -7,10 +7,10 @@ Imports NORSALIX.My
 ''' recorded for a day, month change, resign and reinstate.</summary>
 Public Class 到離職管理Tests
     Private Shared ReadOnly 星期名 As String() = {"星期日", "星期一", "星期二", "星期三", "星期四", "星期五", "星期六"}
-    ' This month's first seven days (one weekend among them), their weekdays, and two days of another month.
+    ' This month's first seven days (one weekend among them), their weekdays, and a day of another month.
     Private Shared ReadOnly 本週 As Date() = Enumerable.Range(0, 7).Select(Function(i) New Date(Today.Year, Today.Month, 1).AddDays(i)).ToArray()
     Private Shared ReadOnly 平日 As Date() = 本週.Where(Function(d) d.DayOfWeek <> DayOfWeek.Saturday AndAlso d.DayOfWeek <> DayOfWeek.Sunday).ToArray()
-    Private Shared ReadOnly 他月 As Date() = {New Date(Today.Year, If(Today.Month = 1, 2, 1), 10), New Date(Today.Year, If(Today.Month = 1, 2, 1), 11)}
+    Private Shared ReadOnly 他月 As Date = New Date(Today.Year, If(Today.Month = 1, 2, 1), 10)
 
     Private Shared Function 日(d As Date) As String
         Return d.ToString("yyyy/MM/dd", CultureInfo.InvariantCulture)
@@ -37,7 +37,7 @@ Public Class 到離職管理Tests
         Session.AddUser("A09", "x", "陳離職", "05", 63)
         For Each r In {({"A01", 日(平日(0)), "特休", "旅遊", "已核准"}), ({"A01", 日(平日(1)), "國定假日", "國慶", "已核准"}),
                        ({"A01", 日(平日(2)), "未到", "未報到", "未核准"}), ({"A02", 日(平日(0)), "事假", "辦證件", "申請中"}),
-                       ({"A01", 日(他月(0)), "病假", "看診", "已核准"}), ({"B01", 日(平日(0)), "病假", "感冒", "已核准"})}
+                       ({"A01", 日(他月), "病假", "看診", "已核准"}), ({"B01", 日(平日(0)), "病假", "感冒", "已核准"})}
             Db.Exec("INSERT INTO 人事請假單 (員工編號, 日期, 請假類別, 事由, 是否生效) VALUES (@p0, @p1, @p2, @p3, @p4)", r)
         Next
     End Sub
@@ -163,9 +163,9 @@ Public Class 到離職管理Tests
         Ui.Run(Sub()
                    Dim f = 開啟()
                    點選(f.人員_dgv, "帳號", "A01")
-                   f.月份_cb.SelectedIndex = 他月(0).Month - 1
-                   Assert.Equal(整月(他月(0)).Select(AddressOf 日), 欄(f.月清單_DGV, "日期"))
-                   Assert.Equal({日(他月(0)) & " 病假"}, 假(f))
+                   f.月份_cb.SelectedIndex = 他月.Month - 1
+                   Assert.Equal(整月(他月).Select(AddressOf 日), 欄(f.月清單_DGV, "日期"))
+                   Assert.Equal({日(他月) & " 病假"}, 假(f))
                    Assert.Equal({"A01", "A02", "A09"}, 欄(f.人員_dgv, "帳號"))
                End Sub)
     End Sub
