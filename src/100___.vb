@@ -148,31 +148,41 @@ Module SQL_人事系統管理
                 FROM             萬年曆 LEFT OUTER JOIN
                                 (SELECT           員工編號, 日期, 請假類別, 事由, 是否生效, 核准人, 核准日期, 圖片資料庫, 圖片編號, 申請時數, 申請時間
                                  FROM             人事請假單
-                                 WHERE           (員工編號 LIKE N'" & PA & "') AND (日期 LIKE N'" & PA1 & "/" & PA2 & "%')) AS AA ON 萬年曆.日期 = AA.日期
+                                 WHERE           (員工編號 LIKE @員工編號) AND (日期 LIKE N'" & PA1 & "/" & PA2 & "%')) AS AA ON 萬年曆.日期 = AA.日期
                 WHERE          (萬年曆.日期 LIKE N'" & PA1 & "/" & PA2 & "%')
                 ORDER BY   萬年曆.日期"
+        參數("@員工編號", PA)
         CmdSet_For_DGV()
     End Sub
     Friend Sub SQL_考勤明細表_讀取編號()
         ConnOpen()
-        SQL1 = "SELECT 帳號 FROM 使用者權限管理表 WHERE (姓名 LIKE N'" & gUserName & "')"
+        SQL1 = "SELECT 帳號 FROM 使用者權限管理表 WHERE (姓名 LIKE @姓名)"
+        參數("@姓名", gUserName)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_離職復職()
         ConnOpen()
-        SQL1 = "UPDATE 使用者權限管理表 SET CC63 = N'" & PA & "' WHERE (姓名 LIKE N'" & 到離職管理.申請人_tb.Text & "')"
+        SQL1 = "UPDATE 使用者權限管理表 SET CC63 = @CC63 WHERE (姓名 = @姓名)"
+        參數("@CC63", PA)
+        參數("@姓名", 到離職管理.申請人_tb.Text)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_申請新增1()
         ConnOpen()
         SQL1 = "INSERT INTO 人事請假單  (員工編號, 日期, 請假類別,事由,是否生效)
-                VALUES (N'" & 到離職管理.員工編號_tb.Text & "',N'" & 到離職管理.特假日期_tb.Text & "',
-                 N'" & 到離職管理.請假類別_cb.Text & "' , N'" & 到離職管理.事由_tb.Text & "','申請中')"
+                VALUES (@員工編號,@日期,
+                 @請假類別 , @事由,'申請中')"
+        參數("@員工編號", 到離職管理.員工編號_tb.Text)
+        參數("@日期", 到離職管理.特假日期_tb.Text)
+        參數("@請假類別", 到離職管理.請假類別_cb.Text)
+        參數("@事由", 到離職管理.事由_tb.Text)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_申請刪除1()
         ConnOpen()
-        SQL1 = "DELETE FROM  人事請假單  WHERE 日期 LIKE N'" & 到離職管理.特假日期_tb.Text & "' AND 員工編號 LIKE N'" & 到離職管理.員工編號_tb.Text & "'"
+        SQL1 = "DELETE FROM  人事請假單  WHERE 日期 = @日期 AND 員工編號 = @員工編號"
+        參數("@日期", 到離職管理.特假日期_tb.Text)
+        參數("@員工編號", 到離職管理.員工編號_tb.Text)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_休假統計()
@@ -182,41 +192,61 @@ Module SQL_人事系統管理
                                           SUM(CAST(申請時數 AS DECIMAL(10, 1))) AS 總時數
                 FROM       人事請假單
                 WHERE     (請假類別 NOT LIKE '國定假日') AND (請假類別 NOT LIKE '未到') AND (請假類別 NOT LIKE '離職') AND 
-                          (是否生效 LIKE '已核准') AND (員工編號 LIKE '" & PA & "') AND (日期 LIKE '" & Left(PA1, 4) & "%')
+                          (是否生效 LIKE '已核准') AND (員工編號 LIKE @員工編號) AND (日期 LIKE '" & Left(PA1, 4) & "%')
                 GROUP BY   CASE WHEN 請假類別 = '特休' THEN '特休' WHEN 請假類別 = '事假' THEN '事假' WHEN 請假類別 = '病假' THEN '病假'
                                 WHEN 請假類別 = '婚假' THEN '婚假' WHEN 請假類別 = '喪假' THEN '喪假' ELSE '其他' END"
+        參數("@員工編號", PA)
         CmdSet_For_DGV()
     End Sub
     Friend Sub SQL_請假圖()
         ConnOpen_圖庫SQL()
-        SQL1 = "SELECT 圖片 FROM 請假圖片庫 WHERE 流水號 LIKE '" & PA2 & "'"
+        SQL1 = "SELECT 圖片 FROM 請假圖片庫 WHERE 流水號 LIKE @流水號"
+        參數("@流水號", PA2)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_請假申請讀取()
         ConnOpen()
-        SQL1 = "SELECT 員工編號 FROM 人事請假單 WHERE 日期 LIKE N'" & 休假申請.特假日期_tb.Text & "' AND 員工編號 LIKE N'" & 休假申請.員工編號_tb.Text & "'"
+        SQL1 = "SELECT 員工編號 FROM 人事請假單 WHERE 日期 = @日期 AND 員工編號 = @員工編號"
+        參數("@日期", 休假申請.特假日期_tb.Text)
+        參數("@員工編號", 休假申請.員工編號_tb.Text)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_請假申請修改()
         ConnOpen()
-        SQL1 = "UPDATE  人事請假單  SET   請假類別= N'" & 休假申請.請假類別_cb.Text & "',事由= N'" & 休假申請.事由_tb.Text & "', 
-                        圖片資料庫 = N'" & 休假申請.資料指定圖庫_tb.Text & "', 圖片編號 = N'" & 休假申請.圖片流水號_tb.Text & "', 
-                        申請時數 = N'" & 休假申請.請休假時數_cb.Text & "'
-                Where   日期 Like N'" & 休假申請.特假日期_tb.Text & "' AND 員工編號 LIKE N'" & 休假申請.員工編號_tb.Text & "'"
+        SQL1 = "UPDATE  人事請假單  SET   請假類別= @請假類別,事由= @事由, 
+                        圖片資料庫 = @圖片資料庫, 圖片編號 = @圖片編號, 
+                        申請時數 = @申請時數
+                Where   日期 = @日期 AND 員工編號 = @員工編號"
+        參數("@請假類別", 休假申請.請假類別_cb.Text)
+        參數("@事由", 休假申請.事由_tb.Text)
+        參數("@圖片資料庫", 休假申請.資料指定圖庫_tb.Text)
+        參數("@圖片編號", 休假申請.圖片流水號_tb.Text)
+        參數("@申請時數", 休假申請.請休假時數_cb.Text)
+        參數("@日期", 休假申請.特假日期_tb.Text)
+        參數("@員工編號", 休假申請.員工編號_tb.Text)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_請假申請新增()
         ConnOpen()
         SQL1 = "INSERT INTO 人事請假單  ( 員工編號, 日期, 請假類別,事由,是否生效, 圖片資料庫, 圖片編號, 申請時數, 申請時間)
-                VALUES (N'" & 休假申請.員工編號_tb.Text & "',N'" & 休假申請.特假日期_tb.Text & "',
-                        N'" & 休假申請.請假類別_cb.Text & "' , N'" & 休假申請.事由_tb.Text & "','申請中', 
-                        N'" & 休假申請.資料指定圖庫_tb.Text & "', N'" & 休假申請.圖片流水號_tb.Text & "', 
-                        N'" & 休假申請.請休假時數_cb.Text & "', N'" & Format(Today, "yyyy/MM/dd") & "')"
+                VALUES (@員工編號,@日期,
+                        @請假類別 , @事由,'申請中', 
+                        @圖片資料庫, @圖片編號, 
+                        @申請時數, N'" & Format(Today, "yyyy/MM/dd") & "')"
+        參數("@員工編號", 休假申請.員工編號_tb.Text)
+        參數("@日期", 休假申請.特假日期_tb.Text)
+        參數("@請假類別", 休假申請.請假類別_cb.Text)
+        參數("@事由", 休假申請.事由_tb.Text)
+        參數("@圖片資料庫", 休假申請.資料指定圖庫_tb.Text)
+        參數("@圖片編號", 休假申請.圖片流水號_tb.Text)
+        參數("@申請時數", 休假申請.請休假時數_cb.Text)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_申請刪除()
         ConnOpen()
-        SQL1 = "DELETE FROM  人事請假單  WHERE 日期 LIKE N'" & 休假申請.特假日期_tb.Text & "' AND 員工編號 LIKE N'" & 休假申請.員工編號_tb.Text & "'"
+        SQL1 = "DELETE FROM  人事請假單  WHERE 日期 = @日期 AND 員工編號 = @員工編號"
+        參數("@日期", 休假申請.特假日期_tb.Text)
+        參數("@員工編號", 休假申請.員工編號_tb.Text)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_查詢最後一筆圖片編號1()
@@ -226,12 +256,14 @@ Module SQL_人事系統管理
     End Sub
     Friend Sub SQL_修改請假圖()
         ConnOpen_圖庫SQL()
-        SQL1 = "UPDATE 請假圖片庫 SET 圖片 = @binary_file WHERE 流水號 LIKE N'" & 休假申請.圖片流水號_tb.Text & "'"
+        SQL1 = "UPDATE 請假圖片庫 SET 圖片 = @binary_file WHERE 流水號 = @流水號"
+        參數("@流水號", 休假申請.圖片流水號_tb.Text)
         CmdSet_For_dr_pic()
     End Sub
     Friend Sub SQL_新增請假圖()
         ConnOpen_圖庫SQL()
-        SQL1 = "INSERT INTO 請假圖片庫 (流水號, 圖片) SELECT N'" & 休假申請.圖片流水號_tb.Text & "', @binary_file"
+        SQL1 = "INSERT INTO 請假圖片庫 (流水號, 圖片) SELECT @流水號, @binary_file"
+        參數("@流水號", 休假申請.圖片流水號_tb.Text)
         CmdSet_For_dr_pic()
     End Sub
     Friend Sub SQL_休假申請()
@@ -247,8 +279,13 @@ Module SQL_人事系統管理
     End Sub
     Friend Sub SQL_核准修改()
         ConnOpen()
-        SQL1 = "UPDATE  人事請假單  SET   核准人= N'" & gUserName & "',核准日期= N'" & DTP & "',是否生效= N'" & PA & "'
-                Where 日期 Like N'" & 休假核准.請假日期_tb.Text & "' AND 員工編號 LIKE N'" & 休假核准.員工編號_tb.Text & "'"
+        SQL1 = "UPDATE  人事請假單  SET   核准人= @核准人,核准日期= @核准日期,是否生效= @是否生效
+                Where 日期 = @日期 AND 員工編號 = @員工編號"
+        參數("@核准人", gUserName)
+        參數("@核准日期", DTP)
+        參數("@是否生效", PA)
+        參數("@日期", 休假核准.請假日期_tb.Text)
+        參數("@員工編號", 休假核准.員工編號_tb.Text)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_休假清單()
@@ -260,16 +297,20 @@ Module SQL_人事系統管理
                        萬年曆 ON 人事請假單.日期 = 萬年曆.日期 INNER JOIN
                        使用者權限管理表 ON 人事請假單.員工編號 = 使用者權限管理表.帳號
                 WHERE (人事請假單.請假類別 NOT LIKE N'國定假日') AND (人事請假單.請假類別 NOT LIKE N'未到') AND 
-                      (人事請假單.請假類別 NOT LIKE N'離職')  AND (人事請假單.員工編號 LIKE N'" & PA & "') AND (人事請假單.日期 LIKE @年月)
+                      (人事請假單.請假類別 NOT LIKE N'離職')  AND (人事請假單.員工編號 LIKE @員工編號) AND (人事請假單.日期 LIKE @年月)
                 ORDER BY 使用者權限管理表.姓名, 人事請假單.日期 DESC"
+        參數("@員工編號", PA)
         參數("@年月", PA1 & "/" & PA2 & "%")
         CmdSet_For_DGV()
     End Sub
     Friend Sub SQL_休假申請明細_刪除()
         ConnOpen()
         SQL1 = "DELETE 人事請假單 
-                WHERE (員工編號 LIKE N'" & 休假歷史紀錄.員工編號_tb.Text & "' AND 
-                       日期 LIKE N'" & 休假歷史紀錄.請假日期_tb.Text & "' AND 請假類別 LIKE N'" & 休假歷史紀錄.請假類別_cb.Text & "')"
+                WHERE (員工編號 = @員工編號 AND 
+                       日期 = @日期 AND 請假類別 = @請假類別)"
+        參數("@員工編號", 休假歷史紀錄.員工編號_tb.Text)
+        參數("@日期", 休假歷史紀錄.請假日期_tb.Text)
+        參數("@請假類別", 休假歷史紀錄.請假類別_cb.Text)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_國定假日設定_人員()
@@ -290,29 +331,39 @@ Module SQL_人事系統管理
     Friend Sub SQL_國定假日申請()
         ConnOpen()
         SQL1 = "INSERT INTO 人事請假單 (員工編號, 日期, 請假類別, 事由, 是否生效) 
-                SELECT N'" & PA & "',N'" & 國定假日設定.請假日期_tb.Text & "',N'" & 國定假日設定.請假類別_cb.Text & "','" & 國定假日設定.TextBox5.Text & "','申請中'"
+                SELECT @員工編號,@日期,@請假類別,@事由,'申請中'"
+        參數("@員工編號", PA)
+        參數("@日期", 國定假日設定.請假日期_tb.Text)
+        參數("@請假類別", 國定假日設定.請假類別_cb.Text)
+        參數("@事由", 國定假日設定.TextBox5.Text)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_國定假日核准()
         ConnOpen()
-        SQL1 = "UPDATE 人事請假單 SET 核准人 = N'系統設定', 核准日期 = N'" & DTP & "', 是否生效 = N'已核准' 
-                WHERE (員工編號 LIKE N'" & PA & "') AND (日期 LIKE N'" & 國定假日設定.請假日期_tb.Text & "%')"
+        SQL1 = "UPDATE 人事請假單 SET 核准人 = N'系統設定', 核准日期 = @核准日期, 是否生效 = N'已核准' 
+                WHERE (員工編號 LIKE @員工編號) AND (日期 LIKE @日期)"
+        參數("@核准日期", DTP)
+        參數("@員工編號", PA)
+        參數("@日期", 國定假日設定.請假日期_tb.Text & "%")
         CmdSet_For_dr()
     End Sub
 #Region "加班相關"
     Friend Sub SQL_修改加班圖()
         ConnOpen_圖庫SQL()
-        SQL1 = "UPDATE 加班圖片庫 SET 圖片 = @binary_file WHERE 流水號 LIKE N'" & 加班申請.圖片流水號_tb.Text & "'"
+        SQL1 = "UPDATE 加班圖片庫 SET 圖片 = @binary_file WHERE 流水號 = @流水號"
+        參數("@流水號", 加班申請.圖片流水號_tb.Text)
         CmdSet_For_dr_pic()
     End Sub
     Friend Sub SQL_新增加班圖()
         ConnOpen_圖庫SQL()
-        SQL1 = "INSERT INTO 加班圖片庫 (流水號, 圖片) SELECT N'" & 加班申請.圖片流水號_tb.Text & "', @binary_file"
+        SQL1 = "INSERT INTO 加班圖片庫 (流水號, 圖片) SELECT @流水號, @binary_file"
+        參數("@流水號", 加班申請.圖片流水號_tb.Text)
         CmdSet_For_dr_pic()
     End Sub
     Friend Sub SQL_加班圖()
         ConnOpen_圖庫SQL()
-        SQL1 = "SELECT 圖片 FROM 加班圖片庫 WHERE 流水號 LIKE '" & PA2 & "'"
+        SQL1 = "SELECT 圖片 FROM 加班圖片庫 WHERE 流水號 LIKE @流水號"
+        參數("@流水號", PA2)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_加班申請()
@@ -328,28 +379,44 @@ Module SQL_人事系統管理
     End Sub
     Friend Sub SQL_加班申請刪除()
         ConnOpen()
-        SQL1 = "DELETE FROM  加班申請單  WHERE 日期 LIKE N'" & 加班申請.特假日期_tb.Text & "' AND 員工編號 LIKE N'" & 加班申請.員工編號_tb.Text & "'"
+        SQL1 = "DELETE FROM  加班申請單  WHERE 日期 = @日期 AND 員工編號 = @員工編號"
+        參數("@日期", 加班申請.特假日期_tb.Text)
+        參數("@員工編號", 加班申請.員工編號_tb.Text)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_加班申請新增()
         ConnOpen()
         SQL1 = "INSERT INTO 加班申請單  (員工編號, 日期, 加班狀態, 事由紀錄, 是否生效, 核准人1, 核准人2, 圖片資料庫, 圖片編號)
-                VALUES (N'" & 加班申請.員工編號_tb.Text & "',N'" & 加班申請.特假日期_tb.Text & "',
-                        N'" & 加班申請.請假類別_cb.Text & "' , N'" & 加班申請.事由_tb.Text & "','申請中', N'', N'', N'" & 加班申請.資料指定圖庫_tb.Text & "', 
-                        N'" & 加班申請.圖片流水號_tb.Text & "')"
+                VALUES (@員工編號,@日期,
+                        @加班狀態 , @事由紀錄,'申請中', N'', N'', @圖片資料庫, 
+                        @圖片編號)"
+        參數("@員工編號", 加班申請.員工編號_tb.Text)
+        參數("@日期", 加班申請.特假日期_tb.Text)
+        參數("@加班狀態", 加班申請.請假類別_cb.Text)
+        參數("@事由紀錄", 加班申請.事由_tb.Text)
+        參數("@圖片資料庫", 加班申請.資料指定圖庫_tb.Text)
+        參數("@圖片編號", 加班申請.圖片流水號_tb.Text)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_加班申請修改()
         ConnOpen()
-        SQL1 = "UPDATE 加班申請單 SET 加班狀態 = N'" & 加班申請.請假類別_cb.Text & "', 事由紀錄 = N'" & 加班申請.事由_tb.Text & "', 圖片資料庫 = N'" & 加班申請.資料指定圖庫_tb.Text & "', 
-                                      圖片編號 = N'" & 加班申請.圖片流水號_tb.Text & "'
-                WHERE  日期 LIKE N'" & 加班申請.特假日期_tb.Text & "' AND 員工編號 LIKE N'" & 加班申請.員工編號_tb.Text & "'"
+        SQL1 = "UPDATE 加班申請單 SET 加班狀態 = @加班狀態, 事由紀錄 = @事由紀錄, 圖片資料庫 = @圖片資料庫, 
+                                      圖片編號 = @圖片編號
+                WHERE  日期 = @日期 AND 員工編號 = @員工編號"
+        參數("@加班狀態", 加班申請.請假類別_cb.Text)
+        參數("@事由紀錄", 加班申請.事由_tb.Text)
+        參數("@圖片資料庫", 加班申請.資料指定圖庫_tb.Text)
+        參數("@圖片編號", 加班申請.圖片流水號_tb.Text)
+        參數("@日期", 加班申請.特假日期_tb.Text)
+        參數("@員工編號", 加班申請.員工編號_tb.Text)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_加班申請查詢()
         ConnOpen()
         SQL1 = "SELECT  員工編號, 日期  FROM  加班申請單
-                WHERE  (員工編號 LIKE N'" & 加班申請.員工編號_tb.Text & "' AND 日期 LIKE N'" & 加班申請.特假日期_tb.Text & "')"
+                WHERE  (員工編號 = @員工編號 AND 日期 = @日期)"
+        參數("@員工編號", 加班申請.員工編號_tb.Text)
+        參數("@日期", 加班申請.特假日期_tb.Text)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_加班申請明細()
@@ -360,10 +427,11 @@ Module SQL_人事系統管理
                 FROM        加班申請單 INNER JOIN
                             萬年曆 ON 加班申請單.日期 = 萬年曆.日期 LEFT OUTER JOIN
                             使用者權限管理表 ON 加班申請單.員工編號 = 使用者權限管理表.帳號
-                WHERE       (加班申請單.核准人1 NOT LIKE N'" & gUserName & "') AND (加班申請單.是否生效 LIKE N'申請中') AND
+                WHERE       (加班申請單.核准人1 NOT LIKE @姓名) AND (加班申請單.是否生效 LIKE N'申請中') AND
                             ((加班申請單.核准人1 NOT LIKE N'未准%') OR
                             (加班申請單.核准人2 NOT LIKE N'未准%'))
                 ORDER BY 加班申請單.日期, 加班申請單.員工編號"
+        參數("@姓名", gUserName)
         CmdSet_For_DGV()
     End Sub
     Friend Sub SQL_加班申請清單()
@@ -380,16 +448,27 @@ Module SQL_人事系統管理
     End Sub
     Friend Sub SQL_加班審核核准()
         ConnOpen()
-        SQL1 = "UPDATE  加班申請單 SET  核准人1 = N'" & 加班審核.審核人1_tb.Text & "',  核准人2 = N'" & 加班審核.審核人2_tb.Text & "', 是否生效 = N'" & PA & "', 
-                                        核准日期1 = N'" & PA1 & "', 核准日期2 = N'" & PA2 & "'
-                WHERE 日期 LIKE N'" & 加班審核.特假日期_tb.Text & "' AND 員工編號 LIKE N'" & 加班審核.員工編號_tb.Text & "'"
+        SQL1 = "UPDATE  加班申請單 SET  核准人1 = @核准人1,  核准人2 = @核准人2, 是否生效 = @是否生效, 
+                                        核准日期1 = @核准日期1, 核准日期2 = @核准日期2
+                WHERE 日期 LIKE @日期 AND 員工編號 LIKE @員工編號"
+        參數("@核准人1", 加班審核.審核人1_tb.Text)
+        參數("@核准人2", 加班審核.審核人2_tb.Text)
+        參數("@是否生效", PA)
+        參數("@核准日期1", PA1)
+        參數("@核准日期2", PA2)
+        參數("@日期", 加班審核.特假日期_tb.Text)
+        參數("@員工編號", 加班審核.員工編號_tb.Text)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_加班審核未准()
         ConnOpen()
-        SQL1 = "UPDATE  加班申請單 SET  核准人1 = N'未准-" & 加班審核.審核人1_tb.Text & "',  核准人2 = N'未准-" & 加班審核.審核人2_tb.Text & "', 是否生效 = N'未核准', 
+        SQL1 = "UPDATE  加班申請單 SET  核准人1 = @核准人1,  核准人2 = @核准人2, 是否生效 = N'未核准', 
                                         核准日期1 = N'" & Format(Today, "yyyy/MM/dd") & "', 核准日期2 = N''
-                WHERE 日期 LIKE N'" & 加班審核.特假日期_tb.Text & "' AND 員工編號 LIKE N'" & 加班審核.員工編號_tb.Text & "'"
+                WHERE 日期 LIKE @日期 AND 員工編號 LIKE @員工編號"
+        參數("@核准人1", "未准-" & 加班審核.審核人1_tb.Text)
+        參數("@核准人2", "未准-" & 加班審核.審核人2_tb.Text)
+        參數("@日期", 加班審核.特假日期_tb.Text)
+        參數("@員工編號", 加班審核.員工編號_tb.Text)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_查詢最後一筆圖片編號()
@@ -431,7 +510,7 @@ Module SQL_人事系統管理
         ConnOpen()
         SQL1 = "INSERT INTO ras_AttRecord (ID, DN, DIN, Clock, VerifyMode, Action, AttTypeId, CollectDate, JobCode, Antipassback, LastUpdatedUID, 
                             LastUpdatedDate, Remark) 
-                VALUES (N'" & ID & "', '1', N'" & PA4 & "', N'" & PA3 & "', N'0', N'1', N'H01', N'" & Today & "', 0, 0, 0, " & Today & ", N'')"
+                VALUES (N'" & ID & "', '1', N'" & PA4 & "', N'" & PA3 & "', N'0', N'1', N'H01', N'" & Today & "', 0, 0, 0, N'" & Today & "', N'')"
         CmdSet_For_dr()
     End Sub
 #End Region

@@ -174,6 +174,27 @@ Public Class 休假歷史紀錄Tests
     End Sub
 
     <Fact>
+    Public Sub 刪除_帳號有撇號的人的假單()
+        Ui.Run(Sub()
+                   ' o'neil is added, and the screen opened again so that its staff list has him.
+                   開啟("00", "*系統管理者").Close()
+                   Session.AddUser("o'neil", "x", "O'Neil", "05")
+                   Db.Exec("INSERT INTO 人事請假單 (員工編號, 日期, 請假類別, 事由, 是否生效, 申請時數) VALUES (N'o''neil', @p0, N'特休', N'返鄉', N'已核准', N'8')", 日(平日(0)))
+                   Ui.WaitUntil(Function() MyProject.Forms.NORSALIX.流程空間_p.Visible)
+                   MyProject.Forms.NORSALIX.休假歷史紀錄_bt.PerformClick()
+                   Dim f = MyProject.Forms.休假歷史紀錄
+                   點選人員(f, "o'neil")
+                   Assert.Equal({日(平日(0)) & " 特休"}, 假單(f))
+                   Assert.Equal({"特休 1 8"}, 統計(f))
+                   點選假單(f, 平日(0))
+                   f.刪除_tb.PerformClick()
+                   Assert.Equal({"刪除完成!!!"}, Ui.Messages)
+                   Assert.Empty(假單(f))
+                   Assert.Equal(0, Db.Query("SELECT 日期 FROM 人事請假單 WHERE 員工編號 = N'o''neil'").Rows.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub 列印_請休假申請資料表含民國年月與該月假單()
         Ui.Run(Sub()
                    Dim f = 開啟()

@@ -159,6 +159,25 @@ Public Class 到離職管理Tests
     End Sub
 
     <Fact>
+    Public Sub 撇號的帳號與名字_申請與離職()
+        Ui.Run(Sub()
+                   資料()
+                   Session.AddUser("o'neil", "x", "O'Neil", "05")
+                   Session.LogIn("hr", "00", 16).到離職管理_bt.PerformClick()
+                   Dim f = MyProject.Forms.到離職管理
+                   點選(f.人員_dgv, "帳號", "o'neil")
+                   點選(f.月清單_DGV, "日期", 日(平日(0)))
+                   f.事由_tb.Text = "O'Neil 未報到"
+                   f.申請_bt.PerformClick()
+                   Assert.Equal({日(平日(0)) & " 未到"}, 假(f))
+                   Assert.Equal({日(平日(0)) & " 未到 O'Neil 未報到 申請中"}, 請假單("o'neil"))
+                   f.人員離職_bt.PerformClick()
+                   Assert.Equal(True, Db.Scalar("SELECT CC63 FROM 使用者權限管理表 WHERE 帳號 = N'o''neil'"))
+                   Assert.Equal({"儲存完成", "儲存完成"}, Ui.Messages.Skip(Ui.Messages.Count - 2))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub 換月份_列出該月日曆與請假()
         Ui.Run(Sub()
                    Dim f = 開啟()
