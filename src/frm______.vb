@@ -167,6 +167,9 @@ Public Class 到離職管理
 
         員工編號_tb.Text = 人員_dgv.Item("帳號", e.RowIndex).Value.ToString
         申請人_tb.Text = 人員_dgv.Item("姓名", e.RowIndex).Value.ToString
+        ' The previous person's day and reason are cleared, so a save needs a day of this person.
+        特假日期_tb.Text = ""
+        事由_tb.Text = ""
         Call Set_考勤明細()
 
 

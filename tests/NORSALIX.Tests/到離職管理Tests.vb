@@ -159,6 +159,20 @@ Public Class 到離職管理Tests
     End Sub
 
     <Fact>
+    Public Sub 申請_換人員後不沿用前一人選的日子()
+        Ui.Run(Sub()
+                   Dim f = 開啟()
+                   點選(f.人員_dgv, "帳號", "A02")
+                   點選(f.月清單_DGV, "日期", 日(平日(0)))
+                   Dim 原有 = 請假單("A01")
+                   點選(f.人員_dgv, "帳號", "A01")
+                   f.申請_bt.PerformClick()
+                   Assert.Equal({"日期不能為空白"}, Ui.Messages)
+                   Assert.Equal(原有, 請假單("A01"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub 撇號的帳號與名字_申請與離職()
         Ui.Run(Sub()
                    資料()
