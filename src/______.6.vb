@@ -283,30 +283,31 @@ Public Class 休假歷史紀錄
     Private Sub 月清單_DGV_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 月清單_DGV.RowPostPaint
 
         '設定要劃的線的顏色和寬度
-        Dim cPen As New Pen(Color.Blue, 2)
+        Using cPen As New Pen(Color.Blue, 2)
 
-        ' The last row has no next row to compare with, and reading e.RowIndex + 1 would run past
-        ' the grid.
-        If e.RowIndex = 月清單_DGV.Rows.Count - 1 Then Exit Sub
+            ' The last row has no next row to compare with, and reading e.RowIndex + 1 would run past
+            ' the grid.
+            If e.RowIndex = 月清單_DGV.Rows.Count - 1 Then Exit Sub
 
-        ' The first seven characters of the date are compared, for example "2024/03" from
-        ' "2024/03/15". A blue line is drawn under the last row of each year-month group, which
-        ' assumes dates start with a four-digit year and a two-digit month.
-        If Strings.Left(月清單_DGV.Item("日期", e.RowIndex).Value.ToString, 7) <> _
-           Strings.Left(月清單_DGV.Item("日期", e.RowIndex + 1).Value.ToString, 7) Then
+            ' The first seven characters of the date are compared, for example "2024/03" from
+            ' "2024/03/15". A blue line is drawn under the last row of each year-month group, which
+            ' assumes dates start with a four-digit year and a two-digit month.
+            If Strings.Left(月清單_DGV.Item("日期", e.RowIndex).Value.ToString, 7) <> _
+               Strings.Left(月清單_DGV.Item("日期", e.RowIndex + 1).Value.ToString, 7) Then
 
-            ' The line spans from the end of the row header to the right edge of the visible
-            ' columns, shifted by the horizontal scroll.
-            Dim Rowhead As Integer = IIf(月清單_DGV.RowHeadersVisible, 月清單_DGV.RowHeadersWidth, 0)
-            '計算線的上下位置，以此列的最底下為基準再往上一個像素
-            Dim y1 As Integer = e.RowBounds.Top + e.RowBounds.Height - 1
-            '取得本列的寬度
-            Dim x As Integer = Rowhead + 月清單_DGV.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 月清單_DGV.HorizontalScrollingOffset
-            '畫線
-            e.Graphics.DrawLine(cPen, Rowhead, y1, x, y1)
-        Else
+                ' The line spans from the end of the row header to the right edge of the visible
+                ' columns, shifted by the horizontal scroll.
+                Dim Rowhead As Integer = IIf(月清單_DGV.RowHeadersVisible, 月清單_DGV.RowHeadersWidth, 0)
+                '計算線的上下位置，以此列的最底下為基準再往上一個像素
+                Dim y1 As Integer = e.RowBounds.Top + e.RowBounds.Height - 1
+                '取得本列的寬度
+                Dim x As Integer = Rowhead + 月清單_DGV.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 月清單_DGV.HorizontalScrollingOffset
+                '畫線
+                e.Graphics.DrawLine(cPen, Rowhead, y1, x, y1)
+            Else
 
-        End If
+            End If
+        End Using
 
     End Sub
 

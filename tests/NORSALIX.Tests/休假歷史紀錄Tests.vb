@@ -156,6 +156,17 @@ Public Class 休假歷史紀錄Tests
     End Sub
 
     <Fact>
+    Public Sub 點選有圖片的假單後換人員_列出該人本月假單()
+        Ui.Run(Sub()
+                   Dim f = 開啟()
+                   點選人員(f, "A01")
+                   點選假單(f, 平日(0))
+                   點選人員(f, "A02")
+                   Assert.Equal({日(平日(0)) & " 事假"}, 假單(f))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub 刪除_系統管理者刪除所選婚假()
         Ui.Run(Sub()
                    Dim f = 開啟("00", "*系統管理者")
