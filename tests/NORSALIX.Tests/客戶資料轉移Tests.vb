@@ -5,16 +5,17 @@ Imports NORSALIX.My
 ''' both lists; and 客戶資料表_洽談物件選擇 (no opener in the program), shown directly.</summary>
 Public Class 客戶資料轉移Tests
     ''' <summary>Two staff (the level-00 login is no staff), three customers and four case summaries
-    ''' (one without an address), one of each made by 張舊員, who has left.</summary>
+    ''' (one without an address), one of each made by 張舊員, who has left; that customer and that landowner
+    ''' are named with an apostrophe.</summary>
     Private Shared Function Open() As 客戶資料轉移
         Db.Reset()
         Session.AddUser("wang", "pw", "王小明", "02")
         Session.AddUser("li", "pw", "李大同", "04")
-        For Each t In {({"C001", "甲公司", "王小明"}), ({"C002", "乙公司", "李大同"}), ({"C003", "丙公司", "張舊員"})}
+        For Each t In {({"C001", "甲公司", "王小明"}), ({"C002", "乙公司", "李大同"}), ({"C003", "O'Neil公司", "張舊員"})}
             Db.Exec("INSERT INTO 客戶資料表 (流水號, 客戶名稱, 訪談編號) VALUES (@p0, @p1, @p2)", t(0), t(1), t(2))
         Next
         For Each t In {({"A001", "台北市1號", "陳地主", "王小明"}), ({"A002", "新北市2號", "林地主", "李大同"}),
-                       ({"A003", "桃園市3號", "黃地主", "張舊員"}), ({"A004", "", "吳地主", "王小明"})}
+                       ({"A003", "桃園市3號", "O'Neil", "張舊員"}), ({"A004", "", "吳地主", "王小明"})}
             Db.Exec("INSERT INTO 案件摘要總表 (單據編號, [地址/地號], 地主, 製錶) VALUES (@p0, @p1, @p2, @p3)", t(0), t(1), t(2), t(3))
         Next
         Session.LogIn("boss", "00", 15).客戶資料轉移_bt.PerformClick()
@@ -46,8 +47,8 @@ Public Class 客戶資料轉移Tests
                 Dim f = Open()
                 Assert.True(f.Visible)
                 Assert.Null(f.MdiParent)
-                Dim customers = {"丙公司|張舊員", "乙公司|李大同", "甲公司|王小明"}
-                Dim cases = {"|吳地主|王小明", "台北市1號|陳地主|王小明", "新北市2號|林地主|李大同", "桃園市3號|黃地主|張舊員"}
+                Dim customers = {"O'Neil公司|張舊員", "乙公司|李大同", "甲公司|王小明"}
+                Dim cases = {"|吳地主|王小明", "台北市1號|陳地主|王小明", "新北市2號|林地主|李大同", "桃園市3號|O'Neil|張舊員"}
                 Assert.Equal(customers, Grid(f.客戶清單_dgv))
                 Assert.Equal(customers, Grid(f.客戶清單比較_dgv))
                 Assert.Equal(cases, Grid(f.摘要表清單_dgv))
@@ -65,12 +66,12 @@ Public Class 客戶資料轉移Tests
                 Dim f = Open()
                 Click(f.客戶清單_dgv, "C003")
                 Click(f.員工名稱_dgv, "王小明")
-                Assert.Equal({"C003", "丙公司", "張舊員", "王小明"}, {f.流水號_tb.Text, f.客戶名稱_tb.Text, f.舊員工_tb.Text, f.新員工_tb.Text})
+                Assert.Equal({"C003", "O'Neil公司", "張舊員", "王小明"}, {f.流水號_tb.Text, f.客戶名稱_tb.Text, f.舊員工_tb.Text, f.新員工_tb.Text})
                 f.轉移_bt.PerformClick()
                 Assert.Equal({"轉移完成"}, Ui.Messages)
                 Assert.Equal({"C001|王小明", "C002|李大同", "C003|王小明"}, Rows("SELECT 流水號, 訪談編號 FROM 客戶資料表 ORDER BY 流水號"))
-                Assert.Contains("丙公司|王小明", Grid(f.客戶清單_dgv))
-                Assert.Contains("丙公司|王小明", Grid(f.客戶清單比較_dgv))
+                Assert.Contains("O'Neil公司|王小明", Grid(f.客戶清單_dgv))
+                Assert.Contains("O'Neil公司|王小明", Grid(f.客戶清單比較_dgv))
                 Assert.Equal("", f.流水號_tb.Text & f.新員工_tb.Text & f.舊員工_tb.Text & f.客戶名稱_tb.Text)
                 f.轉移_bt.PerformClick()
                 Assert.Equal("請先選擇資料", Ui.Messages.Last())
@@ -85,7 +86,7 @@ Public Class 客戶資料轉移Tests
                 f.批改_ch.Checked = True
                 Click(f.客戶清單_dgv, "C001") : Click(f.員工名稱_dgv, "李大同")
                 Click(f.客戶清單_dgv, "C003") : Click(f.員工名稱_dgv, "王小明")
-                Assert.Equal({"丙公司|王小明", "乙公司|李大同", "甲公司|李大同"}, Grid(f.客戶清單_dgv))
+                Assert.Equal({"O'Neil公司|王小明", "乙公司|李大同", "甲公司|李大同"}, Grid(f.客戶清單_dgv))
                 Assert.Equal("王小明", Db.Scalar("SELECT 訪談編號 FROM 客戶資料表 WHERE 流水號 = N'C001'"))
                 ' Changed elsewhere meanwhile: the save leaves rows it did not change alone.
                 Db.Exec("UPDATE 客戶資料表 SET 訪談編號 = N'王小明' WHERE 流水號 = N'C002'")
@@ -103,12 +104,12 @@ Public Class 客戶資料轉移Tests
                 Dim f = Open()
                 Click(f.摘要表清單_dgv, "A003")
                 Click(f.員工名稱2_dgv, "李大同")
-                Assert.Equal({"A003", "桃園市3號", "黃地主", "張舊員", "李大同"}, {f.單據編號_tb.Text, f.地址地號_tb.Text, f.地主_tb.Text, f.舊員工2_tb.Text, f.新員工2_tb.Text})
+                Assert.Equal({"A003", "桃園市3號", "O'Neil", "張舊員", "李大同"}, {f.單據編號_tb.Text, f.地址地號_tb.Text, f.地主_tb.Text, f.舊員工2_tb.Text, f.新員工2_tb.Text})
                 f.轉移2_bt.PerformClick()
                 Assert.Equal({"轉移完成"}, Ui.Messages)
                 Assert.Equal({"A001|王小明", "A002|李大同", "A003|李大同", "A004|王小明"}, Rows("SELECT 單據編號, 製錶 FROM 案件摘要總表 ORDER BY 單據編號"))
-                Assert.Contains("桃園市3號|黃地主|李大同", Grid(f.摘要表清單_dgv))
-                Assert.Contains("桃園市3號|黃地主|李大同", Grid(f.摘要表比較_dgv))
+                Assert.Contains("桃園市3號|O'Neil|李大同", Grid(f.摘要表清單_dgv))
+                Assert.Contains("桃園市3號|O'Neil|李大同", Grid(f.摘要表比較_dgv))
                 f.轉移2_bt.PerformClick()
                 Assert.Equal("請先選擇資料", Ui.Messages.Last())
             End Sub)
@@ -164,9 +165,9 @@ Public Class 客戶資料轉移Tests
         Ui.Run(
             Sub()
                 Open().Close()
-                Db.Exec("INSERT INTO 案件摘要總表 (單據編號, [地址/地號], 製錶) VALUES (N'A005', N'高雄市5號', N'王小明'), (N'A006', N'台北市1號', N'王小明')")
+                Db.Exec("INSERT INTO 案件摘要總表 (單據編號, [地址/地號], 製錶) VALUES (N'A005', N'高雄市5號', N'O''Neil'), (N'A006', N'台北市1號', N'O''Neil')")
                 Dim d = MyProject.Forms.客戶資料表_洽談物件選擇
-                d.製錶_tb.Text = "王小明"
+                d.製錶_tb.Text = "O'Neil"
                 d.舊洽談選擇_tb.Text = "舊物件"
                 d.Show()
                 Assert.Equal({"台北市1號", "高雄市5號"}, d.地址地號_cb.Items.Cast(Of Object).Select(Function(o) o.ToString()).OrderBy(Function(s) s, StringComparer.Ordinal))

@@ -459,6 +459,9 @@ Public Class 案件摘要表Tests
                 f.關鍵字1_tb.Text = "好市"
                 f.查詢_bt.PerformClick()
                 Assert.Equal({"好市多"}, Col(f.清單2_dgv, "客戶名稱"))
+                f.關鍵字1_tb.Text = "O'Neil"
+                f.查詢_bt.PerformClick()
+                Assert.Empty(Col(f.清單2_dgv, "客戶名稱"))
                 f.關鍵字1_tb.Text = ""
                 f.分類2_cb.SelectedItem = "超市"
                 Assert.Equal({"全聯"}, Col(f.清單2_dgv, "客戶名稱"))
