@@ -197,6 +197,9 @@ Public Class 客戶資料轉移
     End Sub
 
     Private Sub 批量修改存檔_bt_Click(sender As Object, e As EventArgs) Handles 批量修改存檔_bt.Click
+        ' A header click sorts only this grid; back to the loaded order, so row i pairs with the
+        ' comparison grid's row i. The reload below drops the sort anyway.
+        CType(客戶清單_dgv.DataSource, DataTable).DefaultView.Sort = ""
         For i As Integer = 0 To 客戶清單_dgv.Rows.Count - 1
             ' Rows are paired by index, so both grids must hold the same rows in the same order.
             ' The comparison grid only changes on reload, so it keeps the values as last loaded.
@@ -247,6 +250,7 @@ Public Class 客戶資料轉移
     ''' Same pairing rule as the customer batch save: rows are matched by index against 摘要表比較_dgv.
     ''' </summary>
     Private Sub 批量修改存檔2_bt_Click(sender As Object, e As EventArgs) Handles 批量修改存檔2_bt.Click
+        CType(摘要表清單_dgv.DataSource, DataTable).DefaultView.Sort = ""
         For i As Integer = 0 To 摘要表清單_dgv.Rows.Count - 1
             If 摘要表清單_dgv.Rows(i).Cells("製表人").Value.ToString <> 摘要表比較_dgv.Rows(i).Cells("製表人").Value.ToString Then
                 Dim 製表人 As String = 摘要表清單_dgv.Rows(i).Cells("製表人").Value.ToString

@@ -40,6 +40,12 @@ Public Class 客戶資料轉移Tests
         Ui.Raise(g, "OnCellClick", New DataGridViewCellEventArgs(0, row))
     End Sub
 
+    ''' <summary>A person's click on a column's header, which sorts the grid by it (again: descending).</summary>
+    Private Shared Sub SortBy(g As DataGridView, column As String)
+        Dim c = g.Columns(column).Index
+        Ui.Raise(g, "OnColumnHeaderMouseClick", New DataGridViewCellMouseEventArgs(c, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+    End Sub
+
     <Fact>
     Public Sub OpensWithTheSixGrids()
         Ui.Run(
@@ -98,6 +104,19 @@ Public Class 客戶資料轉移Tests
     End Sub
 
     <Fact>
+    Public Sub BatchSaveAfterSortingCustomersByAHeaderSavesTheEditedRow()
+        Ui.Run(
+            Sub()
+                Dim f = Open()
+                f.批改_ch.Checked = True
+                SortBy(f.客戶清單_dgv, "客戶名稱") : SortBy(f.客戶清單_dgv, "客戶名稱")
+                Click(f.客戶清單_dgv, "C003") : Click(f.員工名稱_dgv, "王小明")
+                f.批量修改存檔_bt.PerformClick()
+                Assert.Equal({"C001|王小明", "C002|李大同", "C003|王小明"}, Rows("SELECT 流水號, 訪談編號 FROM 客戶資料表 ORDER BY 流水號"))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TransferOneCaseSummaryThenAskForANewPick()
         Ui.Run(
             Sub()
@@ -129,6 +148,19 @@ Public Class 客戶資料轉移Tests
                 Assert.Equal({"存檔完成"}, Ui.Messages)
                 Assert.Equal({"A001|李大同", "A002|王小明", "A003|張舊員", "A004|李大同"}, Rows("SELECT 單據編號, 製錶 FROM 案件摘要總表 ORDER BY 單據編號"))
                 Assert.Equal(Grid(f.摘要表清單_dgv), Grid(f.摘要表比較_dgv))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BatchSaveAfterSortingCaseSummariesByAHeaderSavesTheEditedRow()
+        Ui.Run(
+            Sub()
+                Dim f = Open()
+                f.批改2_ch.Checked = True
+                SortBy(f.摘要表清單_dgv, "地址/地號")
+                Click(f.摘要表清單_dgv, "A001") : Click(f.員工名稱2_dgv, "李大同")
+                f.批量修改存檔2_bt.PerformClick()
+                Assert.Equal({"A001|李大同", "A002|李大同", "A003|張舊員", "A004|王小明"}, Rows("SELECT 單據編號, 製錶 FROM 案件摘要總表 ORDER BY 單據編號"))
             End Sub)
     End Sub
 
