@@ -7,8 +7,8 @@ Module SQL_連線狀態模組1
     Private bConnect As Boolean
     Private ServerIP As String
     Public Function ConnectTest1(varServerIP As String, Optional varTimeout As Decimal = 1.5) As Boolean
+        BgWorker1 = New BackgroundWorker                                     '每次用新的 BgWorker 物件：上一次的連線若仍在嘗試 (Connection Timeout=0) 無法停止，就讓它自行結束；事件常式也只加一次
         AddHandler BgWorker1.DoWork, AddressOf BgWorker1_DoWork              '處理事件常式給 BgWorker 物件
-        If BgWorker1.CancellationPending Then BgWorker1.CancelAsync()        '確認 BgWorker 物件，如果正在繁忙，就停止它
         Try
             If varServerIP = "" Then Exit Function                               '無輸入 serverIP，結束程式
             ServerIP = varServerIP
@@ -52,8 +52,8 @@ Module SQL_連線狀態模組2
     Private bConnect As Boolean
     Private ServerIP As String
     Public Function ConnectTest2(varServerIP As String, Optional varTimeout As Decimal = 1) As Boolean
+        BgWorker2 = New BackgroundWorker                                     '每次用新的 BgWorker 物件：上一次的連線若仍在嘗試 (Connection Timeout=0) 無法停止，就讓它自行結束；事件常式也只加一次
         AddHandler BgWorker2.DoWork, AddressOf BgWorker2_DoWork              '處理事件常式給 BgWorker 物件
-        If BgWorker2.CancellationPending Then BgWorker2.CancelAsync()        '確認 BgWorker 物件，如果正在繁忙，就停止它
         Try
             If varServerIP = "" Then Exit Function                               '無輸入 serverIP，結束程式
             ServerIP = varServerIP

@@ -1,6 +1,4 @@
-Imports System.ComponentModel
 Imports System.IO
-Imports System.Reflection
 Imports NORSALIX.My
 
 Public Class LoginTests
@@ -39,12 +37,17 @@ Public Class LoginTests
                        login.公司線路_rb.PerformClick()
                        Assert.StartsWith("目前無法連線到公司內部網路", Ui.Messages.Last())
                        Assert.True(login.測試線路_rb.Checked And Not login.公司線路_rb.Checked)
+
+                       ' The next start takes the company line once it answers, while the test of the dead
+                       ' line still retries in the background (Connection Timeout=0).
+                       Settings("公司線路位址") = company
+                       MyProject.Forms.LoginForm1 = Nothing
+                       Ui.Messages.Clear()
+                       Assert.True(Session.StartLogin().公司線路_rb.Checked)
+                       Assert.Empty(Ui.Messages)
                    End Sub)
         Finally
             Settings("公司線路位址") = company
-            ' The connection test to the dead line keeps retrying in the background (Connection Timeout=0),
-            ' which leaves the module's worker busy for the rest of this test process.
-            GetType(SQL_連線狀態模組1).GetField("BgWorker1", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, New BackgroundWorker())
         End Try
     End Sub
 
