@@ -78,7 +78,8 @@ Module SQL_登入與主程式
     End Sub
     Friend Sub SQL_使用者資料()
         ConnOpen()
-        SQL1 = "SELECT 姓名, 帳號, 密碼, 密碼日期 FROM 使用者權限管理表 WHERE (姓名 = '" & gUserName & "')"
+        SQL1 = "SELECT 姓名, 帳號, 密碼, 密碼日期 FROM 使用者權限管理表 WHERE (姓名 = @姓名)"
+        參數("@姓名", gUserName)
         CmdSet_For_dr()
     End Sub
     Friend Sub SQL_使用者資料修改()

@@ -154,14 +154,14 @@ Public Class LoginTests
     Public Sub ExpiredPasswordOpensOwnAccountWhoseNewPasswordIsUsedNextTime()
         Ui.Run(Sub()
                    Db.Reset()
-                   Session.AddUser("u20", "old", "張過期", "05", 45)
+                   Session.AddUser("u20", "old", "張O'Neil", "05", 45)
                    Db.Exec("UPDATE 使用者權限管理表 SET 密碼日期 = @p0", Format(Today.AddDays(-91), "yyyy/MM/dd"))
                    Session.AnswerRegistration()
                    Dim login = Session.StartLogin()
                    Ui.Messages.Clear()
                    Ui.Answer(New Action(Of Form)(Sub(f)
                                                      Dim own = CType(f, 個人帳號管理)
-                                                     Assert.Equal("張過期", own.姓名_rtb.Text)
+                                                     Assert.Equal("張O'Neil", own.姓名_rtb.Text)
                                                      own.帳號_rtb.Text = "u21"
                                                      own.密碼_rtb.Text = "new"
                                                      own.存檔_bt.PerformClick()
