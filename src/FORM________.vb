@@ -249,34 +249,35 @@ Partial Public Class 系統使用者管理
     '------表格設定
     Private Sub 清單1_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 清單1_dgv.RowPostPaint
 
-        Dim p As New Pen(Color.Blue, 2)
-        If e.RowIndex = 清單1_dgv.Rows.Count - 1 Then Exit Sub
-        If (清單1_dgv("級別", e.RowIndex).Value.ToString <> 清單1_dgv("級別", e.RowIndex + 1).Value.ToString) Then
+        Using p As New Pen(Color.Blue, 2)
+            If e.RowIndex = 清單1_dgv.Rows.Count - 1 Then Exit Sub
+            If (清單1_dgv("級別", e.RowIndex).Value.ToString <> 清單1_dgv("級別", e.RowIndex + 1).Value.ToString) Then
 
-            Dim leftPos As Integer = IIf(清單1_dgv.RowHeadersVisible, 清單1_dgv.RowHeadersWidth, 0)
-            Dim y As Integer = e.RowBounds.Top + e.RowBounds.Height - 1
-            Dim rightPos As Integer = leftPos + 清單1_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 清單1_dgv.HorizontalScrollingOffset
-            e.Graphics.DrawLine(p, leftPos, y, rightPos, y)
+                Dim leftPos As Integer = IIf(清單1_dgv.RowHeadersVisible, 清單1_dgv.RowHeadersWidth, 0)
+                Dim y As Integer = e.RowBounds.Top + e.RowBounds.Height - 1
+                Dim rightPos As Integer = leftPos + 清單1_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 清單1_dgv.HorizontalScrollingOffset
+                e.Graphics.DrawLine(p, leftPos, y, rightPos, y)
 
-        Else
-            For i = 0 To 清單1_dgv.Rows.Count - 1
+            Else
+                For i = 0 To 清單1_dgv.Rows.Count - 1
 
-                If 清單1_dgv.Rows(i).Cells("級別").Value.ToString = "01" Then
-                    清單1_dgv.Rows(i).DefaultCellStyle.BackColor = Color.LightGoldenrodYellow
-                ElseIf 清單1_dgv.Rows(i).Cells("級別").Value.ToString = "02" Then
-                    清單1_dgv.Rows(i).DefaultCellStyle.BackColor = Color.LightGreen
-                ElseIf 清單1_dgv.Rows(i).Cells("級別").Value.ToString = "03" Then
-                    清單1_dgv.Rows(i).DefaultCellStyle.BackColor = Color.LightPink
-                ElseIf 清單1_dgv.Rows(i).Cells("級別").Value.ToString = "04" Then
-                    清單1_dgv.Rows(i).DefaultCellStyle.BackColor = Color.LightBlue
-                ElseIf 清單1_dgv.Rows(i).Cells("級別").Value.ToString = "05" Then
-                    清單1_dgv.Rows(i).DefaultCellStyle.BackColor = Color.LightBlue
+                    If 清單1_dgv.Rows(i).Cells("級別").Value.ToString = "01" Then
+                        清單1_dgv.Rows(i).DefaultCellStyle.BackColor = Color.LightGoldenrodYellow
+                    ElseIf 清單1_dgv.Rows(i).Cells("級別").Value.ToString = "02" Then
+                        清單1_dgv.Rows(i).DefaultCellStyle.BackColor = Color.LightGreen
+                    ElseIf 清單1_dgv.Rows(i).Cells("級別").Value.ToString = "03" Then
+                        清單1_dgv.Rows(i).DefaultCellStyle.BackColor = Color.LightPink
+                    ElseIf 清單1_dgv.Rows(i).Cells("級別").Value.ToString = "04" Then
+                        清單1_dgv.Rows(i).DefaultCellStyle.BackColor = Color.LightBlue
+                    ElseIf 清單1_dgv.Rows(i).Cells("級別").Value.ToString = "05" Then
+                        清單1_dgv.Rows(i).DefaultCellStyle.BackColor = Color.LightBlue
 
-                End If
+                    End If
 
-            Next
-        End If
-        '--------------------------設定欄位隔色------------------------
+                Next
+            End If
+            '--------------------------設定欄位隔色------------------------
+        End Using
     End Sub
 
     Private Sub 清單1_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 清單1_dgv.CellClick
@@ -488,7 +489,7 @@ Partial Public Class 系統使用者管理
 
     Private Sub 刪除_bt_Click(sender As Object, e As EventArgs) Handles 刪除_bt.Click
 
-        If 姓名_tb.Text = "" And 帳號_tb.Text = "" And 密碼_tb.Text = "" Then
+        If 姓名_tb.Text = "" Or 帳號_tb.Text = "" Or 密碼_tb.Text = "" Then
             MsgBox("基本資料有誤，請重新確認!!")
             Exit Sub
         End If
