@@ -169,35 +169,36 @@ Public Class 系統組織架構設定
         My.Forms.NORSALIX.Timer1.Enabled = True
     End Sub
     Private Sub 職稱_dgv_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles 職稱_dgv.RowPostPaint
-        Dim pen As Pen = New Pen(Color.Blue, 2)
-        ' The last row gets neither the separator line nor the colour pass.
-        If e.RowIndex = 職稱_dgv.Rows.Count - 1 Then
-            Exit Sub
-        End If
-        ' Column 1 holding "02" draws a 2-pixel line under the row. The line spans the visible
-        ' column width minus the horizontal scroll offset, so it follows scrolling.
-        If 職稱_dgv(1, e.RowIndex).Value.ToString = "02" Then
-            Dim x1 As Integer = IIf(職稱_dgv.RowHeadersVisible, 職稱_dgv.RowHeadersWidth, 0)
-            Dim y As Integer = e.RowBounds.Top + e.RowBounds.Height - 1
-            Dim x2 As Integer = x1 + 職稱_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 職稱_dgv.HorizontalScrollingOffset
-            e.Graphics.DrawLine(pen, x1, y, x2, y)
-        Else
-            ' For every other painted row, all rows are recoloured by 級別. Levels 04 and 05 share
-            ' the same colour, and other levels keep their current colour.
-            For x = 0 To 職稱_dgv.Rows.Count - 1
-                If 職稱_dgv.Rows(x).Cells("級別").Value.ToString = "01" Then
-                    職稱_dgv.Rows(x).DefaultCellStyle.BackColor = Color.LightGoldenrodYellow
-                ElseIf 職稱_dgv.Rows(x).Cells("級別").Value.ToString = "02" Then
-                    職稱_dgv.Rows(x).DefaultCellStyle.BackColor = Color.LightGreen
-                ElseIf 職稱_dgv.Rows(x).Cells("級別").Value.ToString = "03" Then
-                    職稱_dgv.Rows(x).DefaultCellStyle.BackColor = Color.LightPink
-                ElseIf 職稱_dgv.Rows(x).Cells("級別").Value.ToString = "04" Then
-                    職稱_dgv.Rows(x).DefaultCellStyle.BackColor = Color.LightBlue
-                ElseIf 職稱_dgv.Rows(x).Cells("級別").Value.ToString = "05" Then
-                    職稱_dgv.Rows(x).DefaultCellStyle.BackColor = Color.LightBlue
-                End If
-            Next
-        End If
+        Using pen As Pen = New Pen(Color.Blue, 2)
+            ' The last row gets neither the separator line nor the colour pass.
+            If e.RowIndex = 職稱_dgv.Rows.Count - 1 Then
+                Exit Sub
+            End If
+            ' Column 1 holding "02" draws a 2-pixel line under the row. The line spans the visible
+            ' column width minus the horizontal scroll offset, so it follows scrolling.
+            If 職稱_dgv(1, e.RowIndex).Value.ToString = "02" Then
+                Dim x1 As Integer = IIf(職稱_dgv.RowHeadersVisible, 職稱_dgv.RowHeadersWidth, 0)
+                Dim y As Integer = e.RowBounds.Top + e.RowBounds.Height - 1
+                Dim x2 As Integer = x1 + 職稱_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - 職稱_dgv.HorizontalScrollingOffset
+                e.Graphics.DrawLine(pen, x1, y, x2, y)
+            Else
+                ' For every other painted row, all rows are recoloured by 級別. Levels 04 and 05 share
+                ' the same colour, and other levels keep their current colour.
+                For x = 0 To 職稱_dgv.Rows.Count - 1
+                    If 職稱_dgv.Rows(x).Cells("級別").Value.ToString = "01" Then
+                        職稱_dgv.Rows(x).DefaultCellStyle.BackColor = Color.LightGoldenrodYellow
+                    ElseIf 職稱_dgv.Rows(x).Cells("級別").Value.ToString = "02" Then
+                        職稱_dgv.Rows(x).DefaultCellStyle.BackColor = Color.LightGreen
+                    ElseIf 職稱_dgv.Rows(x).Cells("級別").Value.ToString = "03" Then
+                        職稱_dgv.Rows(x).DefaultCellStyle.BackColor = Color.LightPink
+                    ElseIf 職稱_dgv.Rows(x).Cells("級別").Value.ToString = "04" Then
+                        職稱_dgv.Rows(x).DefaultCellStyle.BackColor = Color.LightBlue
+                    ElseIf 職稱_dgv.Rows(x).Cells("級別").Value.ToString = "05" Then
+                        職稱_dgv.Rows(x).DefaultCellStyle.BackColor = Color.LightBlue
+                    End If
+                Next
+            End If
+        End Using
     End Sub
     Private Sub 職稱_dgv_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles 職稱_dgv.CellDoubleClick
         If e.RowIndex = -1 Then Exit Sub
