@@ -8,7 +8,7 @@ Public Class 系統組織架構設定
         職稱_dgv.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing
         職稱_dgv.ColumnHeadersHeight = 25
         職稱_dgv.AllowUserToAddRows = False
-        職稱_dgv.RowTemplate.Height = 25
+        職稱_dgv.RowTemplate.Height = If(大間距1_ch.Checked, 75, If(中間距1_ch.Checked, 45, 25))
         SQL資料庫系統管理.SQL_職稱清單()
         da.Fill(ds)
         職稱_dgv.DataSource = ds.Tables(0)
