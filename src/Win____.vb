@@ -332,8 +332,9 @@ Public Class 報修單
             Exit Sub
         End If
 
-        ' Every field overwrites the stored ticket with the same number, blank fields included.
-        SQL_案件管理系統.SQL_報修單_修改(報修單號_tb.Text, 報修人_tb.Text, 報修日期_dtp.Value, 連絡電話_tb.Text, 接洽人員_tb.Text, 承租客_cb.Text, 案場_tb.Text, 鄰近地址_cb.Text, 原因_tb.Text, 維修日期_dtp.Value, 維修狀況_tb.Text, 維修人員_tb.Text, 門牌_cb.Text)
+        ' Every field overwrites the stored ticket with the same number, blank fields included; a
+        ' date picker shown blank saves the blank date " ", not the date its Value still holds.
+        SQL_案件管理系統.SQL_報修單_修改(報修單號_tb.Text, 報修人_tb.Text, If(報修日期_dtp.CustomFormat = " ", " ", CStr(報修日期_dtp.Value)), 連絡電話_tb.Text, 接洽人員_tb.Text, 承租客_cb.Text, 案場_tb.Text, 鄰近地址_cb.Text, 原因_tb.Text, If(維修日期_dtp.CustomFormat = " ", " ", CStr(維修日期_dtp.Value)), 維修狀況_tb.Text, 維修人員_tb.Text, 門牌_cb.Text)
         MsgBox("存檔完畢!")
         Set_清單()
 
@@ -408,7 +409,7 @@ Public Class 報修單
         xlSheet.Cells(5, 2) = "報修人"
         xlSheet.Cells(5, 3) = 報修人_tb.Text
         xlSheet.Cells(5, 8) = "報修日期"
-        xlSheet.Cells(5, 9) = 報修日期_dtp.Value.ToString("yyyy/MM/dd")
+        xlSheet.Cells(5, 9) = If(報修日期_dtp.CustomFormat = " ", "", 報修日期_dtp.Value.ToString("yyyy/MM/dd"))
         xlSheet.Cells(6, 2) = "連絡電話"
         xlSheet.Cells(6, 3) = 連絡電話_tb.Text
         xlSheet.Cells(6, 8) = "接洽人員"
@@ -422,7 +423,7 @@ Public Class 報修單
         xlSheet.Cells(9, 2) = "原因"
         xlSheet.Cells(9, 3) = 原因_tb.Text
         xlSheet.Cells(10, 2) = "維修日期"
-        xlSheet.Cells(10, 3) = 維修日期_dtp.Value.ToString("yyyy/MM/dd")
+        xlSheet.Cells(10, 3) = If(維修日期_dtp.CustomFormat = " ", "", 維修日期_dtp.Value.ToString("yyyy/MM/dd"))
         xlSheet.Cells(11, 2) = "維修狀況"
         xlSheet.Cells(11, 3) = 維修狀況_tb.Text
         xlSheet.Cells(12, 2) = "維修人員"

@@ -167,7 +167,9 @@ Public Class 報修單Tests
                 f.門牌_cb.Text = "102號"
                 f.承租客_cb.Text = "統一超商-B棟"
                 f.原因_tb.Text = "冷氣不冷"
+                Ui.Raise(f.報修日期_dtp, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                 f.報修日期_dtp.Value = New Date(2024, 1, 8)
+                Ui.Raise(f.維修日期_dtp, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                 f.維修日期_dtp.Value = New Date(2024, 1, 9)
                 f.維修狀況_tb.Text = "補充冷媒"
                 f.維修人員_tb.Text = "李師傅"
@@ -182,6 +184,21 @@ Public Class 報修單Tests
                 Pick(f, "GN-20240105-007")
                 Assert.Equal({"吳淑芬", "統一超商-B棟", "102號", "yyyy/MM/dd"}, {f.報修人_tb.Text, f.承租客_cb.Text, f.門牌_cb.Text, f.維修日期_dtp.CustomFormat})
                 Assert.Equal(New Date(2024, 1, 9), f.維修日期_dtp.Value.Date)
+            End Sub)
+    End Sub
+
+    ''' <summary>Pickers shown blank are saved blank, not with the dates the previous ticket left in them.</summary>
+    <Fact>
+    Public Sub SaveKeepsBlankDatesBlank()
+        Ui.Run(
+            Sub()
+                Dim f = Open()
+                Pick(f, "GN-20240105-006")
+                Pick(f, "GN-20240105-007")
+                f.報修人_tb.Text = "吳淑芬"
+                f.存檔_bt.PerformClick()
+                Dim r = Row("GN-20240105-007")
+                Assert.Equal({"吳淑芬", " ", " "}, {r("報修人").ToString(), r("報修日期").ToString(), r("維修日期").ToString()})
             End Sub)
     End Sub
 
@@ -258,7 +275,7 @@ Public Class 報修單Tests
                 Assert.Equal({"報修人", "王大明", "報修日期", "2024/01/06"}, {At(5, 2), At(5, 3), At(5, 8), At(5, 9)})
                 Assert.Equal({"連絡電話", "0912-345678", "接洽人員", "林小姐"}, {At(6, 2), At(6, 3), At(6, 8), At(6, 9)})
                 Assert.Equal({"承租客", "全家便利商店-A棟", "案場", "A棟"}, {At(7, 2), At(7, 3), At(7, 8), At(7, 9)})
-                Assert.Equal({"門牌地址", "桃園市中壢區中正路100號", "原因", "鐵捲門卡住", "維修日期"}, {At(8, 2), At(8, 3), At(9, 2), At(9, 3), At(10, 2)})
+                Assert.Equal({"門牌地址", "桃園市中壢區中正路100號", "原因", "鐵捲門卡住", "維修日期", ""}, {At(8, 2), At(8, 3), At(9, 2), At(9, 3), At(10, 2), At(10, 3)})
                 Assert.Equal({"維修狀況", "", "維修人員", "李師傅", "報修人確認"}, {At(11, 2), At(11, 3), At(12, 2), At(12, 3), At(12, 8)})
                 Assert.Equal("以存檔至桌面 。" & vbCrLf & "檔案名稱：GN-20240105-006-報修單.pdf", Ui.Messages.Last())
                 Assert.Single(Ui.Messages)
