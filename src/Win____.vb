@@ -385,81 +385,84 @@ Public Class 報修單
         ' Excel must be installed on the machine. A new, separate instance is started for every
         ' print.
         xlApp = CreateObject("Excel.Application", "")
-        xlBook = xlApp.Workbooks.Add
-        xlApp.DisplayAlerts = True
+        Dim savedir As String
+        Try
+            xlBook = xlApp.Workbooks.Add
+            xlApp.DisplayAlerts = True
 
-        xlBook.Activate()
+            xlBook.Activate()
 
-        xlSheet = NewMethod(xlBook)
-        xlSheet.Activate()
+            xlSheet = NewMethod(xlBook)
+            xlSheet.Activate()
 
 
-        '設定值
-        xlApp.Visible = True
-        xlApp.Application.WindowState = Microsoft.Office.Interop.Excel.XlWindowState.xlMaximized
+            '設定值
+            xlApp.Visible = True
+            xlApp.Application.WindowState = Microsoft.Office.Interop.Excel.XlWindowState.xlMaximized
 
-        ' This cell layout must match the merges made in AA. Labels go in B and H, short values in
-        ' C:G and I:M on rows 5 to 7, and long values in C:M on rows 8 to 11. I12:M12 is left
-        ' empty for the reporter's signature. Moving a cell means changing the matching merge.
-        xlSheet.Cells(2, 2) = "報修單"
-        xlSheet.Cells(4, 9) = "申請日期 :"
-        ' The picker's Value is written even when the picker shows blank, so the PDF always prints
-        ' a date here.
-        xlSheet.Cells(4, 11) = 申請日期_dtp.Value.ToString("yyyy/MM/dd")
-        xlSheet.Cells(5, 2) = "報修人"
-        xlSheet.Cells(5, 3) = 報修人_tb.Text
-        xlSheet.Cells(5, 8) = "報修日期"
-        xlSheet.Cells(5, 9) = If(報修日期_dtp.CustomFormat = " ", "", 報修日期_dtp.Value.ToString("yyyy/MM/dd"))
-        xlSheet.Cells(6, 2) = "連絡電話"
-        xlSheet.Cells(6, 3) = 連絡電話_tb.Text
-        xlSheet.Cells(6, 8) = "接洽人員"
-        xlSheet.Cells(6, 9) = 接洽人員_tb.Text
-        xlSheet.Cells(7, 2) = "承租客"
-        xlSheet.Cells(7, 3) = 承租客_cb.Text
-        xlSheet.Cells(7, 8) = "案場"
-        xlSheet.Cells(7, 9) = 案場_tb.Text
-        xlSheet.Cells(8, 2) = "門牌地址"
-        xlSheet.Cells(8, 3) = 鄰近地址_cb.Text & 門牌_cb.Text
-        xlSheet.Cells(9, 2) = "原因"
-        xlSheet.Cells(9, 3) = 原因_tb.Text
-        xlSheet.Cells(10, 2) = "維修日期"
-        xlSheet.Cells(10, 3) = If(維修日期_dtp.CustomFormat = " ", "", 維修日期_dtp.Value.ToString("yyyy/MM/dd"))
-        xlSheet.Cells(11, 2) = "維修狀況"
-        xlSheet.Cells(11, 3) = 維修狀況_tb.Text
-        xlSheet.Cells(12, 2) = "維修人員"
-        xlSheet.Cells(12, 3) = 維修人員_tb.Text
-        xlSheet.Cells(12, 8) = "報修人確認"
+            ' This cell layout must match the merges made in AA. Labels go in B and H, short values in
+            ' C:G and I:M on rows 5 to 7, and long values in C:M on rows 8 to 11. I12:M12 is left
+            ' empty for the reporter's signature. Moving a cell means changing the matching merge.
+            xlSheet.Cells(2, 2) = "報修單"
+            xlSheet.Cells(4, 9) = "申請日期 :"
+            ' The picker's Value is written even when the picker shows blank, so the PDF always prints
+            ' a date here.
+            xlSheet.Cells(4, 11) = 申請日期_dtp.Value.ToString("yyyy/MM/dd")
+            xlSheet.Cells(5, 2) = "報修人"
+            xlSheet.Cells(5, 3) = 報修人_tb.Text
+            xlSheet.Cells(5, 8) = "報修日期"
+            xlSheet.Cells(5, 9) = If(報修日期_dtp.CustomFormat = " ", "", 報修日期_dtp.Value.ToString("yyyy/MM/dd"))
+            xlSheet.Cells(6, 2) = "連絡電話"
+            xlSheet.Cells(6, 3) = 連絡電話_tb.Text
+            xlSheet.Cells(6, 8) = "接洽人員"
+            xlSheet.Cells(6, 9) = 接洽人員_tb.Text
+            xlSheet.Cells(7, 2) = "承租客"
+            xlSheet.Cells(7, 3) = 承租客_cb.Text
+            xlSheet.Cells(7, 8) = "案場"
+            xlSheet.Cells(7, 9) = 案場_tb.Text
+            xlSheet.Cells(8, 2) = "門牌地址"
+            xlSheet.Cells(8, 3) = 鄰近地址_cb.Text & 門牌_cb.Text
+            xlSheet.Cells(9, 2) = "原因"
+            xlSheet.Cells(9, 3) = 原因_tb.Text
+            xlSheet.Cells(10, 2) = "維修日期"
+            xlSheet.Cells(10, 3) = If(維修日期_dtp.CustomFormat = " ", "", 維修日期_dtp.Value.ToString("yyyy/MM/dd"))
+            xlSheet.Cells(11, 2) = "維修狀況"
+            xlSheet.Cells(11, 3) = 維修狀況_tb.Text
+            xlSheet.Cells(12, 2) = "維修人員"
+            xlSheet.Cells(12, 3) = 維修人員_tb.Text
+            xlSheet.Cells(12, 8) = "報修人確認"
 
-        ' This must run before the logo step. That step reads the Left and Top of B2, which change
-        ' once this step sets the column widths and row heights. Run the logo step first and the
-        ' picture lands in the wrong place.
-        AA(xlApp, xlSheet)
-        DD(xlApp, xlSheet)
-        ' This deletes the default sheet, leaving Sheets(1) as the only sheet for the export.
-        xlApp.Sheets(2).Delete
+            ' This must run before the logo step. That step reads the Left and Top of B2, which change
+            ' once this step sets the column widths and row heights. Run the logo step first and the
+            ' picture lands in the wrong place.
+            AA(xlApp, xlSheet)
+            DD(xlApp, xlSheet)
+            ' This deletes the default sheet, leaving Sheets(1) as the only sheet for the export.
+            xlApp.Sheets(2).Delete
 
-        ' Clearing the print area makes the export cover the whole used range.
-        xlSheet.PageSetup.PrintArea = ""
-        Dim savedir As String = System.Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
-        ' The file name comes from the ticket number, so the same ticket always exports to the
-        ' same desktop path.
-        xlBook.Sheets(1).ExportAsFixedFormat(Microsoft.Office.Interop.Excel.XlFixedFormatType.xlTypePDF, savedir & "\" & 報修單號_tb.Text & "-報修單.pdf", Microsoft.Office.Interop.Excel.XlFixedFormatQuality.xlQualityStandard, True)
+            ' Clearing the print area makes the export cover the whole used range.
+            xlSheet.PageSetup.PrintArea = ""
+            savedir = System.Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
+            ' The file name comes from the ticket number, so the same ticket always exports to the
+            ' same desktop path.
+            xlBook.Sheets(1).ExportAsFixedFormat(Microsoft.Office.Interop.Excel.XlFixedFormatType.xlTypePDF, savedir & "\" & 報修單號_tb.Text & "-報修單.pdf", Microsoft.Office.Interop.Excel.XlFixedFormatQuality.xlQualityStandard, True)
 
-        xlApp.Cells.Select()
-        xlApp.Application.WindowState = Microsoft.Office.Interop.Excel.XlWindowState.xlMinimized
-
-        ' The workbook is closed without saving, so only the PDF on the desktop is kept.
-        xlBook.Close(False)
-        If System.Runtime.InteropServices.Marshal.IsComObject(xlSheet) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
-        If System.Runtime.InteropServices.Marshal.IsComObject(xlBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
-        xlApp.Quit()
-        If System.Runtime.InteropServices.Marshal.IsComObject(xlApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
-        xlSheet = Nothing
-        xlBook = Nothing
-        xlApp = Nothing
-        ' Forcing a collection lets the runtime drop its remaining references to the Excel
-        ' objects.
-        GC.Collect()
+            xlApp.Cells.Select()
+            xlApp.Application.WindowState = Microsoft.Office.Interop.Excel.XlWindowState.xlMinimized
+        Finally
+            ' The workbook is closed without saving, so only the PDF on the desktop is kept.
+            xlBook.Close(False)
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlSheet) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
+            xlApp.Quit()
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
+            xlSheet = Nothing
+            xlBook = Nothing
+            xlApp = Nothing
+            ' Forcing a collection lets the runtime drop its remaining references to the Excel
+            ' objects.
+            GC.Collect()
+        End Try
 
         Try
             ' 構造檔案路徑

@@ -50,86 +50,89 @@ Partial Public Class 太陽能資訊表
             Dim fk, cs As String
 
             xlApp = CreateObject("Excel.Application")
-            xlBook = xlApp.Workbooks.Add
+            Try
+                xlBook = xlApp.Workbooks.Add
 
-            xlApp.DisplayAlerts = True
-            xlBook.Activate()
-            xlSheet = NewMethod(xlBook)
-            xlSheet.Activate()
-            xlApp.Visible = True
-            xlApp.Application.WindowState = Excel.XlWindowState.xlMaximized
+                xlApp.DisplayAlerts = True
+                xlBook.Activate()
+                xlSheet = NewMethod(xlBook)
+                xlSheet.Activate()
+                xlApp.Visible = True
+                xlApp.Application.WindowState = Excel.XlWindowState.xlMaximized
 
-            xlSheet.Cells(2, 2) = "太陽能資訊"
-            ' Each record takes a fixed block of 9 rows starting at row 3, so record i fills rows
-            ' 3+9i to 11+9i. For example, i = 1 fills rows 12 to 20. Changing the row count per
-            ' record means changing the 9 everywhere.
-            For i = 0 To 太陽_dgv.Rows.Count - 1
-                xlSheet.Cells(3 + 9 * i, 2) = "饋線狀態"
-                xlSheet.Cells(3 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_饋線狀態").Value.ToString
-                xlSheet.Cells(4 + 9 * i, 2) = "出  租  方"
-                xlSheet.Cells(4 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_出租方").Value.ToString
-                xlSheet.Cells(4 + 9 * i, 11) = "聯 絡 人"
-                xlSheet.Cells(4 + 9 * i, 12) = 太陽_dgv.Rows(i).Cells("太陽_出租人").Value.ToString
-                xlSheet.Cells(5 + 9 * i, 2) = "承  租  方"
-                xlSheet.Cells(5 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_承租方").Value.ToString
-                xlSheet.Cells(5 + 9 * i, 11) = "聯 絡 人"
-                xlSheet.Cells(5 + 9 * i, 12) = 太陽_dgv.Rows(i).Cells("太陽_承租人").Value.ToString
-                xlSheet.Cells(6 + 9 * i, 2) = "KW數"
-                xlSheet.Cells(6 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_KW數").Value.ToString
-                xlSheet.Cells(7 + 9 * i, 2) = "租      期"
-                xlSheet.Cells(7 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_租期").Value.ToString
-                xlSheet.Cells(8 + 9 * i, 2) = "租金條件(%)"
-                xlSheet.Cells(8 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_租金%").Value.ToString
-                xlSheet.Cells(9 + 9 * i, 2) = "並 聯 起 租"
-                xlSheet.Cells(9 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_並聯起租").Value.ToString
-                ' Rows marked "獨" print landlord and address from the grid. All other rows print
-                ' the document number and the land number looked up by that number.
-                If Not 太陽_dgv.Rows(i).Cells("單據編號").Value.ToString.StartsWith("獨") Then
-                    xlSheet.Cells(10 + 9 * i, 2) = "單據編號"
-                    xlSheet.Cells(10 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("單據編號").Value.ToString
-                    xlSheet.Cells(11 + 9 * i, 2) = "地號"
-                    SQL_取得地號(太陽_dgv.Rows(i).Cells("單據編號").Value.ToString)
-                    ' Only the first column of the first returned row is written. If no row comes
-                    ' back, the cell stays empty.
-                    If dr.Read Then
-                        xlSheet.Cells(11 + 9 * i, 5) = dr(0).ToString
+                xlSheet.Cells(2, 2) = "太陽能資訊"
+                ' Each record takes a fixed block of 9 rows starting at row 3, so record i fills rows
+                ' 3+9i to 11+9i. For example, i = 1 fills rows 12 to 20. Changing the row count per
+                ' record means changing the 9 everywhere.
+                For i = 0 To 太陽_dgv.Rows.Count - 1
+                    xlSheet.Cells(3 + 9 * i, 2) = "饋線狀態"
+                    xlSheet.Cells(3 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_饋線狀態").Value.ToString
+                    xlSheet.Cells(4 + 9 * i, 2) = "出  租  方"
+                    xlSheet.Cells(4 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_出租方").Value.ToString
+                    xlSheet.Cells(4 + 9 * i, 11) = "聯 絡 人"
+                    xlSheet.Cells(4 + 9 * i, 12) = 太陽_dgv.Rows(i).Cells("太陽_出租人").Value.ToString
+                    xlSheet.Cells(5 + 9 * i, 2) = "承  租  方"
+                    xlSheet.Cells(5 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_承租方").Value.ToString
+                    xlSheet.Cells(5 + 9 * i, 11) = "聯 絡 人"
+                    xlSheet.Cells(5 + 9 * i, 12) = 太陽_dgv.Rows(i).Cells("太陽_承租人").Value.ToString
+                    xlSheet.Cells(6 + 9 * i, 2) = "KW數"
+                    xlSheet.Cells(6 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_KW數").Value.ToString
+                    xlSheet.Cells(7 + 9 * i, 2) = "租      期"
+                    xlSheet.Cells(7 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_租期").Value.ToString
+                    xlSheet.Cells(8 + 9 * i, 2) = "租金條件(%)"
+                    xlSheet.Cells(8 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_租金%").Value.ToString
+                    xlSheet.Cells(9 + 9 * i, 2) = "並 聯 起 租"
+                    xlSheet.Cells(9 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_並聯起租").Value.ToString
+                    ' Rows marked "獨" print landlord and address from the grid. All other rows print
+                    ' the document number and the land number looked up by that number.
+                    If Not 太陽_dgv.Rows(i).Cells("單據編號").Value.ToString.StartsWith("獨") Then
+                        xlSheet.Cells(10 + 9 * i, 2) = "單據編號"
+                        xlSheet.Cells(10 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("單據編號").Value.ToString
+                        xlSheet.Cells(11 + 9 * i, 2) = "地號"
+                        SQL_取得地號(太陽_dgv.Rows(i).Cells("單據編號").Value.ToString)
+                        ' Only the first column of the first returned row is written. If no row comes
+                        ' back, the cell stays empty.
+                        If dr.Read Then
+                            xlSheet.Cells(11 + 9 * i, 5) = dr(0).ToString
+                        End If
+                    Else
+                        xlSheet.Cells(10 + 9 * i, 2) = "地主"
+                        xlSheet.Cells(10 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_地主").Value.ToString
+                        xlSheet.Cells(11 + 9 * i, 2) = "地址"
+                        xlSheet.Cells(11 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_地址").Value.ToString
                     End If
-                Else
-                    xlSheet.Cells(10 + 9 * i, 2) = "地主"
-                    xlSheet.Cells(10 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_地主").Value.ToString
-                    xlSheet.Cells(11 + 9 * i, 2) = "地址"
-                    xlSheet.Cells(11 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_地址").Value.ToString
-                End If
-            Next
-            DD(xlApp, xlSheet)
-            xlApp.Sheets(2).Delete()
-            ' Clearing the print area lets the export cover the whole used range of the sheet.
-            xlSheet.PageSetup.PrintArea = ""
+                Next
+                DD(xlApp, xlSheet)
+                xlApp.Sheets(2).Delete()
+                ' Clearing the print area lets the export cover the whole used range of the sheet.
+                xlSheet.PageSetup.PrintArea = ""
 
-            '儲存文件至 PDF檔
-            fk = System.Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
-            ' Builds a date stamp as yyyyMMdd with zero padding, so month 3 becomes "03". The same
-            ' stamp names the PDF and the message text, and the three must match.
-            cs = Today.Year.ToString.PadLeft(4, "0") + Today.Month.ToString.PadLeft(2, "0") + Today.Day.ToString.PadLeft(2, "0")
-            ' Only sheet 1 is exported.
-            xlBook.Sheets(1).ExportAsFixedFormat(Excel.XlFixedFormatType.xlTypePDF, fk & "\太陽能資料表-" & cs & ".pdf", Excel.XlFixedFormatQuality.xlQualityStandard, True)
-            xlApp.Cells.Select()
-            xlApp.Application.WindowState = Excel.XlWindowState.xlMinimized
-            ' The workbook is closed without saving. Only the PDF is kept.
-            xlBook.Close(False)
+                '儲存文件至 PDF檔
+                fk = System.Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
+                ' Builds a date stamp as yyyyMMdd with zero padding, so month 3 becomes "03". The same
+                ' stamp names the PDF and the message text, and the three must match.
+                cs = Today.Year.ToString.PadLeft(4, "0") + Today.Month.ToString.PadLeft(2, "0") + Today.Day.ToString.PadLeft(2, "0")
+                ' Only sheet 1 is exported.
+                xlBook.Sheets(1).ExportAsFixedFormat(Excel.XlFixedFormatType.xlTypePDF, fk & "\太陽能資料表-" & cs & ".pdf", Excel.XlFixedFormatQuality.xlQualityStandard, True)
+                xlApp.Cells.Select()
+                xlApp.Application.WindowState = Excel.XlWindowState.xlMinimized
+            Finally
+                ' The workbook is closed without saving. Only the PDF is kept.
+                xlBook.Close(False)
 
-            ' The COM references are released sheet first, then book, then the application after
-            ' Quit. With the forced collection afterwards, this lets the Excel process exit.
-            If System.Runtime.InteropServices.Marshal.IsComObject(xlSheet) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
-            If System.Runtime.InteropServices.Marshal.IsComObject(xlBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
-            xlApp.Quit()
+                ' The COM references are released sheet first, then book, then the application after
+                ' Quit. With the forced collection afterwards, this lets the Excel process exit.
+                If System.Runtime.InteropServices.Marshal.IsComObject(xlSheet) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlSheet)
+                If System.Runtime.InteropServices.Marshal.IsComObject(xlBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlBook)
+                xlApp.Quit()
 
-            If System.Runtime.InteropServices.Marshal.IsComObject(xlApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
-            xlSheet = Nothing
-            xlBook = Nothing
-            xlApp = Nothing
-            GC.Collect()
-            GC.WaitForPendingFinalizers()
+                If System.Runtime.InteropServices.Marshal.IsComObject(xlApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
+                xlSheet = Nothing
+                xlBook = Nothing
+                xlApp = Nothing
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+            End Try
             Try
 
                 ' This must be the same path that the export wrote to.

@@ -281,4 +281,21 @@ Public Class 報修單Tests
                 Assert.Single(Ui.Messages)
             End Sub)
     End Sub
+
+    ''' <summary>A print whose PDF cannot be written (still open in a viewer) closes Excel all the same.</summary>
+    <Fact>
+    Public Sub PrintToAPdfOpenInAViewerStillClosesExcel()
+        Ui.Run(
+            Sub()
+                Dim f = Open()
+                Dim desktop = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
+                Dim shown = Path.Combine(desktop, "Sheet2.txt")
+                File.Delete(shown)
+                Pick(f, "GN-20240105-006")
+                Using viewer As New FileStream(Path.Combine(desktop, "GN-20240105-006-報修單.pdf"), FileMode.Create, FileAccess.ReadWrite, FileShare.None)
+                    Assert.ThrowsAny(Of IOException)(Sub() f.列印_bt.PerformClick())
+                End Using
+                Assert.False(File.Exists(shown))
+            End Sub)
+    End Sub
 End Class
