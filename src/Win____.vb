@@ -473,17 +473,17 @@ Public Class 報修單
             Dim chromePath As String = "C:\Program Files\Google\Chrome\Application\chrome.exe" ' 修改為實際的 Chrome 路徑
 
             If IO.File.Exists(chromePath) Then
-                Process.Start(chromePath, pdfFileName)
+                Process.Start(chromePath, """" & pdfFileName & """")
             Else
                 ' 如果沒有安裝 Chrome，嘗試使用 Microsoft Edge
                 Dim edgePath As String = "C:\Program Files (x86)\Microsoft\Edge\Application\msedge.exe"
 
                 If IO.File.Exists(edgePath) Then
-                    Process.Start(edgePath, pdfFileName)
+                    Process.Start(edgePath, """" & pdfFileName & """")
                 Else
-                    Dim edge2Path As String = "C:\Program Files (x86)\Microsoft\Edge\Application\msedge.exe"
+                    Dim edge2Path As String = "C:\Program Files\Microsoft\Edge\Application\msedge.exe"
                     If IO.File.Exists(edge2Path) Then
-                        Process.Start(edge2Path, pdfFileName)
+                        Process.Start(edge2Path, """" & pdfFileName & """")
                     Else
                         ' 顯示通知或記錄
 

@@ -326,7 +326,7 @@ Partial Public Class 公函
                     If File.Exists(edgePath) Then
                         Process.Start(edgePath, """" & 檔案路徑 & """")
                     Else
-                        Dim edge_2_Path As String = "C:\Program Files (x86)\Microsoft\Edge\Application\msedge.exe"
+                        Dim edge_2_Path As String = "C:\Program Files\Microsoft\Edge\Application\msedge.exe"
                         If File.Exists(edge_2_Path) Then
                             Process.Start(edge_2_Path, """" & 檔案路徑 & """")
                         Else

@@ -140,17 +140,17 @@ Partial Public Class 太陽能資訊表
                 Dim chromePath As String = "C:\Program Files\Google\Chrome\Application\chrome.exe"
                 If System.IO.File.Exists(chromePath) Then
                     ' 使用 Chrome 開啟 PDF 檔案
-                    System.Diagnostics.Process.Start(chromePath, filePath)
+                    System.Diagnostics.Process.Start(chromePath, """" & filePath & """")
                 Else
                     Dim edgePath As String = "C:\Program Files (x86)\Microsoft\Edge\Application\msedge.exe"
                     ' 使用 Edge 開啟 PDF 檔案
                     If System.IO.File.Exists(edgePath) Then
-                        System.Diagnostics.Process.Start(edgePath, filePath)
+                        System.Diagnostics.Process.Start(edgePath, """" & filePath & """")
                     Else
-                        Dim chromiumPath As String = "C:\Program Files (x86)\Microsoft\Edge\Application\msedge.exe"
+                        Dim chromiumPath As String = "C:\Program Files\Microsoft\Edge\Application\msedge.exe"
                         ' 使用 Chromium Edge 開啟 PDF 檔案
                         If System.IO.File.Exists(chromiumPath) Then
-                            System.Diagnostics.Process.Start(chromiumPath, filePath)
+                            System.Diagnostics.Process.Start(chromiumPath, """" & filePath & """")
                         Else
                             ' Shown when no browser executable is found at the fixed paths.
                             MsgBox("以存檔至桌面 。" & vbCrLf & "檔案名稱：太陽能資料表-" + cs + ".pdf")
