@@ -134,8 +134,9 @@ Partial Public Class 太陽能資訊表
         If 太陽_dgv.Rows(DGVX).Cells("太陽_租期").Value.ToString = "" Then
             太陽開始_dtp.CustomFormat = " "
         Else
-            '"2023/11/16  -                    " 
-            If Strings.Left(太陽_dgv.Rows(DGVX).Cells("太陽_租期").Value.ToString, 5) = "  -  " Then
+            ' A blank picker's text is " ": a blank start is saved as "  - 2044/02/29", a blank end
+            ' as "2023/11/16 -  ".
+            If Strings.Left(太陽_dgv.Rows(DGVX).Cells("太陽_租期").Value.ToString, 4) = "  - " Then
                 太陽開始_dtp.CustomFormat = " "
             Else
                 太陽開始_dtp.CustomFormat = "yyyy/MM/dd"
@@ -149,7 +150,7 @@ Partial Public Class 太陽能資訊表
         If 太陽_dgv.Rows(DGVX).Cells("太陽_租期").Value.ToString = "" Then
             太陽結束_dtp.CustomFormat = " "
         Else
-            If Strings.Right(太陽_dgv.Rows(DGVX).Cells("太陽_租期").Value.ToString, 5) = "  -  " Then
+            If Strings.Right(太陽_dgv.Rows(DGVX).Cells("太陽_租期").Value.ToString, 4) = " -  " Then
                 太陽結束_dtp.CustomFormat = " "
             Else
                 太陽結束_dtp.CustomFormat = "yyyy/MM/dd"

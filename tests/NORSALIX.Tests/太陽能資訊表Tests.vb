@@ -100,6 +100,24 @@ Public Class 太陽能資訊表Tests
             End Sub)
     End Sub
 
+    ''' <summary>A period saved with one date blank ("  - 2034/03/01", "2024/03/01 -  ") shows the other date.</summary>
+    <Fact>
+    Public Sub PickShowsAPeriodWithOneDateBlank()
+        Ui.Run(
+            Sub()
+                Dim f = Open()
+                Db.Exec("UPDATE 案件摘要_太陽 SET 太陽_租期 = N'  - 2034/03/01' WHERE 流水號 = N'SP-20240302-001'")
+                Db.Exec("UPDATE 案件摘要_太陽 SET 太陽_租期 = N'2024/03/01 -  ' WHERE 流水號 = N'SP-20240301-001'")
+                Ui.Raise(f.包含摘要資料_ch, "OnClick", EventArgs.Empty)
+                Pick(f, "SP-20240302-001")
+                Assert.Equal({" ", "yyyy/MM/dd"}, {f.太陽開始_dtp.CustomFormat, f.太陽結束_dtp.CustomFormat})
+                Assert.Equal(New Date(2034, 3, 1), f.太陽結束_dtp.Value.Date)
+                Pick(f, "SP-20240301-001")
+                Assert.Equal({"yyyy/MM/dd", " "}, {f.太陽開始_dtp.CustomFormat, f.太陽結束_dtp.CustomFormat})
+                Assert.Equal(New Date(2024, 3, 1), f.太陽開始_dtp.Value.Date)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub DateHelpersBlankAndShowThePeriod()
         Ui.Run(
