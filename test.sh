@@ -9,6 +9,8 @@ dotnet build -v q -nologo tests/NORSALIX.Tests >/dev/null || dotnet build -v q -
 DATA=$(mktemp -d)
 sqlserver_start "$DATA"
 export NORSALIX_SQL="127.0.0.1,$SQL_PORT" LANG=zh_TW.UTF-8 MONO_IOMAP=all FONTCONFIG_FILE="$ROOT/scripts/fonts.conf"
+# A home of the run's own: the prints' Desktop and the file dialog's last folder (~/.mono) start empty.
+export HOME="$DATA/home" && mkdir -p "$HOME"
 cd tests/NORSALIX.Tests/bin/Debug/net48
 # The runner sits beside the program, so Application.StartupPath is the program's folder as in use.
 cp -u ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/* .

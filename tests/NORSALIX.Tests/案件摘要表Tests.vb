@@ -90,9 +90,11 @@ Public Class 案件摘要表Tests
     End Function
 
     ''' <summary>Answers 開啟檔案 as a person does: a new file's path typed into the name box, then Open (after a
-    ''' moment: Mono's dialog hangs if closed before it has listed its folder).</summary>
+    ''' moment: Mono's dialog hangs if closed while it still draws thumbnails of the pictures in its folder).
+    ''' The files stand in a folder of their own, since the dialog opens on the last folder picked, and a
+    ''' temp folder full of pictures keeps it drawing for longer than the moment.</summary>
     Private Shared Function Choose(name As String, bytes As Byte()) As Action(Of Form)
-        Dim file = Path.Combine(Path.GetTempPath(), name)
+        Dim file = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "norsalix-attachments")).FullName, name)
         IO.File.WriteAllBytes(file, bytes)
         Return Sub(d)
                    Ui.Pump(1)
