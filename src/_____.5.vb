@@ -272,13 +272,17 @@ Partial Public Class 案件摘要表
             ' If the query returns more than one row, the last image wins; if it returns none, the
             ' picture box keeps the previous attachment's image. The MemoryStream is left open
             ' because Image.FromStream needs its stream for as long as the image lives, so do not
-            ' wrap it in Using.
-            While dr.Read
-                file = CType(dr("圖片"), Byte())
-                Dim ms As New System.IO.MemoryStream(file)
-                附件1_pb.Image = Image.FromStream(ms)
-            End While
-            conn.Close()
+            ' wrap it in Using. The connection is closed even when FromStream throws on bytes that
+            ' are not an image.
+            Try
+                While dr.Read
+                    file = CType(dr("圖片"), Byte())
+                    Dim ms As New System.IO.MemoryStream(file)
+                    附件1_pb.Image = Image.FromStream(ms)
+                End While
+            Finally
+                conn.Close()
+            End Try
             附件1_pb.SizeMode = PictureBoxSizeMode.Zoom
         End If
 
@@ -372,8 +376,9 @@ Partial Public Class 案件摘要表
         電話3_tb.Text = 承租_dgv.Rows(DGVX).Cells("電話3").Value.ToString
         開發窗口_tb.Text = 承租_dgv.Rows(DGVX).Cells("開發窗口").Value.ToString
         店長_tb.Text = 承租_dgv.Rows(DGVX).Cells("店長/店經理").Value.ToString
-        租金_nud.Value = 承租_dgv.Rows(DGVX).Cells("租金").Value.ToString
-        押金_nud.Value = 承租_dgv.Rows(DGVX).Cells("押金/保證金").Value.ToString
+        ' Empty text becomes 0, as in the land code; other text is converted to Decimal.
+        If 承租_dgv.Rows(DGVX).Cells("租金").Value.ToString = "" Then 租金_nud.Value = 0 Else 租金_nud.Value = 承租_dgv.Rows(DGVX).Cells("租金").Value.ToString
+        If 承租_dgv.Rows(DGVX).Cells("押金/保證金").Value.ToString = "" Then 押金_nud.Value = 0 Else 押金_nud.Value = 承租_dgv.Rows(DGVX).Cells("押金/保證金").Value.ToString
         備註1_tb.Text = 承租_dgv.Rows(DGVX).Cells("保證金備註").Value.ToString
         ' Single-letter status codes map to full combo texts. An unknown or empty code clears the
         ' combo text.
@@ -391,16 +396,16 @@ Partial Public Class 案件摘要表
             承租狀態_cb.Text = ""
         End If
 
-        ' Only a single space counts as blank here. Any other value must start with a date that
-        ' converts from its first 10 characters.
-        If 承租_dgv.Rows(DGVX).Cells("租期開始").Value.ToString = " " Then
+        ' A single space or empty text counts as blank here. Any other value must start with a
+        ' date that converts from its first 10 characters.
+        If 承租_dgv.Rows(DGVX).Cells("租期開始").Value.ToString = " " OrElse 承租_dgv.Rows(DGVX).Cells("租期開始").Value.ToString = "" Then
             租期開始1_dtp.CustomFormat = " "
         Else
             租期開始1_dtp.CustomFormat = "yyyy/MM/dd"
             租期開始1_dtp.Value = Strings.Left(承租_dgv.Rows(DGVX).Cells("租期開始").Value.ToString, 10)
         End If
 
-        If 承租_dgv.Rows(DGVX).Cells("租期結束").Value.ToString = " " Then
+        If 承租_dgv.Rows(DGVX).Cells("租期結束").Value.ToString = " " OrElse 承租_dgv.Rows(DGVX).Cells("租期結束").Value.ToString = "" Then
             租期結束1_dtp.CustomFormat = " "
         Else
             租期結束1_dtp.CustomFormat = "yyyy/MM/dd"
@@ -408,14 +413,14 @@ Partial Public Class 案件摘要表
         End If
 
         ' 免租期 uses the same range layout as 建期備註: the start is the first 10 characters and the end
-        ' is the last 10.
-        If Strings.Left(承租_dgv.Rows(DGVX).Cells("免租期").Value.ToString, 5) = "  -  " Then
+        ' is the last 10. Empty text counts as blank, as it does for 建期備註.
+        If 承租_dgv.Rows(DGVX).Cells("免租期").Value.ToString = "" OrElse Strings.Left(承租_dgv.Rows(DGVX).Cells("免租期").Value.ToString, 5) = "  -  " Then
             免租開始1_dtp.CustomFormat = " "
         Else
             免租開始1_dtp.CustomFormat = "yyyy/MM/dd"
             免租開始1_dtp.Value = Strings.Left(承租_dgv.Rows(DGVX).Cells("免租期").Value.ToString, 10)
         End If
-        If Strings.Right(承租_dgv.Rows(DGVX).Cells("免租期").Value.ToString, 5) = "  -  " Then
+        If 承租_dgv.Rows(DGVX).Cells("免租期").Value.ToString = "" OrElse Strings.Right(承租_dgv.Rows(DGVX).Cells("免租期").Value.ToString, 5) = "  -  " Then
             免租結束1_dtp.CustomFormat = " "
         Else
             免租結束1_dtp.CustomFormat = "yyyy/MM/dd"
