@@ -453,12 +453,12 @@ Partial Public Class 案件摘要表
 
         If 開啟檔案.ShowDialog() = DialogResult.OK Then
             Try
-                ' The file type is judged by the last three characters. Only "pdf" or "PDF" skips
-                ' the preview, so "Pdf" goes to the image branch.
-                PA2 = Microsoft.VisualBasic.Right(開啟檔案.FileName, 3)
-                ' Image.FromFile keeps the file open for as long as the image is in use.
+                ' The file type is judged by the last three characters, taken in lower case, so
+                ' "pdf", "PDF" or "Pdf" skips the preview and is stored as "pdf".
+                PA2 = LCase(Microsoft.VisualBasic.Right(開啟檔案.FileName, 3))
+                ' The image is read from the file's bytes, so the file is not kept open and locked.
                 If PA2 <> "PDF" And PA2 <> "pdf" Then '如果是圖片
-                    附件1_pb.Image = System.Drawing.Image.FromFile(開啟檔案.FileName)
+                    附件1_pb.Image = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(開啟檔案.FileName)))
                     附件1_pb.SizeMode = PictureBoxSizeMode.Zoom
                 End If
                 DTP1 = Format(Today, "yyyyMMdd")
