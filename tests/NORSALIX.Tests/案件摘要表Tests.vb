@@ -294,7 +294,7 @@ Public Class 案件摘要表Tests
     End Sub
 
     <Fact>
-    Public Sub LandAddsTodaysRows_TotalsInPing_DeleteNeedsYES()
+    Public Sub LandAddsTodaysRowsWithTheirBlock_TotalsInPing_DeleteNeedsYES()
         Ui.Run(
             Sub()
                 Seed()
@@ -303,9 +303,11 @@ Public Class 案件摘要表Tests
                 Assert.Equal({"請先選擇 [案件資料] 或是 [新增案件資料]，才能執行後續動作!!"}, Ui.Messages)
                 Pick(f)
                 Click(f.土地_dgv, 1)
+                f.土地區塊_tb.Text = "C區"
                 f.土地新增_bt.PerformClick()
                 f.土地新增_bt.PerformClick()
                 Assert.Equal({"YT-20240105-001", "YT-20240105-002", "YT-" & 今 & "-001", "YT-" & 今 & "-002"}, Col(f.土地_dgv, "流水號"))
+                Assert.Equal("C區", Db.Scalar("SELECT 土地區塊 FROM 案件摘要_土地 WHERE 流水號 = @p0", "YT-" & 今 & "-001"))
                 f.土地_dgv.Rows(2).Cells("土地面積(平米)").Value = "330.58"
                 Ui.Raise(f.土地_dgv, "OnCellEndEdit", New DataGridViewCellEventArgs(4, 2))
                 Assert.Equal({"100.00", "630.58", "190.75"}, {f.土地_dgv.Rows(2).Cells("坪數").Value, f.總平米_tb.Text, f.總坪數_tb.Text})
@@ -416,6 +418,19 @@ Public Class 案件摘要表Tests
                 Assert.Equal({"請確定是否要刪除選定的承租資料?", "刪除完成!!"}, Ui.Messages)
                 Assert.Equal({"A2-全聯", "A1-好市多"}, Col(f.承租_dgv, "承租"))
                 Assert.Equal("", f.承租客_tb.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TenantWithEmptyRentAndDatesShowsZeroAndBlankPickers()
+        Ui.Run(
+            Sub()
+                Seed()
+                Db.Exec("UPDATE 案件摘要_承租 SET 租金 = NULL, [押金/保證金] = N'', 租期開始 = NULL, 租期結束 = N'', 免租期 = NULL WHERE 流水號 = N'YD-20240105-002'")
+                Dim f = Open()
+                Pick(f)
+                Assert.Equal({"YD-20240105-002", "0", "0"}, {f.承租編號_tb.Text, f.租金_nud.Value.ToString(), f.押金_nud.Value.ToString()})
+                Assert.Equal({" ", " ", " ", " "}, {f.租期開始1_dtp.CustomFormat, f.租期結束1_dtp.CustomFormat, f.免租開始1_dtp.CustomFormat, f.免租結束1_dtp.CustomFormat})
             End Sub)
     End Sub
 
