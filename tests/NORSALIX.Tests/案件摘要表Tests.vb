@@ -497,7 +497,7 @@ Public Class 案件摘要表Tests
                 Pick(f)
                 Ui.Answer(Choose("case-new.png", Png(Color.Green)))
                 f.讀取資料夾路徑1_bt.PerformClick()
-                Ui.Answer(Choose("case-new.pdf", Pdf))
+                Ui.Answer(Choose("case-new.Pdf", Pdf))
                 f.讀取資料夾路徑1_bt.PerformClick()
                 Ui.WaitUntil(Function() f.案件附件_dgv.Rows.Count = 4)
                 Assert.Equal({"附件導入系統完成!!", "附件導入系統完成!!"}, Ui.Messages)
