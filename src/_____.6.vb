@@ -457,7 +457,7 @@ Partial Public Class 案件摘要表
                 ' "pdf", "PDF" or "Pdf" skips the preview and is stored as "pdf".
                 PA2 = LCase(Microsoft.VisualBasic.Right(開啟檔案.FileName, 3))
                 ' The image is read from the file's bytes, so the file is not kept open and locked.
-                If PA2 <> "PDF" And PA2 <> "pdf" Then '如果是圖片
+                If PA2 <> "pdf" Then '如果是圖片
                     附件1_pb.Image = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(開啟檔案.FileName)))
                     附件1_pb.SizeMode = PictureBoxSizeMode.Zoom
                 End If
