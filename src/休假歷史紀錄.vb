@@ -148,7 +148,7 @@ Public Class 休假歷史紀錄
     ''' 剛開啟 stays True while the boxes are filled, so the change handlers don't reload the list and
     ''' it loads only once. Month(Today) - 1 maps March to index 2, item "03".
     ''' </summary>
-    Private Sub 歷史休假紀錄_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub 休假歷史紀錄_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         MdiParent = NORSALIX
         WindowState = FormWindowState.Maximized
@@ -361,13 +361,13 @@ Public Class 休假歷史紀錄
         xlApp.Application.WindowState = Excel.XlWindowState.xlMaximized
 
         ' *** 設定工作表 ***
-        xlSheet = NewMethod(xlBook)
+        xlSheet = 新增工作表(xlBook)
         ' Worksheets.Add with no arguments inserts before the active sheet. In a fresh workbook
         ' the new sheet is therefore Sheets(1), the same sheet as xlSheet.
         xlApp.Sheets(1).Select()
         xlApp.Sheets(1).Name = "請休假申請資料"
         xlBook.Activate()
-        ' AA formats through Select and Selection, which only work on the active sheet, so this
+        ' 格式設定 formats through Select and Selection, which only work on the active sheet, so this
         ' activation must come first.
         xlSheet.Activate()
 
@@ -396,9 +396,9 @@ Public Class 休假歷史紀錄
         位置1 = 4 + 月清單_DGV.Rows.Count - 1
 
         ' 位置1 is the last data row, because data starts at row 4. Ten rows give 13, and an empty
-        ' list gives 3. It must be set before AA, which uses it for the column F and border
+        ' list gives 3. It must be set before 格式設定, which uses it for the column F and border
         ' ranges.
-        AA(xlApp, xlSheet)
+        格式設定(xlApp, xlSheet)
 
         ' An empty PrintArea clears any set print area.
         xlSheet.PageSetup.PrintArea = ""
@@ -412,7 +412,7 @@ Public Class 休假歷史紀錄
 
     End Sub
 
-    Private Shared Function NewMethod(xlBook As Excel.Workbook) As Excel.Worksheet
+    Private Shared Function 新增工作表(xlBook As Excel.Workbook) As Excel.Worksheet
         Return xlBook.Worksheets.Add
     End Function
 
@@ -420,7 +420,7 @@ Public Class 休假歷史紀錄
     ''' Formats the exported sheet. Nearly every step selects a range and then sets Selection, so
     ''' each Select must stay directly before the block that uses it.
     ''' </summary>
-    Private Sub AA(myExcel As Excel.Application, xlSheet As Excel.Worksheet)   '格式設定
+    Private Sub 格式設定(myExcel As Excel.Application, xlSheet As Excel.Worksheet)   '格式設定
 
         xlSheet.Cells.Select()
 
