@@ -374,7 +374,7 @@ Public Class 休假歷史紀錄
         xlSheet.Cells(1, 1) = "示範醫療院所請休假資料"
         ' Subtracting 1911 turns the Gregorian year into the Republic of China year, so 2024 with
         ' month "03" gives "113年03月 - 全月".
-        xlSheet.Cells(2, 1) = CStr(CInt(年份_cb.Text) - 1911) & "年" & 月份_cb.Text & "月 - 全月"
+        xlSheet.Cells(2, 1) = (CInt(年份_cb.Text) - 1911) & "年" & 月份_cb.Text & "月 - 全月"
         xlSheet.Cells(3, 1) = "項"
         xlSheet.Cells(3, 2) = "姓名"
         xlSheet.Cells(3, 3) = "日期"
@@ -456,7 +456,7 @@ Public Class 休假歷史紀錄
         End With
 
         ' 特定欄左對齊
-        xlSheet.Range("F4" & ":" & "F" & CStr(位置1)).Select
+        xlSheet.Range("F4" & ":" & "F" & 位置1).Select
         With myExcel.Selection
             .HorizontalAlignment = Excel.Constants.xlLeft       ' 水平對齊
             .VerticalAlignment = Excel.Constants.xlCenter       ' 上下對齊
@@ -503,7 +503,7 @@ Public Class 休假歷史紀錄
 
         ' 設定2  清除原格式設定
 
-        xlSheet.Range("A3:G" & CStr(位置1)).Select
+        xlSheet.Range("A3:G" & 位置1).Select
         myExcel.Selection.Borders(Excel.XlBordersIndex.xlDiagonalDown).LineStyle = Excel.Constants.xlNone
         myExcel.Selection.Borders(Excel.XlBordersIndex.xlDiagonalUp).LineStyle = Excel.Constants.xlNone
 
