@@ -420,7 +420,7 @@ Public Class 休假歷史紀錄
     ''' Formats the exported sheet. Nearly every step selects a range and then sets Selection, so
     ''' each Select must stay directly before the block that uses it.
     ''' </summary>
-    Private Sub 格式設定(myExcel As Excel.Application, xlSheet As Excel.Worksheet)   '格式設定
+    Private Sub 格式設定(myExcel As Excel.Application, xlSheet As Excel.Worksheet)
 
         xlSheet.Cells.Select()
 
