@@ -139,7 +139,7 @@ Public Class 客戶資料轉移
             If Me.客戶清單_dgv("製表人", e.RowIndex).Value.ToString() <> Me.客戶清單_dgv("製表人", e.RowIndex + 1).Value.ToString() Then
                 ' Start the line after the row header when it is shown. The designer sets its width to
                 ' 5.
-                Dim x1 As Integer = CType(IIf(Me.客戶清單_dgv.RowHeadersVisible, Me.客戶清單_dgv.RowHeadersWidth, 0), Integer)
+                Dim x1 As Integer = IIf(Me.客戶清單_dgv.RowHeadersVisible, Me.客戶清單_dgv.RowHeadersWidth, 0)
                 Dim y1 As Integer = e.RowBounds.Top + e.RowBounds.Height - 1
                 ' Subtract the horizontal scroll so the line ends at the visible right edge. With a 5
                 ' px header, 500 px of visible columns and 100 px scrolled, it runs from 5 to 405.
@@ -155,7 +155,7 @@ Public Class 客戶資料轉移
             If e.RowIndex = Me.摘要表清單_dgv.Rows.Count - 1 Then Exit Sub
             '當前的值與下一行的值不同,則在行的下方畫線
             If Me.摘要表清單_dgv("製表人", e.RowIndex).Value.ToString() <> Me.摘要表清單_dgv("製表人", e.RowIndex + 1).Value.ToString() Then
-                Dim x1 As Integer = CType(IIf(Me.摘要表清單_dgv.RowHeadersVisible, Me.摘要表清單_dgv.RowHeadersWidth, 0), Integer)
+                Dim x1 As Integer = IIf(Me.摘要表清單_dgv.RowHeadersVisible, Me.摘要表清單_dgv.RowHeadersWidth, 0)
                 Dim y1 As Integer = e.RowBounds.Top + e.RowBounds.Height - 1
                 Dim x2 As Integer = x1 + Me.摘要表清單_dgv.Columns.GetColumnsWidth(DataGridViewElementStates.Visible) - Me.摘要表清單_dgv.HorizontalScrollingOffset
                 e.Graphics.DrawLine(mypen, x1, y1, x2, y1)
