@@ -303,7 +303,7 @@ Module SQL_客戶系統管理
        & " ORDER BY  流水號 DESC"
         CmdSet_For_dr()
     End Sub
-    Friend Sub SQL_會議圖片入系統()
+    Friend Sub SQL_客戶資料附件圖片入系統()
         ConnOpen_圖庫SQL()
         SQL1 = "INSERT INTO 客戶資料表附件 (流水號, 客戶編號, 圖片) SELECT N'" & PA1 & "', N'" & 客戶資料表.流水號_tb.Text & "', @binary_file"
         CmdSet_For_dr_pic()
