@@ -346,19 +346,19 @@ Public Class LoginForm1
         End If
     End Sub
 
-    Private Sub UsernameTextBox_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 帳號_rtb.KeyPress
+    Private Sub 帳號_rtb_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 帳號_rtb.KeyPress
         If e.KeyChar = ChrW(13) Then
             OK.PerformClick()
         End If
     End Sub
 
-    Private Sub PasswordTextBox_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 密碼_rtb.KeyPress
+    Private Sub 密碼_rtb_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 密碼_rtb.KeyPress
         If e.KeyChar = ChrW(13) Then
             OK.PerformClick()
         End If
     End Sub
 
-    Private Sub UsernameTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 帳號_rtb.TextChanged
+    Private Sub 帳號_rtb_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 帳號_rtb.TextChanged
         If IsNumeric(帳號_rtb.Text) Then
             If 帳號_rtb.Text.Length = 10 Then
                 SQL_登入與主程式.SQL_刷卡登入()
