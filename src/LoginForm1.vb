@@ -58,8 +58,8 @@ Public Class LoginForm1
     Private Sub LoginForm1_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Me.Size = New Size(420, 289)
         Dim p As Rectangle = Screen.PrimaryScreen.Bounds
-        Me.Left = CInt((p.Width - Me.Width) / 2)
-        Me.Top = CInt((p.Height - Me.Height) / 2)
+        Me.Left = (p.Width - Me.Width) / 2
+        Me.Top = (p.Height - Me.Height) / 2
         系統登入_dgv.RowsDefaultCellStyle.Font = New Font("微軟正黑體", 7.6F)
 
         計算分流.Enabled = True
@@ -398,16 +398,16 @@ Public Class LoginForm1
         If PA = "ADMIN-CODE-PLACEHOLDER" Then
             Me.Size = New Size(671, 289)
             Dim p As Rectangle = Screen.PrimaryScreen.Bounds
-            Me.Left = CInt((p.Width - Me.Width) / 2)
-            Me.Top = CInt((p.Height - Me.Height) / 2)
+            Me.Left = (p.Width - Me.Width) / 2
+            Me.Top = (p.Height - Me.Height) / 2
 
             Set_清單2()
 
         Else
             Me.Size = New Size(420, 289)
             Dim p As Rectangle = Screen.PrimaryScreen.Bounds
-            Me.Left = CInt((p.Width - Me.Width) / 2)
-            Me.Top = CInt((p.Height - Me.Height) / 2)
+            Me.Left = (p.Width - Me.Width) / 2
+            Me.Top = (p.Height - Me.Height) / 2
         End If
     End Sub
 
