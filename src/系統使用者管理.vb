@@ -9,7 +9,7 @@ Imports Telerik.WinControls.UI
 Partial Public Class 系統使用者管理
     Inherits System.Windows.Forms.Form
 
-    Private Sub ComboBox5下拉表單資料載入()
+    Private Sub 下拉清單_處別()
 
         PA20 = Microsoft.VisualBasic.Left(部門_cb.Text, 1)
         SQL_系統使用者管理_下拉清單_處別()
@@ -46,7 +46,7 @@ Partial Public Class 系統使用者管理
 
 
     End Sub
-    Private Sub ComboBox3下拉表單資料載入()
+    Private Sub 下拉清單_課別()
 
         PA20 = Microsoft.VisualBasic.Left(處別_cb.Text, 2)
         SQL_系統使用者管理_下拉清單_課別()
@@ -81,7 +81,7 @@ Partial Public Class 系統使用者管理
         Loop
         conn.Close()
     End Sub
-    Private Sub ComboBox4下拉表單資料載入()
+    Private Sub 下拉清單_組別()
 
         PA20 = Microsoft.VisualBasic.Left(課別_cb.Text, 3)
         SQL_系統使用者管理_下拉清單_組別()
@@ -156,10 +156,10 @@ Partial Public Class 系統使用者管理
     End Sub
     Private Sub 系統使用者管理_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
-        ComboBox1下拉表單資料載入()
-        ComboBox3下拉表單資料載入()
-        ComboBox4下拉表單資料載入()
-        ComboBox5下拉表單資料載入()
+        下拉清單_部門()
+        下拉清單_課別()
+        下拉清單_組別()
+        下拉清單_處別()
         下拉清單_職稱()
         Set_格式設定()
 
@@ -193,7 +193,7 @@ Partial Public Class 系統使用者管理
 
         部門1_cb.SelectedIndex = 部門_cb.SelectedIndex
 
-        ComboBox5下拉表單資料載入()
+        下拉清單_處別()
         下拉清單_職稱()
 
     End Sub
@@ -201,7 +201,7 @@ Partial Public Class 系統使用者管理
 
         處別1_cb.SelectedIndex = 處別_cb.SelectedIndex
 
-        ComboBox3下拉表單資料載入()
+        下拉清單_課別()
         下拉清單_職稱()
 
     End Sub
@@ -209,7 +209,7 @@ Partial Public Class 系統使用者管理
     Private Sub 課別_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 課別_cb.SelectedIndexChanged
 
         課別1_cb.SelectedIndex = 課別_cb.SelectedIndex
-        ComboBox4下拉表單資料載入()
+        下拉清單_組別()
 
     End Sub
 

@@ -216,7 +216,7 @@ Partial Public Class 系統使用者管理
         Loop
         conn.Close()
     End Sub
-    Private Sub ComboBox1下拉表單資料載入()
+    Private Sub 下拉清單_部門()
         SQL_系統使用者管理_下拉清單_部門()
         部門_cb.Items.Clear()
         部門_cb.Items.Add("")
