@@ -598,22 +598,22 @@ Partial Public Class 系統使用者管理
 
         For Index = 0 To 999
 
-            QQW(0) = CStr(j)
-            QQW(1) = Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Year(Today), 2)
-            QQW(2) = Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Year(Today), 2)
-            QQW(3) = Microsoft.VisualBasic.Month(Today) + 9
-            QQW(4) = Microsoft.VisualBasic.Right(QQW(0), 1)
-            QQW(5) = Microsoft.VisualBasic.Left(QQW(0), 1)
-            QQW(6) = Microsoft.VisualBasic.Right(QQW(1), 1)
-            QQW(7) = Microsoft.VisualBasic.Left(QQW(1), 1)
-            QQW(8) = Microsoft.VisualBasic.Right(QQW(2), 1)
-            QQW(9) = Microsoft.VisualBasic.Left(QQW(2), 1)
-            QQW(10) = Microsoft.VisualBasic.Right(QQW(3), 1)
-            QQW(11) = Microsoft.VisualBasic.Left(QQW(3), 1)
+            卡號碼段(0) = CStr(j)
+            卡號碼段(1) = Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Year(Today), 2)
+            卡號碼段(2) = Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Year(Today), 2)
+            卡號碼段(3) = Microsoft.VisualBasic.Month(Today) + 9
+            卡號碼段(4) = Microsoft.VisualBasic.Right(卡號碼段(0), 1)
+            卡號碼段(5) = Microsoft.VisualBasic.Left(卡號碼段(0), 1)
+            卡號碼段(6) = Microsoft.VisualBasic.Right(卡號碼段(1), 1)
+            卡號碼段(7) = Microsoft.VisualBasic.Left(卡號碼段(1), 1)
+            卡號碼段(8) = Microsoft.VisualBasic.Right(卡號碼段(2), 1)
+            卡號碼段(9) = Microsoft.VisualBasic.Left(卡號碼段(2), 1)
+            卡號碼段(10) = Microsoft.VisualBasic.Right(卡號碼段(3), 1)
+            卡號碼段(11) = Microsoft.VisualBasic.Left(卡號碼段(3), 1)
 
             For 第幾碼 = 4 To 11
                 If 第幾碼 = 9 Or 第幾碼 = 5 Or 第幾碼 = 4 Or 第幾碼 = 8 Then
-                    FG = 第幾碼
+                    轉換位置 = 第幾碼
                     Call 轉換()
                 End If
             Next
@@ -626,7 +626,7 @@ Partial Public Class 系統使用者管理
                     n = 4096
                 End If
             Next
-            新ID卡號 = (QQW(9) & QQW(7) & QQW(5) & QQW(11) & QQW(4) & QQW(6) & QQW(8) & QQW(10) & rand_数)
+            新ID卡號 = (卡號碼段(9) & 卡號碼段(7) & 卡號碼段(5) & 卡號碼段(11) & 卡號碼段(4) & 卡號碼段(6) & 卡號碼段(8) & 卡號碼段(10) & rand_数)
 
             PA41 = 新ID卡號
             SQL_系統使用者ID卡號()

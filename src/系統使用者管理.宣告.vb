@@ -125,7 +125,7 @@ Partial Public Class 系統使用者管理
     Friend WithEvents 文件管理_tp As TabPage
 
     ' 1.變數
-    Dim 資料長度, 資料寬度, BBNN1, FG As Integer
+    Dim 資料長度, 資料寬度, BBNN1, 轉換位置 As Integer
     ''' <summary>
     ''' Dim at class level makes a Private field that lives as long as the form. In the Dim list
     ''' above, the single As Integer applies to all four names, so each is an Integer starting at 0.

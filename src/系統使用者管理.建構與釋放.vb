@@ -3,7 +3,7 @@ Partial Public Class 系統使用者管理
 
     '為 Windows Form 設計工具的必要項
 
-    Dim QQW(11) As String
+    Dim 卡號碼段(11) As String
     Dim 權限選取 As Boolean = False
     Dim file_name As String = ""
     Dim RI As Integer = -1

@@ -2,31 +2,31 @@ Partial Public Class 系統使用者管理
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Maps the digit at QQW(FG) to a letter: "1" becomes "A" through "9" becomes "I", and "0"
-    ''' becomes "J". Any other value is left as is. QQW must already be filled and FG must be in
+    ''' Maps the digit at 卡號碼段(轉換位置) to a letter: "1" becomes "A" through "9" becomes "I", and "0"
+    ''' becomes "J". Any other value is left as is. 卡號碼段 must already be filled and 轉換位置 must be in
     ''' range.
     ''' </summary>
     Private Sub 轉換()
-        If QQW(FG) = "1" Then
-            QQW(FG) = "A"
-        ElseIf QQW(FG) = "2" Then
-            QQW(FG) = "B"
-        ElseIf QQW(FG) = "3" Then
-            QQW(FG) = "C"
-        ElseIf QQW(FG) = "4" Then
-            QQW(FG) = "D"
-        ElseIf QQW(FG) = "5" Then
-            QQW(FG) = "E"
-        ElseIf QQW(FG) = "6" Then
-            QQW(FG) = "F"
-        ElseIf QQW(FG) = "7" Then
-            QQW(FG) = "G"
-        ElseIf QQW(FG) = "8" Then
-            QQW(FG) = "H"
-        ElseIf QQW(FG) = "9" Then
-            QQW(FG) = "I"
-        ElseIf QQW(FG) = "0" Then
-            QQW(FG) = "J"
+        If 卡號碼段(轉換位置) = "1" Then
+            卡號碼段(轉換位置) = "A"
+        ElseIf 卡號碼段(轉換位置) = "2" Then
+            卡號碼段(轉換位置) = "B"
+        ElseIf 卡號碼段(轉換位置) = "3" Then
+            卡號碼段(轉換位置) = "C"
+        ElseIf 卡號碼段(轉換位置) = "4" Then
+            卡號碼段(轉換位置) = "D"
+        ElseIf 卡號碼段(轉換位置) = "5" Then
+            卡號碼段(轉換位置) = "E"
+        ElseIf 卡號碼段(轉換位置) = "6" Then
+            卡號碼段(轉換位置) = "F"
+        ElseIf 卡號碼段(轉換位置) = "7" Then
+            卡號碼段(轉換位置) = "G"
+        ElseIf 卡號碼段(轉換位置) = "8" Then
+            卡號碼段(轉換位置) = "H"
+        ElseIf 卡號碼段(轉換位置) = "9" Then
+            卡號碼段(轉換位置) = "I"
+        ElseIf 卡號碼段(轉換位置) = "0" Then
+            卡號碼段(轉換位置) = "J"
         End If
     End Sub
     ''' <summary>
