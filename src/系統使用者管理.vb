@@ -24,18 +24,18 @@ Partial Public Class 系統使用者管理
 
             處別_cb.Items.Add(dr.Item("處"))
 
-            Dim 處別1, 對話框, 取得第一個空格 As String
+            Dim 處別1, 全名, 取得第一個空格 As String
             處別1 = ""
             NN1 = 0
-            對話框 = dr.Item("處")
+            全名 = dr.Item("處")
             For 第幾個字 = 1 To 20
                 If 第幾個字 = 1 Then
-                    處別1 = Microsoft.VisualBasic.Left(對話框, 第幾個字)
+                    處別1 = Microsoft.VisualBasic.Left(全名, 第幾個字)
                     NN1 = NN1 + 1
                 Else
-                    取得第一個空格 = Microsoft.VisualBasic.Mid(對話框, 第幾個字, 1)
+                    取得第一個空格 = Microsoft.VisualBasic.Mid(全名, 第幾個字, 1)
                     If 取得第一個空格 = " " Then Exit For
-                    處別1 = 處別1 & Microsoft.VisualBasic.Mid(對話框, 第幾個字, 1)
+                    處別1 = 處別1 & Microsoft.VisualBasic.Mid(全名, 第幾個字, 1)
                     NN1 = NN1 + 1
                 End If
             Next
@@ -61,18 +61,18 @@ Partial Public Class 系統使用者管理
 
             課別_cb.Items.Add(dr.Item("課別"))
 
-            Dim 課別1, 對話框, 取得第一個空格 As String
+            Dim 課別1, 全名, 取得第一個空格 As String
             課別1 = ""
             NN1 = 0
-            對話框 = dr.Item("課別")
+            全名 = dr.Item("課別")
             For 第幾個字 = 1 To 20
                 If 第幾個字 = 1 Then
-                    課別1 = Microsoft.VisualBasic.Left(對話框, 第幾個字)
+                    課別1 = Microsoft.VisualBasic.Left(全名, 第幾個字)
                     NN1 = NN1 + 1
                 Else
-                    取得第一個空格 = Microsoft.VisualBasic.Mid(對話框, 第幾個字, 1)
+                    取得第一個空格 = Microsoft.VisualBasic.Mid(全名, 第幾個字, 1)
                     If 取得第一個空格 = " " Then Exit For
-                    課別1 = 課別1 & Microsoft.VisualBasic.Mid(對話框, 第幾個字, 1)
+                    課別1 = 課別1 & Microsoft.VisualBasic.Mid(全名, 第幾個字, 1)
                     NN1 = NN1 + 1
                 End If
             Next
@@ -307,16 +307,16 @@ Partial Public Class 系統使用者管理
 
             If 第幾欄 < 10 Then
 
-                HH = "0" & CStr(第幾欄)
+                權限編號 = "0" & CStr(第幾欄)
 
             ElseIf 第幾欄 >= 10 Then
 
-                HH = CStr(第幾欄)
+                權限編號 = CStr(第幾欄)
 
             End If
 
-            Dim chkFalse As CheckBox = CType(Me.Controls.Find("CheckBox" & 第幾欄.ToString, True)(0), CheckBox)
-            chkFalse.Checked = 清單_dgv.Rows(e.RowIndex).Cells("CC" & HH).Value
+            Dim 權限勾選框 As CheckBox = CType(Me.Controls.Find("CheckBox" & 第幾欄.ToString, True)(0), CheckBox)
+            權限勾選框.Checked = 清單_dgv.Rows(e.RowIndex).Cells("CC" & 權限編號).Value
 
         Next
         Set_權限清單()
@@ -336,18 +336,18 @@ Partial Public Class 系統使用者管理
 
             If 第幾欄 < 10 Then
 
-                HH = "0" & CStr(第幾欄)
+                權限編號 = "0" & CStr(第幾欄)
 
             ElseIf 第幾欄 >= 10 Then
 
-                HH = CStr(第幾欄)
+                權限編號 = CStr(第幾欄)
 
             End If
 
-            Dim chkFalse As CheckBox = CType(Me.Controls.Find("CheckBox" & 第幾欄.ToString, True)(0), CheckBox)
+            Dim 權限勾選框 As CheckBox = CType(Me.Controls.Find("CheckBox" & 第幾欄.ToString, True)(0), CheckBox)
 
-            If HH = 63 Then Continue For
-            chkFalse.Checked = 預設權限_dgv.Rows(0).Cells("CC" & HH).Value
+            If 權限編號 = 63 Then Continue For
+            權限勾選框.Checked = 預設權限_dgv.Rows(0).Cells("CC" & 權限編號).Value
 
         Next
 
@@ -576,9 +576,9 @@ Partial Public Class 系統使用者管理
 
     Private Sub 權限名稱取得()
 
-        Dim chkFalse As CheckBox = CType(Me.Controls.Find("CheckBox" & 權限代號.ToString, True)(0), CheckBox)
-        權限名稱 = chkFalse.Text
-        權限選取 = chkFalse.Checked
+        Dim 權限勾選框 As CheckBox = CType(Me.Controls.Find("CheckBox" & 權限代號.ToString, True)(0), CheckBox)
+        權限名稱 = 權限勾選框.Text
+        權限選取 = 權限勾選框.Checked
 
     End Sub
 

@@ -137,5 +137,5 @@ Partial Public Class 系統使用者管理
     ''' This starts as Nothing. VB's = operator treats Nothing as equal to "", but calling a String
     ''' method such as Length or Trim on it throws, so check it with String.IsNullOrEmpty first.
     ''' </summary>
-    Dim HH As String
+    Dim 權限編號 As String
 End Class
