@@ -307,15 +307,15 @@ Partial Public Class 系統使用者管理
 
             If 第幾欄 < 10 Then
 
-                權限編號 = "0" & CStr(第幾欄)
+                權限編號 = "0" & 第幾欄
 
             ElseIf 第幾欄 >= 10 Then
 
-                權限編號 = CStr(第幾欄)
+                權限編號 = 第幾欄
 
             End If
 
-            Dim 權限勾選框 As CheckBox = CType(Me.Controls.Find("CheckBox" & 第幾欄.ToString, True)(0), CheckBox)
+            Dim 權限勾選框 As CheckBox = Me.Controls.Find("CheckBox" & 第幾欄.ToString, True)(0)
             權限勾選框.Checked = 清單_dgv.Rows(e.RowIndex).Cells("CC" & 權限編號).Value
 
         Next
@@ -336,15 +336,15 @@ Partial Public Class 系統使用者管理
 
             If 第幾欄 < 10 Then
 
-                權限編號 = "0" & CStr(第幾欄)
+                權限編號 = "0" & 第幾欄
 
             ElseIf 第幾欄 >= 10 Then
 
-                權限編號 = CStr(第幾欄)
+                權限編號 = 第幾欄
 
             End If
 
-            Dim 權限勾選框 As CheckBox = CType(Me.Controls.Find("CheckBox" & 第幾欄.ToString, True)(0), CheckBox)
+            Dim 權限勾選框 As CheckBox = Me.Controls.Find("CheckBox" & 第幾欄.ToString, True)(0)
 
             If 權限編號 = 63 Then Continue For
             權限勾選框.Checked = 預設權限_dgv.Rows(0).Cells("CC" & 權限編號).Value
@@ -576,7 +576,7 @@ Partial Public Class 系統使用者管理
 
     Private Sub 權限名稱取得()
 
-        Dim 權限勾選框 As CheckBox = CType(Me.Controls.Find("CheckBox" & 權限代號.ToString, True)(0), CheckBox)
+        Dim 權限勾選框 As CheckBox = Me.Controls.Find("CheckBox" & 權限代號.ToString, True)(0)
         權限名稱 = 權限勾選框.Text
         權限選取 = 權限勾選框.Checked
 
@@ -590,15 +590,12 @@ Partial Public Class 系統使用者管理
         Dim j As Integer
         j = 隨機整數(10, 99)
 
-        Dim RR As Integer
-        RR = 隨機整數(0, 9)
-
         Dim RRR As Integer
         RRR = 隨機整數(0, 9)
 
         For Index = 0 To 999
 
-            卡號碼段(0) = CStr(j)
+            卡號碼段(0) = j
             卡號碼段(1) = Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Year(Today), 2)
             卡號碼段(2) = Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Year(Today), 2)
             卡號碼段(3) = Microsoft.VisualBasic.Month(Today) + 9
@@ -639,14 +636,14 @@ Partial Public Class 系統使用者管理
         Next
 
         If 密碼_tb.Text = "" Then
-            密碼_tb.Text = Microsoft.VisualBasic.Left(新ID卡號, 9) & CStr(RRR)
+            密碼_tb.Text = Microsoft.VisualBasic.Left(新ID卡號, 9) & RRR
         End If
 
 
     End Sub
 
     Private Shared Function 隨機整數(minValue As Integer, maxValue As Integer) As Integer
-        Dim range As UInteger = CUInt(maxValue - minValue)
+        Dim range As UInteger = maxValue - minValue
         Dim limit As UInteger = UInteger.MaxValue - (UInteger.MaxValue Mod range)
         Dim buffer(3) As Byte
         Dim value As UInteger
