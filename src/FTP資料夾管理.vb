@@ -2,7 +2,7 @@ Public Class FTP資料夾管理
 
     ReadOnly ds As New DataSet
 
-    Private Sub Set_使用者清單()
+    Private Sub Set_資料夾清單()
         '資料庫查詢
         資料夾清單_dgv.DataSource = Nothing
         ' The DataSet is reused on every reload; without Clear, Fill would append the same rows
@@ -34,7 +34,7 @@ Public Class FTP資料夾管理
         Target1 = Target
         ' This Uri constructor throws unless Target1 is an absolute address.
         WebBrowser1.Url = New Uri(Target1)
-        Set_使用者清單()
+        Set_資料夾清單()
     End Sub
 
     Private Sub 介面關閉_Closed(sender As Object, e As EventArgs) Handles MyBase.Closed
@@ -69,21 +69,21 @@ Public Class FTP資料夾管理
     Private Sub 新增_bt_Click(sender As Object, e As EventArgs) Handles 新增_bt.Click
         SQL_FTP資料夾管理表_新增()
         conn.Close()
-        Set_使用者清單()
+        Set_資料夾清單()
     End Sub
 
     Private Sub 修改_bt_Click(sender As Object, e As EventArgs) Handles 修改_bt.Click
         SQL_FTP資料夾管理表_修改()
         conn.Close()
-        Set_使用者清單()
+        Set_資料夾清單()
     End Sub
 
     Private Sub 刪除_bt_Click(sender As Object, e As EventArgs) Handles 刪除_bt.Click
-        Dim form As DialogResult = MessageBox.Show("確定要刪除該筆資料??", "請選擇", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-        If form = DialogResult.Yes Then
+        Dim msgResult As DialogResult = MessageBox.Show("確定要刪除該筆資料??", "請選擇", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+        If msgResult = DialogResult.Yes Then
             SQL_FTP資料夾管理表_刪除()
             conn.Close()
-            Set_使用者清單()
+            Set_資料夾清單()
         End If
     End Sub
 
