@@ -58,7 +58,7 @@ Public Class 系統使用者管理Tests
     End Sub
 
     Private Shared Function 勾選(f As 系統使用者管理) As Integer()
-        Return Enumerable.Range(1, 128).Where(Function(i) CType(f.Controls.Find("CheckBox" & i, True)(0), CheckBox).Checked).ToArray()
+        Return Enumerable.Range(1, 權限數量).Where(Function(i) CType(f.Controls.Find("CheckBox" & i, True)(0), CheckBox).Checked).ToArray()
     End Function
 
     Private Shared Function 使用者列(帳號 As String) As DataRow
