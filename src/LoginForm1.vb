@@ -58,8 +58,8 @@ Public Class LoginForm1
     Private Sub LoginForm1_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Me.Size = New Size(420, 289)
         Dim p As Rectangle = Screen.PrimaryScreen.Bounds
-        Me.Left = CInt((p.Width - Me.Width) / 2)
-        Me.Top = CInt((p.Height - Me.Height) / 2)
+        Me.Left = (p.Width - Me.Width) / 2
+        Me.Top = (p.Height - Me.Height) / 2
         系統登入_dgv.RowsDefaultCellStyle.Font = New Font("微軟正黑體", 7.6F)
 
         計算分流.Enabled = True
@@ -346,19 +346,19 @@ Public Class LoginForm1
         End If
     End Sub
 
-    Private Sub UsernameTextBox_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 帳號_rtb.KeyPress
+    Private Sub 帳號_rtb_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 帳號_rtb.KeyPress
         If e.KeyChar = ChrW(13) Then
             OK.PerformClick()
         End If
     End Sub
 
-    Private Sub PasswordTextBox_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 密碼_rtb.KeyPress
+    Private Sub 密碼_rtb_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles 密碼_rtb.KeyPress
         If e.KeyChar = ChrW(13) Then
             OK.PerformClick()
         End If
     End Sub
 
-    Private Sub UsernameTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 帳號_rtb.TextChanged
+    Private Sub 帳號_rtb_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 帳號_rtb.TextChanged
         If IsNumeric(帳號_rtb.Text) Then
             If 帳號_rtb.Text.Length = 10 Then
                 SQL_登入與主程式.SQL_刷卡登入()
@@ -398,16 +398,16 @@ Public Class LoginForm1
         If PA = "ADMIN-CODE-PLACEHOLDER" Then
             Me.Size = New Size(671, 289)
             Dim p As Rectangle = Screen.PrimaryScreen.Bounds
-            Me.Left = CInt((p.Width - Me.Width) / 2)
-            Me.Top = CInt((p.Height - Me.Height) / 2)
+            Me.Left = (p.Width - Me.Width) / 2
+            Me.Top = (p.Height - Me.Height) / 2
 
             Set_清單2()
 
         Else
             Me.Size = New Size(420, 289)
             Dim p As Rectangle = Screen.PrimaryScreen.Bounds
-            Me.Left = CInt((p.Width - Me.Width) / 2)
-            Me.Top = CInt((p.Height - Me.Height) / 2)
+            Me.Left = (p.Width - Me.Width) / 2
+            Me.Top = (p.Height - Me.Height) / 2
         End If
     End Sub
 

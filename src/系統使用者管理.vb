@@ -9,7 +9,7 @@ Imports Telerik.WinControls.UI
 Partial Public Class 系統使用者管理
     Inherits System.Windows.Forms.Form
 
-    Private Sub ComboBox5下拉表單資料載入()
+    Private Sub 下拉清單_處別()
 
         PA20 = Microsoft.VisualBasic.Left(部門_cb.Text, 1)
         SQL_系統使用者管理_下拉清單_處別()
@@ -24,18 +24,18 @@ Partial Public Class 系統使用者管理
 
             處別_cb.Items.Add(dr.Item("處"))
 
-            Dim 處別1, 對話框, 取得第一個空格 As String
+            Dim 處別1, 全名, 取得第一個空格 As String
             處別1 = ""
             NN1 = 0
-            對話框 = dr.Item("處")
+            全名 = dr.Item("處")
             For 第幾個字 = 1 To 20
                 If 第幾個字 = 1 Then
-                    處別1 = Microsoft.VisualBasic.Left(對話框, 第幾個字)
+                    處別1 = Microsoft.VisualBasic.Left(全名, 第幾個字)
                     NN1 = NN1 + 1
                 Else
-                    取得第一個空格 = Microsoft.VisualBasic.Mid(對話框, 第幾個字, 1)
+                    取得第一個空格 = Microsoft.VisualBasic.Mid(全名, 第幾個字, 1)
                     If 取得第一個空格 = " " Then Exit For
-                    處別1 = 處別1 & Microsoft.VisualBasic.Mid(對話框, 第幾個字, 1)
+                    處別1 = 處別1 & Microsoft.VisualBasic.Mid(全名, 第幾個字, 1)
                     NN1 = NN1 + 1
                 End If
             Next
@@ -46,7 +46,7 @@ Partial Public Class 系統使用者管理
 
 
     End Sub
-    Private Sub ComboBox3下拉表單資料載入()
+    Private Sub 下拉清單_課別()
 
         PA20 = Microsoft.VisualBasic.Left(處別_cb.Text, 2)
         SQL_系統使用者管理_下拉清單_課別()
@@ -61,18 +61,18 @@ Partial Public Class 系統使用者管理
 
             課別_cb.Items.Add(dr.Item("課別"))
 
-            Dim 課別1, 對話框, 取得第一個空格 As String
+            Dim 課別1, 全名, 取得第一個空格 As String
             課別1 = ""
             NN1 = 0
-            對話框 = dr.Item("課別")
+            全名 = dr.Item("課別")
             For 第幾個字 = 1 To 20
                 If 第幾個字 = 1 Then
-                    課別1 = Microsoft.VisualBasic.Left(對話框, 第幾個字)
+                    課別1 = Microsoft.VisualBasic.Left(全名, 第幾個字)
                     NN1 = NN1 + 1
                 Else
-                    取得第一個空格 = Microsoft.VisualBasic.Mid(對話框, 第幾個字, 1)
+                    取得第一個空格 = Microsoft.VisualBasic.Mid(全名, 第幾個字, 1)
                     If 取得第一個空格 = " " Then Exit For
-                    課別1 = 課別1 & Microsoft.VisualBasic.Mid(對話框, 第幾個字, 1)
+                    課別1 = 課別1 & Microsoft.VisualBasic.Mid(全名, 第幾個字, 1)
                     NN1 = NN1 + 1
                 End If
             Next
@@ -81,7 +81,7 @@ Partial Public Class 系統使用者管理
         Loop
         conn.Close()
     End Sub
-    Private Sub ComboBox4下拉表單資料載入()
+    Private Sub 下拉清單_組別()
 
         PA20 = Microsoft.VisualBasic.Left(課別_cb.Text, 3)
         SQL_系統使用者管理_下拉清單_組別()
@@ -156,10 +156,10 @@ Partial Public Class 系統使用者管理
     End Sub
     Private Sub 系統使用者管理_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
-        ComboBox1下拉表單資料載入()
-        ComboBox3下拉表單資料載入()
-        ComboBox4下拉表單資料載入()
-        ComboBox5下拉表單資料載入()
+        下拉清單_部門()
+        下拉清單_課別()
+        下拉清單_組別()
+        下拉清單_處別()
         下拉清單_職稱()
         Set_格式設定()
 
@@ -193,7 +193,7 @@ Partial Public Class 系統使用者管理
 
         部門1_cb.SelectedIndex = 部門_cb.SelectedIndex
 
-        ComboBox5下拉表單資料載入()
+        下拉清單_處別()
         下拉清單_職稱()
 
     End Sub
@@ -201,7 +201,7 @@ Partial Public Class 系統使用者管理
 
         處別1_cb.SelectedIndex = 處別_cb.SelectedIndex
 
-        ComboBox3下拉表單資料載入()
+        下拉清單_課別()
         下拉清單_職稱()
 
     End Sub
@@ -209,7 +209,7 @@ Partial Public Class 系統使用者管理
     Private Sub 課別_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles 課別_cb.SelectedIndexChanged
 
         課別1_cb.SelectedIndex = 課別_cb.SelectedIndex
-        ComboBox4下拉表單資料載入()
+        下拉清單_組別()
 
     End Sub
 
@@ -307,16 +307,16 @@ Partial Public Class 系統使用者管理
 
             If 第幾欄 < 10 Then
 
-                HH = "0" & CStr(第幾欄)
+                權限編號 = "0" & 第幾欄
 
             ElseIf 第幾欄 >= 10 Then
 
-                HH = CStr(第幾欄)
+                權限編號 = 第幾欄
 
             End If
 
-            Dim chkFalse As CheckBox = CType(Me.Controls.Find("CheckBox" & 第幾欄.ToString, True)(0), CheckBox)
-            chkFalse.Checked = 清單_dgv.Rows(e.RowIndex).Cells("CC" & HH).Value
+            Dim 權限勾選框 As CheckBox = Me.Controls.Find("CheckBox" & 第幾欄.ToString, True)(0)
+            權限勾選框.Checked = 清單_dgv.Rows(e.RowIndex).Cells("CC" & 權限編號).Value
 
         Next
         Set_權限清單()
@@ -336,18 +336,18 @@ Partial Public Class 系統使用者管理
 
             If 第幾欄 < 10 Then
 
-                HH = "0" & CStr(第幾欄)
+                權限編號 = "0" & 第幾欄
 
             ElseIf 第幾欄 >= 10 Then
 
-                HH = CStr(第幾欄)
+                權限編號 = 第幾欄
 
             End If
 
-            Dim chkFalse As CheckBox = CType(Me.Controls.Find("CheckBox" & 第幾欄.ToString, True)(0), CheckBox)
+            Dim 權限勾選框 As CheckBox = Me.Controls.Find("CheckBox" & 第幾欄.ToString, True)(0)
 
-            If HH = 63 Then Continue For
-            chkFalse.Checked = 預設權限_dgv.Rows(0).Cells("CC" & HH).Value
+            If 權限編號 = 63 Then Continue For
+            權限勾選框.Checked = 預設權限_dgv.Rows(0).Cells("CC" & 權限編號).Value
 
         Next
 
@@ -576,9 +576,9 @@ Partial Public Class 系統使用者管理
 
     Private Sub 權限名稱取得()
 
-        Dim chkFalse As CheckBox = CType(Me.Controls.Find("CheckBox" & 權限代號.ToString, True)(0), CheckBox)
-        權限名稱 = chkFalse.Text
-        權限選取 = chkFalse.Checked
+        Dim 權限勾選框 As CheckBox = Me.Controls.Find("CheckBox" & 權限代號.ToString, True)(0)
+        權限名稱 = 權限勾選框.Text
+        權限選取 = 權限勾選框.Checked
 
     End Sub
 
@@ -590,30 +590,27 @@ Partial Public Class 系統使用者管理
         Dim j As Integer
         j = 隨機整數(10, 99)
 
-        Dim RR As Integer
-        RR = 隨機整數(0, 9)
-
         Dim RRR As Integer
         RRR = 隨機整數(0, 9)
 
         For Index = 0 To 999
 
-            QQW(0) = CStr(j)
-            QQW(1) = Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Year(Today), 2)
-            QQW(2) = Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Year(Today), 2)
-            QQW(3) = Microsoft.VisualBasic.Month(Today) + 9
-            QQW(4) = Microsoft.VisualBasic.Right(QQW(0), 1)
-            QQW(5) = Microsoft.VisualBasic.Left(QQW(0), 1)
-            QQW(6) = Microsoft.VisualBasic.Right(QQW(1), 1)
-            QQW(7) = Microsoft.VisualBasic.Left(QQW(1), 1)
-            QQW(8) = Microsoft.VisualBasic.Right(QQW(2), 1)
-            QQW(9) = Microsoft.VisualBasic.Left(QQW(2), 1)
-            QQW(10) = Microsoft.VisualBasic.Right(QQW(3), 1)
-            QQW(11) = Microsoft.VisualBasic.Left(QQW(3), 1)
+            卡號碼段(0) = j
+            卡號碼段(1) = Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Year(Today), 2)
+            卡號碼段(2) = Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Year(Today), 2)
+            卡號碼段(3) = Microsoft.VisualBasic.Month(Today) + 9
+            卡號碼段(4) = Microsoft.VisualBasic.Right(卡號碼段(0), 1)
+            卡號碼段(5) = Microsoft.VisualBasic.Left(卡號碼段(0), 1)
+            卡號碼段(6) = Microsoft.VisualBasic.Right(卡號碼段(1), 1)
+            卡號碼段(7) = Microsoft.VisualBasic.Left(卡號碼段(1), 1)
+            卡號碼段(8) = Microsoft.VisualBasic.Right(卡號碼段(2), 1)
+            卡號碼段(9) = Microsoft.VisualBasic.Left(卡號碼段(2), 1)
+            卡號碼段(10) = Microsoft.VisualBasic.Right(卡號碼段(3), 1)
+            卡號碼段(11) = Microsoft.VisualBasic.Left(卡號碼段(3), 1)
 
             For 第幾碼 = 4 To 11
                 If 第幾碼 = 9 Or 第幾碼 = 5 Or 第幾碼 = 4 Or 第幾碼 = 8 Then
-                    FG = 第幾碼
+                    轉換位置 = 第幾碼
                     Call 轉換()
                 End If
             Next
@@ -626,7 +623,7 @@ Partial Public Class 系統使用者管理
                     n = 4096
                 End If
             Next
-            新ID卡號 = (QQW(9) & QQW(7) & QQW(5) & QQW(11) & QQW(4) & QQW(6) & QQW(8) & QQW(10) & rand_数)
+            新ID卡號 = (卡號碼段(9) & 卡號碼段(7) & 卡號碼段(5) & 卡號碼段(11) & 卡號碼段(4) & 卡號碼段(6) & 卡號碼段(8) & 卡號碼段(10) & rand_数)
 
             PA41 = 新ID卡號
             SQL_系統使用者ID卡號()
@@ -639,14 +636,14 @@ Partial Public Class 系統使用者管理
         Next
 
         If 密碼_tb.Text = "" Then
-            密碼_tb.Text = Microsoft.VisualBasic.Left(新ID卡號, 9) & CStr(RRR)
+            密碼_tb.Text = Microsoft.VisualBasic.Left(新ID卡號, 9) & RRR
         End If
 
 
     End Sub
 
     Private Shared Function 隨機整數(minValue As Integer, maxValue As Integer) As Integer
-        Dim range As UInteger = CUInt(maxValue - minValue)
+        Dim range As UInteger = maxValue - minValue
         Dim limit As UInteger = UInteger.MaxValue - (UInteger.MaxValue Mod range)
         Dim buffer(3) As Byte
         Dim value As UInteger
