@@ -377,7 +377,7 @@ Public Class 報修單
     ''' Worksheets.Add inserts the new sheet before the active one, so the filled sheet becomes
     ''' Sheets(1) and the workbook's default sheet becomes Sheets(2).
     ''' </summary>
-    Private Shared Function NewMethod(xlBook As Microsoft.Office.Interop.Excel.Workbook) As Microsoft.Office.Interop.Excel.Worksheet
+    Private Shared Function 新增工作表(xlBook As Microsoft.Office.Interop.Excel.Workbook) As Microsoft.Office.Interop.Excel.Worksheet
         Return xlBook.Worksheets.Add
     End Function
 
@@ -392,7 +392,7 @@ Public Class 報修單
 
             xlBook.Activate()
 
-            xlSheet = NewMethod(xlBook)
+            xlSheet = 新增工作表(xlBook)
             xlSheet.Activate()
 
 
@@ -400,7 +400,7 @@ Public Class 報修單
             xlApp.Visible = True
             xlApp.Application.WindowState = Microsoft.Office.Interop.Excel.XlWindowState.xlMaximized
 
-            ' This cell layout must match the merges made in AA. Labels go in B and H, short values in
+            ' This cell layout must match the merges made in 格式設定. Labels go in B and H, short values in
             ' C:G and I:M on rows 5 to 7, and long values in C:M on rows 8 to 11. I12:M12 is left
             ' empty for the reporter's signature. Moving a cell means changing the matching merge.
             xlSheet.Cells(2, 2) = "報修單"
@@ -435,8 +435,8 @@ Public Class 報修單
             ' This must run before the logo step. That step reads the Left and Top of B2, which change
             ' once this step sets the column widths and row heights. Run the logo step first and the
             ' picture lands in the wrong place.
-            AA(xlApp, xlSheet)
-            DD(xlApp, xlSheet)
+            格式設定(xlApp, xlSheet)
+            插入標誌(xlApp, xlSheet)
             ' This deletes the default sheet, leaving Sheets(1) as the only sheet for the export.
             xlApp.Sheets(2).Delete
 
@@ -498,14 +498,14 @@ Public Class 報修單
 
     End Sub
 
-    Private Sub DD(myExcel As Microsoft.Office.Interop.Excel.Application, xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
+    Private Sub 插入標誌(myExcel As Microsoft.Office.Interop.Excel.Application, xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
 
         ' The logo file must sit beside the executable. If it is missing, the user is told and the
         ' PDF is still made without the logo.
         Dim imagePath As String = Application.StartupPath & "\YSLOGO2.png"
 
         ' 設置相對單元格參考 (B2)
-        Dim rangeRef As Microsoft.Office.Interop.Excel.Range = CType(xlSheet.Cells(2, 2), Microsoft.Office.Interop.Excel.Range)
+        Dim rangeRef As Microsoft.Office.Interop.Excel.Range = xlSheet.Cells(2, 2)
         ' 獲取 B2 的位置
         Dim cellLeft As Single = rangeRef.Left
         Dim cellTop As Single = rangeRef.Top
@@ -521,7 +521,7 @@ Public Class 報修單
             Exit Sub
         End If
         ' 插入圖片
-        Dim shape As Microsoft.Office.Interop.Excel.Shape = xlSheet.Shapes.AddPicture(
+        xlSheet.Shapes.AddPicture(
     imagePath,
     Microsoft.Office.Core.MsoTriState.msoFalse,
     Microsoft.Office.Core.MsoTriState.msoCTrue,
@@ -532,7 +532,7 @@ Public Class 報修單
     ''' Everything below works through Selection and ActiveSheet, so the sheet being formatted must
     ''' be the active one, which the print handler ensures by activating it first.
     ''' </summary>
-    Private Sub AA(myExcel As Microsoft.Office.Interop.Excel.Application, xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
+    Private Sub 格式設定(myExcel As Microsoft.Office.Interop.Excel.Application, xlSheet As Microsoft.Office.Interop.Excel.Worksheet)
 
         ' Setting view attributes
         myExcel.Columns("B:M").Select

@@ -252,8 +252,8 @@ Public Class 報修單Tests
             End Sub)
     End Sub
 
-    ''' <summary>Issue 6's test of a print through the program's own CreateObject("Excel.Application") path:
-    ''' 列印_bt fills the sheet (AA formats it, DD adds the logo), deletes the default sheet and exports it to
+    ''' <summary>A print through the program's own CreateObject("Excel.Application") path:
+    ''' 列印_bt fills the sheet (格式設定 formats it, 插入標誌 adds the logo), deletes the default sheet and exports it to
     ''' &lt;Desktop&gt;\&lt;報修單號&gt;-報修單.pdf, whose cells the Excel stand-in writes as tab-separated text.</summary>
     <Fact>
     Public Sub PrintThroughExcelWritesTheTicketToTheDesktop()
