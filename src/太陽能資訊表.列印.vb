@@ -16,7 +16,7 @@ Partial Public Class 太陽能資訊表
 
             xlApp.DisplayAlerts = True
             xlBook.Activate()
-            xlSheet = NewMethod(xlBook)
+            xlSheet = 新增工作表(xlBook)
             xlSheet.Activate()
             xlApp.Visible = True
             xlApp.Application.WindowState = Excel.XlWindowState.xlMaximized
@@ -44,7 +44,7 @@ Partial Public Class 太陽能資訊表
             xlSheet.Cells(10, 5) = 地主_tb.Text
             xlSheet.Cells(11, 2) = "地址"
             xlSheet.Cells(11, 5) = 地址_tb.Text
-            AA(xlApp, xlSheet)
+            格式設定(xlApp, xlSheet)
         ElseIf 太陽能列印選項 = "全印" Then
             Dim i As Integer
             Dim fk, cs As String
@@ -55,7 +55,7 @@ Partial Public Class 太陽能資訊表
 
                 xlApp.DisplayAlerts = True
                 xlBook.Activate()
-                xlSheet = NewMethod(xlBook)
+                xlSheet = 新增工作表(xlBook)
                 xlSheet.Activate()
                 xlApp.Visible = True
                 xlApp.Application.WindowState = Excel.XlWindowState.xlMaximized
@@ -102,7 +102,7 @@ Partial Public Class 太陽能資訊表
                         xlSheet.Cells(11 + 9 * i, 5) = 太陽_dgv.Rows(i).Cells("太陽_地址").Value.ToString
                     End If
                 Next
-                DD(xlApp, xlSheet)
+                插入標誌(xlApp, xlSheet)
                 xlApp.Sheets(2).Delete()
                 ' Clearing the print area lets the export cover the whole used range of the sheet.
                 xlSheet.PageSetup.PrintArea = ""
@@ -169,7 +169,7 @@ Partial Public Class 太陽能資訊表
     ''' <summary>
     ''' 單印的格式：一筆資料的區塊 B2:L11，全表字型，標題 B2:L2 合併置中，區塊加框線。
     ''' </summary>
-    Private Sub AA(myExcel As Excel.Application, xlSheet As Excel.Worksheet)
+    Private Sub 格式設定(myExcel As Excel.Application, xlSheet As Excel.Worksheet)
 
         xlSheet.Cells.Select()
         With myExcel.Selection
@@ -200,11 +200,11 @@ Partial Public Class 太陽能資訊表
     ''' <summary>
     ''' 把程式旁的 YSLOGO2.png 放在標題格 B2 上；檔案不在時告知使用者，資料表照樣產生。
     ''' </summary>
-    Private Sub DD(myExcel As Excel.Application, xlSheet As Excel.Worksheet)
+    Private Sub 插入標誌(myExcel As Excel.Application, xlSheet As Excel.Worksheet)
 
         Dim imagePath As String = Application.StartupPath & "\YSLOGO2.png"
 
-        Dim rangeRef As Excel.Range = CType(xlSheet.Cells(2, 2), Excel.Range)
+        Dim rangeRef As Excel.Range = xlSheet.Cells(2, 2)
         Dim cellLeft As Single = rangeRef.Left
         Dim cellTop As Single = rangeRef.Top
 

@@ -140,7 +140,7 @@ Partial Public Class 太陽能資訊表
                 太陽開始_dtp.CustomFormat = " "
             Else
                 太陽開始_dtp.CustomFormat = "yyyy/MM/dd"
-                太陽開始_dtp.Value = CDate(Strings.Left(太陽_dgv.Rows(DGVX).Cells("太陽_租期").Value.ToString, 10))
+                太陽開始_dtp.Value = Strings.Left(太陽_dgv.Rows(DGVX).Cells("太陽_租期").Value.ToString, 10)
 
             End If
         End If
@@ -154,7 +154,7 @@ Partial Public Class 太陽能資訊表
                 太陽結束_dtp.CustomFormat = " "
             Else
                 太陽結束_dtp.CustomFormat = "yyyy/MM/dd"
-                太陽結束_dtp.Value = CDate(Strings.Right(太陽_dgv.Rows(DGVX).Cells("太陽_租期").Value.ToString, 10))
+                太陽結束_dtp.Value = Strings.Right(太陽_dgv.Rows(DGVX).Cells("太陽_租期").Value.ToString, 10)
             End If
         End If
     End Sub
@@ -192,7 +192,7 @@ Partial Public Class 太陽能資訊表
         ' The last three digits of the latest serial are incremented, and no serial gives 1. For
         ' example, SP-20231116-007 becomes SP-20231116-008.
         If dr.Read Then
-            NMN = CInt(Strings.Right(dr.Item("流水號").ToString, 3))
+            NMN = Strings.Right(dr.Item("流水號").ToString, 3)
         Else
             NMN = 0
         End If
@@ -252,7 +252,7 @@ Partial Public Class 太陽能資訊表
 
         End If
     End Sub
-    Private Shared Function NewMethod(xlBook As Workbook) As Worksheet
+    Private Shared Function 新增工作表(xlBook As Workbook) As Worksheet
         Return xlBook.Worksheets.Add()
     End Function
 

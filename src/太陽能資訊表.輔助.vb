@@ -31,7 +31,7 @@ Partial Public Class 太陽能資訊表
         太陽結束_dtp.CustomFormat = " "
     End Sub
 
-    Private Sub PELNOREL_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles YS員工_cb.SelectedIndexChanged
+    Private Sub YS員工_cb_SelectedIndexChanged(sender As Object, e As EventArgs) Handles YS員工_cb.SelectedIndexChanged
         If 已開啟 = True Then
             饋線狀態_tb.Text = ""
             太_出租_tb.Text = ""
