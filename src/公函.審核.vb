@@ -6,9 +6,9 @@ Imports Microsoft.VisualBasic
 Partial Public Class 公函
     Inherits System.Windows.Forms.Form
 
-    Private Shared Function NewMethod(xlBook As Workbook) As Worksheet
+    Private Shared Function 新增工作表(xlBook As Workbook) As Worksheet
         ' Missing.Value for every argument lets Excel place one new sheet by default.
-        Return CType(xlBook.Worksheets.Add(Missing.Value, Missing.Value, Missing.Value, Missing.Value), Microsoft.Office.Interop.Excel.Worksheet)
+        Return xlBook.Worksheets.Add(Missing.Value, Missing.Value, Missing.Value, Missing.Value)
     End Function
     Private Sub 送審確認_bt_Click(sender As Object, e As EventArgs) Handles 送審確認_bt.Click
         Dim mResult As DialogResult = MessageBox.Show("請確定是否要將該公函送審?", "請選擇", MessageBoxButtons.YesNo, MessageBoxIcon.Question)

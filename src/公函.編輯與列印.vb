@@ -70,7 +70,7 @@ Partial Public Class 公函
         If e.RowIndex = -1 Then Exit Sub
         Dim 列 As DataGridViewRow = 控制表_dgv.Rows(e.RowIndex)
         單號_tb.Text = 列.Cells("發文字號").Value.ToString
-        選擇日期_dtp.Value = CDate(列.Cells("發文日期").Value)
+        選擇日期_dtp.Value = 列.Cells("發文日期").Value
         承辦人_tb.Text = 列.Cells("承辦人").Value.ToString
         受文者_tb.Text = 列.Cells("受文者").Value.ToString
         速別_tb.Text = 列.Cells("速別").Value.ToString
@@ -174,7 +174,7 @@ Partial Public Class 公函
 
                 xlBook = xlApp.Workbooks.Add
 
-                xlSheet = NewMethod(xlBook)
+                xlSheet = 新增工作表(xlBook)
 
 
                 xlBook.Activate()
@@ -222,12 +222,10 @@ Partial Public Class 公函
                 xlSheet.Cells(11, 11) = Me.主旨_tb.Text
                 If Me.說明_rtb.Text <> "" Then
                     Dim 內容 As List(Of String) = New List(Of String)
-                    Dim content As String = 說明_rtb.Text
                     內容.Clear()
                     Using g As Graphics = Me.CreateGraphics()
                         Dim currentLine As String = ""
-                        Dim source As String = content
-                        For Each c As Char In source
+                        For Each c As Char In 說明_rtb.Text
                             If c = vbLf Then
                                 內容.Add(currentLine)
                                 currentLine = ""
@@ -282,7 +280,7 @@ Partial Public Class 公函
 
 
 
-                Call BB(xlApp, xlSheet)
+                Call 格式設定(xlApp, xlSheet)
 
                 xlApp.Sheets(2).Delete()
                 ' An empty print area makes the export cover the whole used range of the sheet.
@@ -358,7 +356,7 @@ Partial Public Class 公函
     ''' The letter sheet's format: 標楷體 12, the title centred across A:J, 說明 (rows 12 to N2) in the
     ''' size it was wrapped at, column K (a copy of each field) hidden, one A4 page wide.
     ''' </summary>
-    Private Sub BB(xlApp As Excel.Application, xlSheet As Excel.Worksheet)
+    Private Sub 格式設定(xlApp As Excel.Application, xlSheet As Excel.Worksheet)
         xlApp.ActiveWindow.DisplayGridlines = False
         xlSheet.Cells.Font.Name = "標楷體"
         xlSheet.Cells.Font.Size = 12
