@@ -157,7 +157,7 @@ Module SQL_文件管理系統
         CmdSet_For_dr()
     End Sub
 
-    Friend Sub SQL_通用_新增一筆公函控制表(文件類型 As String)
+    Friend Sub SQL_通用_新增一筆簽呈控制表(文件類型 As String)
         ConnOpen()
         ' 開單人 is taken from gUserName when the row is created and no update here changes it.
         SQL1 = "INSERT INTO 簽呈控制表 (流水號 ,檔案名稱,選擇日期,主旨,說明,擬辦,敬陳一,敬陳二,敬會一,敬會二,敬會三,敬會四,敬會五,已儲存,已作廢,文件類型,開單人) VALUES (N'" & SqlText(PA) & "', N'', N'" & SqlText(PA1) & "', N'', N'', N'', N'', N'', N'', N'', N'',N'',N'', 0, 0,N'" & SqlText(文件類型) & "',N'" & SqlText(gUserName) & "')"
