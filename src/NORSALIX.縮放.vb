@@ -7,7 +7,7 @@ Partial Public Class NORSALIX
     ''' background is cleared while controls move and set again at the end, so it is drawn once at
     ''' the new size.
     ''' </summary>
-    Private Sub GRAMS_SYS_SIZE(sender As Object, e As EventArgs) Handles Me.SizeChanged
+    Private Sub NORSALIX_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
         ' This is set before the guard, so the form background is applied even when the controls
         ' are not laid out.
         Me.BackgroundImage = My.Resources._2024052001
