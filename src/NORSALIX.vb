@@ -116,11 +116,11 @@ Partial Public Class NORSALIX
     Friend WithEvents 加班申請資料_tsm As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 考勤明細表_tsm As System.Windows.Forms.ToolStripMenuItem
     ''' <summary>
-    ''' ZX1 and ZY1 start at 0.0, and each array field below starts as Nothing. Indexing an array
+    ''' 原面板寬 and 原面板高 start at 0.0, and each array field below starts as Nothing. Indexing an array
     ''' before something has allocated it throws NullReferenceException.
     ''' </summary>
-    Private ZX1 As Double
-    Private ZY1 As Double
+    Private 原面板寬 As Double
+    Private 原面板高 As Double
     ''' <summary>
     ''' Starts at 0. Visual Basic checks Integer arithmetic for overflow unless the project turns
     ''' that off, so going past 2,147,483,647 throws OverflowException instead of wrapping round.

@@ -4,8 +4,8 @@ Partial Public Class NORSALIX
     ''' <summary>
     ''' Each array holds 51 elements, indices 0 through 50.
     ''' </summary>
-    Dim ZX2(50) As Double, ZY2(50) As Double, SX1(50) As Double, SY1(50) As Double, AX2(50) As Double, AY2(50) As Double, XX1(50) As Double, XY1(50) As Double
-    Dim QX2(15) As Double, QY2(15) As Double, WX1(15) As Double, WY1(15) As Double
+    Dim 原按鈕寬(50) As Double, 原按鈕高(50) As Double, 原按鈕X(50) As Double, 原按鈕Y(50) As Double, 原圖示寬(50) As Double, 原圖示高(50) As Double, 原圖示X(50) As Double, 原圖示Y(50) As Double
+    Dim 原標籤寬(15) As Double, 原標籤高(15) As Double, 原標籤X(15) As Double, 原標籤Y(15) As Double
 
     Public Sub New()
         InitializeComponent()
