@@ -77,9 +77,9 @@ Partial Public Class NORSALIX
         Call SQL_系統閒置時間設定讀取()
         ' If no row comes back, timeExit and timeExit2 keep whatever values they already had.
         If dr.Read Then
-            ' CInt throws on a DBNull column, so both columns need values in the row.
-            timeExit = CInt(dr.Item("timeExit"))
-            timeExit2 = CInt(dr.Item("timeExit2"))
+            ' The conversion to Integer throws on a DBNull column, so both columns need values in the row.
+            timeExit = dr.Item("timeExit")
+            timeExit2 = dr.Item("timeExit2")
         End If
         ' The connection is closed whether or not a row was read.
         conn.Close()
