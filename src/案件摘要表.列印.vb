@@ -21,7 +21,7 @@ Partial Public Class 案件摘要表
 
             xlApp.DisplayAlerts = True '是否要出現提示訊息
             xlBook.Activate()
-            xlSheet = NewMethod(xlBook)
+            xlSheet = 新增工作表(xlBook)
             xlSheet.Activate() '有多個工作表時用來指定啟用哪個工作表，沒有此行則複製內容直接貼入啟用的工作表
             xlApp.Visible = True
             '縮放Excel視窗
@@ -309,9 +309,9 @@ Partial Public Class 案件摘要表
             Next
 
             Dim 太陽能行數 As Integer = 太陽_dgv.Rows.Count
-            ' AA receives the same start rows and band counts that were used above to place the data.
-            AA(xlApp, xlSheet, 土地格數, 建物格數, 建物區塊行數, 太陽能格數, 土地區塊行數, 太陽能行數)
-            DD(xlApp, xlSheet)
+            ' 格式設定 receives the same start rows and band counts that were used above to place the data.
+            格式設定(xlApp, xlSheet, 土地格數, 建物格數, 建物區塊行數, 太陽能格數, 土地區塊行數, 太陽能行數)
+            插入標誌(xlApp, xlSheet)
             '--------------------------------
             xlApp.Sheets(2).Delete()
             ' Clearing the print area lets the export cover the sheet's whole used range rather than a

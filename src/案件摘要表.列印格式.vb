@@ -6,7 +6,7 @@ Partial Public Class 案件摘要表
     ''' 摘要表的格式：全表字型與欄寬、標題，以及土地 (每段 10 列)、建物 (每段 27 列)、太陽能 (每段 8 列) 三區的框線與區名。
     ''' 起始列與段數和 列印_bt_Click 填值時用的相同。
     ''' </summary>
-    Private Sub AA(myExcel As Excel.Application, xlSheet As Excel.Worksheet, 土地格數 As Integer, 建物格數 As Integer, 建物區塊行數 As Integer, 太陽能格數 As Integer, 土地區塊行數 As Integer, 太陽能行數 As Integer)
+    Private Sub 格式設定(myExcel As Excel.Application, xlSheet As Excel.Worksheet, 土地格數 As Integer, 建物格數 As Integer, 建物區塊行數 As Integer, 太陽能格數 As Integer, 土地區塊行數 As Integer, 太陽能行數 As Integer)
 
         xlSheet.Cells.Select()
         With myExcel.Selection
@@ -52,11 +52,11 @@ Partial Public Class 案件摘要表
     ''' <summary>
     ''' 把程式旁的 YSLOGO2.png 放在標題格 B2 上；檔案不在時告知使用者，摘要表照樣產生。
     ''' </summary>
-    Private Sub DD(myExcel As Excel.Application, xlSheet As Excel.Worksheet)
+    Private Sub 插入標誌(myExcel As Excel.Application, xlSheet As Excel.Worksheet)
 
         Dim imagePath As String = Application.StartupPath & "\YSLOGO2.png"
 
-        Dim rangeRef As Excel.Range = CType(xlSheet.Cells(2, 2), Excel.Range)
+        Dim rangeRef As Excel.Range = xlSheet.Cells(2, 2)
         Dim cellLeft As Single = rangeRef.Left
         Dim cellTop As Single = rangeRef.Top
 

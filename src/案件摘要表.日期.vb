@@ -339,9 +339,9 @@ Partial Public Class 案件摘要表
 
     End Sub
 
-    Private Shared Function NewMethod(xlBook As Excel.Workbook) As Excel.Worksheet
+    Private Shared Function 新增工作表(xlBook As Excel.Workbook) As Excel.Worksheet
         ' Every argument is Missing, so Excel applies its defaults: one worksheet, inserted before
         ' the active sheet.
-        Return CType(xlBook.Worksheets.Add(System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value), Excel.Worksheet)
+        Return xlBook.Worksheets.Add(System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value, System.Reflection.Missing.Value)
     End Function
 End Class
