@@ -275,7 +275,7 @@ Partial Public Class 案件摘要表
         Set_案件清單()
 
     End Sub
-    Private Sub 客戶資料表_Closed(sender As Object, e As EventArgs) Handles Me.Closed
+    Private Sub 案件摘要表_Closed(sender As Object, e As EventArgs) Handles Me.Closed
         ' VB treats Nothing and an empty string as equal here, so an empty address also triggers
         ' the delete on close.
         If 地址_tb.Text = Nothing Then
@@ -307,7 +307,7 @@ Partial Public Class 案件摘要表
     ''' block, solar or tenant list is empty shows no values from the previous case. The first row
     ''' of each non-empty list is loaded after the lists are rebuilt.
     ''' </summary>
-    Private Sub 清單1_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 清單1_dgv.CellClick
+    Private Sub 清單1_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 清單1_dgv.CellClick
         If e.RowIndex = -1 Then Exit Sub
 
         '案件資料 流水
@@ -471,7 +471,7 @@ Partial Public Class 案件摘要表
 
     End Sub
 
-    Private Sub 太陽_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 太陽_dgv.CellClick
+    Private Sub 太陽_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 太陽_dgv.CellClick
         ' A header click (row -1) has no data row to load.
         If e.RowIndex = -1 Then Exit Sub
 
@@ -524,7 +524,7 @@ Partial Public Class 案件摘要表
     ''' Before the clicked row is loaded, any edits to the land row currently on screen are saved.
     ''' 土地_dgv點擊 then overwrites the edit fields, so the comparison below must run before it.
     ''' </summary>
-    Private Sub 土地_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 土地_dgv.CellClick
+    Private Sub 土地_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 土地_dgv.CellClick
 
         ' A header click (row -1) neither saves nor loads a row.
         If e.RowIndex = -1 Then

@@ -127,7 +127,7 @@ Partial Public Class 案件摘要表
     ''' start 2020/03/15 and end 2030/01/10 give 10, and the end becomes 2030/03/15. The re-raised
     ''' end event computes the same 10, so the loop stops.
     ''' </summary>
-    Private Sub 土地租期_nup_ValueChanged(sender As Object, e As EventArgs) Handles 土地租期_nud.ValueChanged
+    Private Sub 土地租期_nud_ValueChanged(sender As Object, e As EventArgs) Handles 土地租期_nud.ValueChanged
         租期結束_dtp.Value = 租期開始_dtp.Value.AddYears(Convert.ToInt32(土地租期_nud.Value))
     End Sub
 
@@ -143,7 +143,7 @@ Partial Public Class 案件摘要表
         End If
     End Sub
 
-    Private Sub 租期結束1_dtpp_ValueChanged(sender As Object, e As EventArgs) Handles 租期結束1_dtp.ValueChanged
+    Private Sub 租期結束1_dtp_ValueChanged(sender As Object, e As EventArgs) Handles 租期結束1_dtp.ValueChanged
         If 租期開始1_dtp.Text = " " Or 租期結束1_dtp.Text = " " Then
             案件租期_nup.Value = 0
         Else
@@ -170,7 +170,7 @@ Partial Public Class 案件摘要表
 
     End Sub
 
-    Private Sub 免租結束1_dtpp_ValueChanged(sender As Object, e As EventArgs) Handles 免租結束1_dtp.ValueChanged
+    Private Sub 免租結束1_dtp_ValueChanged(sender As Object, e As EventArgs) Handles 免租結束1_dtp.ValueChanged
         If 免租開始1_dtp.Text = " " Or 免租結束1_dtp.Text = " " Then
             免租1_nud.Value = 0
         Else
@@ -189,7 +189,7 @@ Partial Public Class 案件摘要表
     ''' <summary>
     ''' These handlers do not check for a blank picker, so a hidden date still counts.
     ''' </summary>
-    Private Sub 免租開始_dtp_ValueChanged_1(sender As Object, e As EventArgs) Handles 免租開始_dtp.ValueChanged
+    Private Sub 免租開始_dtp_ValueChanged(sender As Object, e As EventArgs) Handles 免租開始_dtp.ValueChanged
         ' 取得兩個日期
         Dim date1 As Date = 免租開始_dtp.Value
         Dim date2 As Date = 免租結束_dtp.Value
@@ -201,7 +201,7 @@ Partial Public Class 案件摘要表
         免租_nud.Value = monthsApart
     End Sub
 
-    Private Sub 免租結束_dtp_ValueChanged_1(sender As Object, e As EventArgs) Handles 免租結束_dtp.ValueChanged
+    Private Sub 免租結束_dtp_ValueChanged(sender As Object, e As EventArgs) Handles 免租結束_dtp.ValueChanged
         ' 取得兩個日期
         Dim date1 As Date = 免租開始_dtp.Value
         Dim date2 As Date = 免租結束_dtp.Value

@@ -349,10 +349,10 @@ Partial Public Class 案件摘要表
     End Sub
 
     ''' <summary>
-    ''' This handles CellClick, despite its name. RowIndex is -1 for a header click, which has no
+    ''' This handles every cell click, not only content clicks. RowIndex is -1 for a header click, which has no
     ''' data row.
     ''' </summary>
-    Private Sub 承租_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 承租_dgv.CellClick
+    Private Sub 承租_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 承租_dgv.CellClick
         If e.RowIndex = -1 Then Exit Sub
 
         承租_dgv點擊(e.RowIndex)
