@@ -276,7 +276,7 @@ Partial Public Class 案件摘要表
             ' are not an image.
             Try
                 While dr.Read
-                    file = CType(dr("圖片"), Byte())
+                    file = dr("圖片")
                     Dim ms As New System.IO.MemoryStream(file)
                     附件1_pb.Image = Image.FromStream(ms)
                 End While
@@ -305,7 +305,7 @@ Partial Public Class 案件摘要表
         ' Same rule as the summary loader: the last row wins, no rows leaves the old image, and
         ' the stream must stay open while 附件_pb shows the image.
         While dr.Read
-            file = CType(dr("圖片"), Byte())
+            file = dr("圖片")
             Dim ms As New System.IO.MemoryStream(file)
             附件_pb.Image = Image.FromStream(ms)
         End While
