@@ -276,7 +276,7 @@ Partial Public Class 案件摘要表
             ' are not an image.
             Try
                 While dr.Read
-                    file = CType(dr("圖片"), Byte())
+                    file = dr("圖片")
                     Dim ms As New System.IO.MemoryStream(file)
                     附件1_pb.Image = Image.FromStream(ms)
                 End While
@@ -305,7 +305,7 @@ Partial Public Class 案件摘要表
         ' Same rule as the summary loader: the last row wins, no rows leaves the old image, and
         ' the stream must stay open while 附件_pb shows the image.
         While dr.Read
-            file = CType(dr("圖片"), Byte())
+            file = dr("圖片")
             Dim ms As New System.IO.MemoryStream(file)
             附件_pb.Image = Image.FromStream(ms)
         End While
@@ -349,10 +349,10 @@ Partial Public Class 案件摘要表
     End Sub
 
     ''' <summary>
-    ''' This handles CellClick, despite its name. RowIndex is -1 for a header click, which has no
+    ''' This handles every cell click, not only content clicks. RowIndex is -1 for a header click, which has no
     ''' data row.
     ''' </summary>
-    Private Sub 承租_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 承租_dgv.CellClick
+    Private Sub 承租_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 承租_dgv.CellClick
         If e.RowIndex = -1 Then Exit Sub
 
         承租_dgv點擊(e.RowIndex)
