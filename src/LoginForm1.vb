@@ -379,7 +379,7 @@ Public Class LoginForm1
         End If
     End Sub
 
-    Private Sub 公司線路_rb_CheckedChanged(sender As Object, e As EventArgs) Handles 公司線路_rb.Click
+    Private Sub 公司線路_rb_Click(sender As Object, e As EventArgs) Handles 公司線路_rb.Click
         If 內網不通 = False Then
             公司線路_rb.Checked = True
             測試線路_rb.Checked = False
@@ -415,7 +415,7 @@ Public Class LoginForm1
         自動更新2()
     End Sub
 
-    Private Sub 測試線路_rb_CheckedChanged(sender As Object, e As EventArgs) Handles 測試線路_rb.Click
+    Private Sub 測試線路_rb_Click(sender As Object, e As EventArgs) Handles 測試線路_rb.Click
         公司線路_rb.Checked = False
         測試線路_rb.Checked = True
         連線字串()

@@ -193,7 +193,7 @@ Public Class 休假歷史紀錄
         MyModule1.虛擬桌面開啟()
     End Sub
 
-    Private Sub 人員_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員_dgv.CellClick
+    Private Sub 人員_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員_dgv.CellClick
 
         If e.RowIndex = -1 Then
             Exit Sub
@@ -211,7 +211,7 @@ Public Class 休假歷史紀錄
     End Sub
 
 
-    Private Sub 月清單_DGV_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
+    Private Sub 月清單_DGV_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
 
         If e.RowIndex = -1 Then
             Exit Sub

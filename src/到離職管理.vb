@@ -161,7 +161,7 @@ Public Class 到離職管理
     Private Sub 介面關閉_Closed(sender As Object, e As EventArgs) Handles Me.Closed
         Call SQL_Module.MyModule1.虛擬桌面開啟()
     End Sub
-    Private Sub 人員_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員_dgv.CellClick
+    Private Sub 人員_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 人員_dgv.CellClick
         ' RowIndex -1 is the header row.
         If e.RowIndex = -1 Then Exit Sub
 
@@ -175,7 +175,7 @@ Public Class 到離職管理
 
     End Sub
 
-    Private Sub 月清單_DGV_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
+    Private Sub 月清單_DGV_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 月清單_DGV.CellClick
         If e.RowIndex = -1 Then Exit Sub
 
         特假日期_tb.Text = 月清單_DGV.Item("日期", e.RowIndex).Value.ToString

@@ -280,7 +280,7 @@ Partial Public Class 系統使用者管理
         End Using
     End Sub
 
-    Private Sub 清單1_dgv_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles 清單1_dgv.CellClick
+    Private Sub 清單1_dgv_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles 清單1_dgv.CellClick
         '如果是標題列按一下則離開
         If e.RowIndex = -1 Then Exit Sub
 
@@ -325,7 +325,7 @@ Partial Public Class 系統使用者管理
 
     End Sub
 
-    Private Sub 指定預設權限_bt_Click_1(sender As Object, e As EventArgs) Handles 指定預設權限_bt.Click
+    Private Sub 指定預設權限_bt_Click(sender As Object, e As EventArgs) Handles 指定預設權限_bt.Click
 
         If 姓名_tb.Text = "" Or 帳號_tb.Text = "" Or 密碼_tb.Text = "" Then
             MsgBox("基本資料有誤，請重新確認!!")

@@ -34,21 +34,21 @@ Partial Public Class 系統使用者管理
     ''' Clicking the box that is already ticked unticks it first; forcing it back to True keeps
     ''' exactly one spacing selected.
     ''' </summary>
-    Private Sub 小間距1_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 小間距1_ch.Click
+    Private Sub 小間距1_ch_Click(sender As Object, e As EventArgs) Handles 小間距1_ch.Click
         小間距1_ch.Checked = True
         中間距1_ch.Checked = False
         大間距1_ch.Checked = False
         Set_使用者清單()
     End Sub
 
-    Private Sub 中間距1_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 中間距1_ch.Click
+    Private Sub 中間距1_ch_Click(sender As Object, e As EventArgs) Handles 中間距1_ch.Click
         小間距1_ch.Checked = False
         中間距1_ch.Checked = True
         大間距1_ch.Checked = False
         Set_使用者清單()
     End Sub
 
-    Private Sub 大間距1_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 大間距1_ch.Click
+    Private Sub 大間距1_ch_Click(sender As Object, e As EventArgs) Handles 大間距1_ch.Click
         小間距1_ch.Checked = False
         中間距1_ch.Checked = False
         大間距1_ch.Checked = True
@@ -97,7 +97,7 @@ Partial Public Class 系統使用者管理
     ''' By the time Click fires, Checked already holds the new state. The global flag is set before
     ''' the list is rebuilt.
     ''' </summary>
-    Private Sub 工人_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 工人_ch.Click
+    Private Sub 工人_ch_Click(sender As Object, e As EventArgs) Handles 工人_ch.Click
         If 工人_ch.Checked Then
             全域變數.工人 = True
         Else

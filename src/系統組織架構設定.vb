@@ -686,19 +686,19 @@ Public Class 系統組織架構設定
     ''' These handlers are wired to Click, not CheckedChanged, so setting Checked in code (as in
     ''' Load) does not reload the grid. Together the three boxes act as a single-choice group.
     ''' </summary>
-    Private Sub 小間距1_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 小間距1_ch.Click
+    Private Sub 小間距1_ch_Click(sender As Object, e As EventArgs) Handles 小間距1_ch.Click
         小間距1_ch.Checked = True
         中間距1_ch.Checked = False
         大間距1_ch.Checked = False
         Set_職稱清單()
     End Sub
-    Private Sub 中間距1_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 中間距1_ch.Click
+    Private Sub 中間距1_ch_Click(sender As Object, e As EventArgs) Handles 中間距1_ch.Click
         小間距1_ch.Checked = False
         中間距1_ch.Checked = True
         大間距1_ch.Checked = False
         Set_職稱清單()
     End Sub
-    Private Sub 大間距1_ch_CheckedChanged(sender As Object, e As EventArgs) Handles 大間距1_ch.Click
+    Private Sub 大間距1_ch_Click(sender As Object, e As EventArgs) Handles 大間距1_ch.Click
         小間距1_ch.Checked = False
         中間距1_ch.Checked = False
         大間距1_ch.Checked = True
