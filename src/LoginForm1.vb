@@ -7,7 +7,7 @@ Imports System.Management
 
 Public Class LoginForm1
 
-    Dim MACKK, diskId, diskSerialNumber, diskModel As String
+    Friend MACKK, diskId, diskSerialNumber, diskModel As String
     Dim Str As String = Application.StartupPath
     Dim FFGG, GGHH As Integer
     Dim 內網不通 As Boolean

@@ -67,6 +67,25 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub ComputerRegistrationShowsThisComputerWhateverScreenRanBefore()
+        Ui.Run(Sub()
+                   Db.Reset()
+                   Dim main = Session.LogIn("u58", "05", 44)
+                   Dim registered = Db.Query("SELECT MAC碼, 硬碟ID FROM 系統綁定電腦資訊").Rows.Cast(Of DataRow).Single()
+                   PA1 = "2026" ' as 休假歷史紀錄 sets year and month
+                   PA2 = "12"
+                   Dim shown As String() = Nothing
+                   Ui.Answer(New Action(Of Form)(Sub(f)
+                                                     Dim dialog = CType(f, 系統綁定電腦資訊)
+                                                     shown = {dialog.MAC碼_tb.Text, dialog.硬碟ID_tb.Text}
+                                                     f.Close()
+                                                 End Sub))
+                   main.系統對應電腦註冊_tsm.PerformClick()
+                   Assert.Equal({registered("MAC碼").ToString(), registered("硬碟ID").ToString()}, shown)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub WindowsMenuArrangesAndClosesNumberedChildren()
         Ui.Run(Sub()
                    Db.Reset()
