@@ -7,7 +7,7 @@ Imports System.Management
 
 Public Class LoginForm1
 
-    Friend MACKK, diskId, diskSerialNumber, diskModel As String
+    Dim MACKK, diskId, diskSerialNumber, diskModel As String
     Dim Str As String = Application.StartupPath
     Dim FFGG, GGHH As Integer
     Dim 內網不通 As Boolean
@@ -94,10 +94,7 @@ Public Class LoginForm1
 
         MAC碼與硬碟資料()
 
-        PA1 = MACKK
-        PA2 = diskId
-        PA3 = diskSerialNumber
-        PA4 = diskModel
+        PA設為本機識別碼()
 
         SQL_登入與主程式.SQL_電腦綁定()
         If dr.Read = True Then
@@ -119,6 +116,14 @@ Public Class LoginForm1
                 Me.Close()
             End If
         End If
+    End Sub
+
+    ''' <summary>PA1–PA4 = 這台電腦的識別碼 (MAC碼與硬碟資料 讀的)，給電腦綁定的查詢與註冊。</summary>
+    Friend Sub PA設為本機識別碼()
+        PA1 = MACKK
+        PA2 = diskId
+        PA3 = diskSerialNumber
+        PA4 = diskModel
     End Sub
 
     Private Sub MAC碼與硬碟資料()
@@ -308,10 +313,7 @@ Public Class LoginForm1
     Private Sub OK_Click(sender As Object, e As EventArgs) Handles OK.Click
 
         If 登入綁定_ch.Checked = True Then
-            PA1 = MACKK
-            PA2 = diskId
-            PA3 = diskSerialNumber
-            PA4 = diskModel
+            PA設為本機識別碼()
 
             SQL_登入與主程式.SQL_電腦綁定()
             If dr.Read = True Then

@@ -80,11 +80,7 @@ Partial Public Class NORSALIX
     End Sub
 
     Private Sub 系統對應電腦註冊_Click(sender As Object, e As EventArgs) Handles 系統對應電腦註冊_tsm.Click, 系統對應電腦註冊_bt.Click
-        ' 這台電腦的識別碼 (登入時讀的)：其他畫面會把 PA1–PA4 用在自己的值上。
-        PA1 = LoginForm1.MACKK
-        PA2 = LoginForm1.diskId
-        PA3 = LoginForm1.diskSerialNumber
-        PA4 = LoginForm1.diskModel
+        LoginForm1.PA設為本機識別碼() ' 其他畫面會把 PA1–PA4 用在自己的值上
         系統綁定電腦資訊.ShowDialog()
     End Sub
 
